@@ -1,0 +1,4 @@
+Partial Class frmaccesspoint
+    Inherits System.Windows.Forms.Form
+
+End Class
