@@ -70,6 +70,7 @@ Partial Class frmaccesspoint
         Me.lblnetmode = New System.Windows.Forms.Label()
         Me.Panel21 = New System.Windows.Forms.Panel()
         Me.butwirelesssave = New System.Windows.Forms.Button()
+        Me.butdhcpclienttable = New System.Windows.Forms.Button()
         Me.butwirelesscancel = New System.Windows.Forms.Button()
         Me.basicsetuptablepanellayout = New System.Windows.Forms.TableLayoutPanel()
         Me.Panel9 = New System.Windows.Forms.Panel()
@@ -974,6 +975,7 @@ Partial Class frmaccesspoint
         'Panel21
         '
         Me.Panel21.BackColor = System.Drawing.Color.CornflowerBlue
+        Me.Panel21.Controls.Add(Me.butdhcpclienttable)
         Me.Panel21.Controls.Add(Me.butwirelesssave)
         Me.Panel21.Controls.Add(Me.butwirelesscancel)
         Me.Panel21.Dock = System.Windows.Forms.DockStyle.Fill
@@ -995,6 +997,20 @@ Partial Class frmaccesspoint
         Me.butwirelesssave.TabIndex = 2
         Me.butwirelesssave.Text = "Save Settings"
         Me.butwirelesssave.UseVisualStyleBackColor = False
+        '
+        'butdhcpclienttable
+        '
+        Me.butdhcpclienttable.BackColor = System.Drawing.SystemColors.GrayText
+        Me.butdhcpclienttable.FlatAppearance.BorderSize = 0
+        Me.butdhcpclienttable.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.butdhcpclienttable.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.butdhcpclienttable.ForeColor = System.Drawing.SystemColors.Window
+        Me.butdhcpclienttable.Location = New System.Drawing.Point(225, 7)
+        Me.butdhcpclienttable.Name = "butdhcpclienttable"
+        Me.butdhcpclienttable.Size = New System.Drawing.Size(161, 23)
+        Me.butdhcpclienttable.TabIndex = 3
+        Me.butdhcpclienttable.Text = "DHCP Clients Table"
+        Me.butdhcpclienttable.UseVisualStyleBackColor = False
         '
         'butwirelesscancel
         '

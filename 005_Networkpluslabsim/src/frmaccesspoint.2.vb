@@ -7,7 +7,7 @@ Partial Public Class frmaccesspoint
     ''' The range is checked only once three or more characters are typed. A valid value moves focus
     ''' on to the user count.
     ''' </summary>
-    Private Sub txtdhcpstartip1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtdhcpstartip1_TextChanged(sender As Object, e As EventArgs) Handles txtdhcpstartip1.TextChanged
         If Len(txtdhcpstartip1.Text) >= 3 Then
             If ((Val(txtdhcpstartip1.Text) >= 0) And (Val(txtdhcpstartip1.Text) <= 255)) Then
                 txtmaxdhcpusers.Focus()
@@ -24,7 +24,7 @@ Partial Public Class frmaccesspoint
     ''' Backspace (Chr(8)) and "." are let through. Val reads only up to the second dot, so "1.2.3"
     ''' counts as 1.2.
     ''' </summary>
-    Private Sub txtmaxdhcpusers_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtmaxdhcpusers_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtmaxdhcpusers.KeyPress
         Dim validtextbox As String
         'restricts the text input as non-negative number
         validtextbox = "0123456789" & Chr(8) & "."
@@ -32,7 +32,7 @@ Partial Public Class frmaccesspoint
             e.Handled = True
         End If
     End Sub
-    Private Sub txtmaxdhcpusers_Leave(sender As Object, e As EventArgs)
+    Private Sub txtmaxdhcpusers_Leave(sender As Object, e As EventArgs) Handles txtmaxdhcpusers.Leave
         ' An empty box is not checked here and is read as 0 on save.
         If Not txtmaxdhcpusers.Text = "" Then
             If Not (Val(txtmaxdhcpusers.Text) >= 1 And Val(txtmaxdhcpusers.Text) <= 254) Then
@@ -42,7 +42,7 @@ Partial Public Class frmaccesspoint
             End If
         End If
     End Sub
-    Private Sub txtclientlease_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub txtclientlease_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtclientlease.KeyPress
         Dim validtextbox As String
         'restricts the text input as non-negative number
         validtextbox = "0123456789" & Chr(8) & "."
@@ -50,7 +50,7 @@ Partial Public Class frmaccesspoint
             e.Handled = True
         End If
     End Sub
-    Private Sub txtclientlease_Leave(sender As Object, e As EventArgs)
+    Private Sub txtclientlease_Leave(sender As Object, e As EventArgs) Handles txtclientlease.Leave
         ' An empty box passes, since Val("") is 0.
         If Not (Val(txtclientlease.Text) >= 0 And Val(txtclientlease.Text) <= 1000) Then
             MsgBox("DHCP lease time value is out of range [0-1000]")
@@ -61,7 +61,7 @@ Partial Public Class frmaccesspoint
     ''' <summary>
     ''' Acts only when this button becomes checked. The enable handler unlocks the same fields.
     ''' </summary>
-    Private Sub rdodhcpdisable_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rdodhcpdisable_CheckedChanged(sender As Object, e As EventArgs) Handles rdodhcpdisable.CheckedChanged
         If rdodhcpdisable.Checked = True Then
             txtdhcpstartip1.ReadOnly = True
             txtclientlease.ReadOnly = True
@@ -80,7 +80,7 @@ Partial Public Class frmaccesspoint
             txtdns3i4.ReadOnly = True
         End If
     End Sub
-    Private Sub rdodhcpenable_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub rdodhcpenable_CheckedChanged(sender As Object, e As EventArgs) Handles rdodhcpenable.CheckedChanged
         If rdodhcpenable.Checked = True Then
             txtdhcpstartip1.ReadOnly = False
             txtclientlease.ReadOnly = False
@@ -299,6 +299,254 @@ Partial Public Class frmaccesspoint
             result1 = CreateCommand(qrystring, localip, localsubmask, dhcpstartip, dhcpmaxusers, dhcplease, staticdns1, staticdns2, deviceused, interfacestr, dhcpmacadd, routermacadd, router_name, hostnamestr, domainnamestr).ExecuteNonQuery
         End If
         dr.Close()
+    End Sub
+    ''' <summary>
+    ''' Opens on the Setup page with the settings saved for this access point.
+    ''' </summary>
+    Private Sub frmaccesspoint_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Call butsetup_Click(butsetup, EventArgs.Empty)
+        Call disp_accpointsetup()
+        Call disp_accpointwireless()
+    End Sub
+    ''' <summary>
+    ''' Lets the simulator open device windows again and gives its console back.
+    ''' </summary>
+    Private Sub frmaccesspoint_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        blnisfrunning = False
+        Call proctoenable_simconsole()
+    End Sub
+    Private Sub butsetup_Click(sender As Object, e As EventArgs) Handles butsetup.Click
+        lbltext.Text = "Setup"
+        wirelesstablepanellayout.Visible = False
+        basicsetuptablepanellayout.Visible = True
+        ' The page in view takes the rows of both pages.
+        TableLayoutPanel1.RowStyles(2) = New RowStyle(SizeType.Percent, 53.78378!)
+        TableLayoutPanel1.RowStyles(3) = New RowStyle(SizeType.Absolute, 0)
+        Panel5.Visible = False
+        butdhcpclienttable.Visible = True
+    End Sub
+    Private Sub butwireless_Click(sender As Object, e As EventArgs) Handles butwireless.Click
+        lbltext.Text = "Wireless"
+        basicsetuptablepanellayout.Visible = False
+        wirelesstablepanellayout.Visible = True
+        TableLayoutPanel1.RowStyles(2) = New RowStyle(SizeType.Absolute, 0)
+        TableLayoutPanel1.RowStyles(3) = New RowStyle(SizeType.Percent, 53.78378!)
+        Panel5.Visible = True
+        butdhcpclienttable.Visible = False
+        Call disp_wirelesssubpage(panelbasicwireset)
+    End Sub
+    Private Sub WirelessStepOneButton_Click(sender As Object, e As EventArgs) Handles WirelessStepOneButton.Click
+        Call disp_wirelesssubpage(panelbasicwireset)
+    End Sub
+    Private Sub WirelessStepTwoButton_Click(sender As Object, e As EventArgs) Handles WirelessStepTwoButton.Click
+        Call disp_wirelesssubpage(panwiresecmode)
+    End Sub
+    Private Sub WirelessStepThreeButton_Click(sender As Object, e As EventArgs) Handles WirelessStepThreeButton.Click
+        Call disp_wirelesssubpage(panelwirelessmacfilter1)
+    End Sub
+    ''' <summary>
+    ''' Shows one of the three wireless panels, at the top of the page, and hides the others.
+    ''' </summary>
+    Private Sub disp_wirelesssubpage(ByVal pnlsub As Panel)
+        panelbasicwireset.Visible = (pnlsub Is panelbasicwireset)
+        panwiresecmode.Visible = (pnlsub Is panwiresecmode)
+        panelwirelessmacfilter1.Visible = (pnlsub Is panelwirelessmacfilter1)
+        pnlsub.Location = New Point(0, 0)
+    End Sub
+    ''' <summary>
+    ''' One bar serves both pages: it saves the page in view. The setup is kept in the table of
+    ''' the connection type chosen, and the other type's row of this access point is dropped.
+    ''' </summary>
+    Private Sub butwirelesssave_Click(sender As Object, e As EventArgs) Handles butwirelesssave.Click
+        If basicsetuptablepanellayout.Visible = True Then
+            If cmbbasicsetup.Text = "Static IP" Then
+                Call save_accpointstaticipconf()
+                CreateCommand("delete from accpoint_setup_autoconfdhcp where hostname=?", deviceused).ExecuteNonQuery()
+            Else
+                Call save_accpointdhcpconf()
+                CreateCommand("delete from accpoint_setup_staticip where hostname=?", deviceused).ExecuteNonQuery()
+            End If
+        Else
+            Call save_accpointwirelessconf()
+        End If
+    End Sub
+    ''' <summary>
+    ''' Puts back what was last saved, on both pages.
+    ''' </summary>
+    Private Sub butwirelesscancel_Click(sender As Object, e As EventArgs) Handles butwirelesscancel.Click
+        Call disp_accpointsetup()
+        Call disp_accpointwireless()
+    End Sub
+    ''' <summary>
+    ''' Fills the Setup page from accpoint_setup_staticip or accpoint_setup_autoconfdhcp; with no
+    ''' row the page is blank, with DHCP configuration and the DHCP server disabled.
+    ''' </summary>
+    Private Sub disp_accpointsetup()
+        Dim dr As OleDbDataReader
+        Dim pnl As Panel
+        Dim ctl As Control
+        Dim blnstatic As Boolean
+
+        For Each pnl In New Panel() {panelstaticip, panelrouterip, panelautodhcpip}
+            For Each ctl In pnl.Controls
+                If TypeOf ctl Is TextBox Then ctl.Text = ""
+            Next
+        Next
+        cmblocalsubmask.SelectedIndex = -1
+        dr = CreateCommand("select * from accpoint_setup_staticip where hostname=?", deviceused).ExecuteReader
+        blnstatic = dr.HasRows
+        If blnstatic = False Then
+            dr.Close()
+            dr = CreateCommand("select * from accpoint_setup_autoconfdhcp where hostname=?", deviceused).ExecuteReader
+        End If
+        If dr.Read() Then
+            If blnstatic = True Then
+                Call disp_ipaddinboxes(dr("localip_add"), txtsetuplocalip1, txtsetuplocalip2, txtsetuplocalip3, txtsetuplocalip4)
+                Call disp_ipaddinboxes(dr("local_subnetmask"), txtsetupsubmask1, txtsetupsubmask2, txtsetupsubmask3, txtsetupsubmask4)
+                Call disp_ipaddinboxes(dr("def_gateway"), txtsetupgateway1, txtsetupgateway2, txtsetupgateway3, txtsetupgateway4)
+                Call disp_ipaddinboxes(dr("staticdns1"), txtsetupstatic1dns1, txtsetupstatic2dns1, txtsetupstatic3dns1, txtsetupstatic4dns1)
+                Call disp_ipaddinboxes(dr("staticdns2"), txtstatic1dns2, txtstatic2dns2, txtstatic3dns2, txtstatic4dns2)
+            Else
+                Call disp_ipaddinboxes(dr("localip_add"), txtlocalip1, txtlocalip2, txtlocalip3, txtlocalip4)
+                cmblocalsubmask.SelectedIndex = cmblocalsubmask.FindStringExact(dr("local_subnetmask"))
+                Call disp_ipaddinboxes(dr("staticdns1"), Dns1Octet1Box, Dns1Octet2Box, Dns1Octet3Box, Dns1Octet4Box)
+                Call disp_ipaddinboxes(dr("staticdns2"), Dns2Octet1Box, Dns2Octet2Box, Dns2Octet3Box, Dns2Octet4Box)
+            End If
+            ' The DHCP server was on when a start address or a user count was saved.
+            rdodhcpenable.Checked = (dr("dhcp_startadd") <> "UA" Or dr("max_dhcpusers") <> 0)
+            rdodhcpdisable.Checked = Not rdodhcpenable.Checked
+            If dr("dhcp_startadd") <> "UA" Then txtdhcpstartip1.Text = Mid(dr("dhcp_startadd"), Len(lbldhcpstartip1.Text) + 1)
+            If rdodhcpenable.Checked = True Then
+                txtmaxdhcpusers.Text = IIf(dr("max_dhcpusers") = 0, "", dr("max_dhcpusers"))
+                txtclientlease.Text = dr("client_leasetime")
+            End If
+            txtroutername.Text = IIf(dr("router_name") = "UA", "", dr("router_name"))
+            txthostname.Text = IIf(dr("host_name") = "UA", "", dr("host_name"))
+            txtdomainname.Text = IIf(dr("domain_name") = "UA", "", dr("domain_name"))
+        Else
+            rdodhcpdisable.Checked = True
+        End If
+        dr.Close()
+        cmbbasicsetup.SelectedIndex = IIf(blnstatic, 1, 0)
+        Call rdodhcpenable_CheckedChanged(rdodhcpenable, EventArgs.Empty)
+        Call rdodhcpdisable_CheckedChanged(rdodhcpdisable, EventArgs.Empty)
+    End Sub
+    ''' <summary>
+    ''' Splits a saved dotted address into its four octet boxes; "UA" leaves them blank.
+    ''' </summary>
+    Private Sub disp_ipaddinboxes(ByVal strip As String, ByVal txt1 As TextBox, ByVal txt2 As TextBox, ByVal txt3 As TextBox, ByVal txt4 As TextBox)
+        Dim stroct() As String
+        If strip = "UA" Or strip = "" Then Exit Sub
+        stroct = Split(strip, ".")
+        txt1.Text = stroct(0)
+        txt2.Text = stroct(1)
+        txt3.Text = stroct(2)
+        txt4.Text = stroct(3)
+    End Sub
+    ''' <summary>
+    ''' Saves the Wireless page of this access point to accpoint_wireless, "UA" for what is unset.
+    ''' </summary>
+    Private Sub save_accpointwirelessconf()
+        Dim wireconf, ssid, channel, secmode, seckey, macmode As String
+
+        wireconf = IIf(rdowiremanual.Checked, "Manual", "UA")
+        ssid = IIf(txtssidname.Text = "", "UA", txtssidname.Text)
+        channel = IIf(cmbwirelesschannel.Text = "", "UA", cmbwirelesschannel.Text)
+        secmode = IIf(cmbsecmode.Text = "", "UA", cmbsecmode.Text)
+        ' A key is kept only for a security mode that uses one.
+        seckey = IIf(cmbsecmode.SelectedIndex > 0 And txtweppassword.Text <> "", txtweppassword.Text, "UA")
+        If rdomacpermit.Checked = True Then
+            macmode = "p"
+        ElseIf rdomacprevent.Checked = True Then
+            macmode = "d"
+        Else
+            macmode = "UA"
+        End If
+        CreateCommand("delete from accpoint_wireless where hostname=?", deviceused).ExecuteNonQuery()
+        CreateCommand("insert into accpoint_wireless(hostname,wireless_conf,netw_mode,ssid,channel,ssid_broadcast,sec_mode,sec_key,macfilter_enabled,macfilter_mode) values (?,?,?,?,?,?,?,?,?,?)",
+                      deviceused, wireconf, txtwirenetwmode.Text, ssid, channel, rdossidenable.Checked, secmode, seckey, rdowiremacenable.Checked, macmode).ExecuteNonQuery()
+    End Sub
+    ''' <summary>
+    ''' Fills the Wireless page from accpoint_wireless. With no row the radio buttons are clear,
+    ''' security and the MAC filter disabled.
+    ''' </summary>
+    Private Sub disp_accpointwireless()
+        Dim dr As OleDbDataReader
+        dr = CreateCommand("select * from accpoint_wireless where hostname=?", deviceused).ExecuteReader
+        If dr.Read() Then
+            rdowiremanual.Checked = (dr("wireless_conf") = "Manual")
+            txtssidname.Text = IIf(dr("ssid") = "UA", "", dr("ssid"))
+            cmbwirelesschannel.SelectedIndex = cmbwirelesschannel.FindStringExact(dr("channel"))
+            rdossidenable.Checked = dr("ssid_broadcast")
+            rdossiddisable.Checked = Not dr("ssid_broadcast")
+            cmbsecmode.SelectedIndex = Math.Max(cmbsecmode.FindStringExact(dr("sec_mode")), 0)
+            txtweppassword.Text = IIf(dr("sec_key") = "UA", "", dr("sec_key"))
+            rdowiremacenable.Checked = dr("macfilter_enabled")
+            rdowiremacdisable.Checked = Not dr("macfilter_enabled")
+            rdomacpermit.Checked = (dr("macfilter_mode") = "p")
+            rdomacprevent.Checked = (dr("macfilter_mode") = "d")
+        Else
+            rdowiremanual.Checked = False
+            txtssidname.Text = ""
+            cmbwirelesschannel.SelectedIndex = -1
+            rdossidenable.Checked = False
+            rdossiddisable.Checked = False
+            cmbsecmode.SelectedIndex = 0
+            txtweppassword.Text = ""
+            rdowiremacdisable.Checked = True
+            rdomacpermit.Checked = False
+            rdomacprevent.Checked = False
+        End If
+        dr.Close()
+        Call cmbsecmode_SelectedIndexChanged(cmbsecmode, EventArgs.Empty)
+        Call rdowiremacenable_CheckedChanged(rdowiremacenable, EventArgs.Empty)
+        Call rdowiremacdisable_CheckedChanged(rdowiremacdisable, EventArgs.Empty)
+    End Sub
+    ''' <summary>
+    ''' WEP and WPA2 take a key; with security disabled the key is hidden.
+    ''' </summary>
+    Private Sub cmbsecmode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmbsecmode.SelectedIndexChanged
+        lblweppassword.Visible = (cmbsecmode.SelectedIndex > 0)
+        txtweppassword.Visible = (cmbsecmode.SelectedIndex > 0)
+    End Sub
+    Private Sub rdowiremacenable_CheckedChanged(sender As Object, e As EventArgs) Handles rdowiremacenable.CheckedChanged
+        If rdowiremacenable.Checked = True Then
+            Call disp_macfilteroptions(True)
+        End If
+    End Sub
+    Private Sub rdowiremacdisable_CheckedChanged(sender As Object, e As EventArgs) Handles rdowiremacdisable.CheckedChanged
+        If rdowiremacdisable.Checked = True Then
+            Call disp_macfilteroptions(False)
+        End If
+    End Sub
+    Private Sub disp_macfilteroptions(ByVal blnshow As Boolean)
+        lblmacprevent.Visible = blnshow
+        rdomacprevent.Visible = blnshow
+        lblmacprevent1.Visible = blnshow
+        lblmacpermit.Visible = blnshow
+        rdomacpermit.Visible = blnshow
+        lblmacpermit1.Visible = blnshow
+        buteditmacfilter.Visible = blnshow
+    End Sub
+    ''' <summary>
+    ''' Opens the MAC filter list; its rows are saved with the mode chosen here (p permit only the
+    ''' listed PCs, d prevent them).
+    ''' </summary>
+    Private Sub buteditmacfilter_Click(sender As Object, e As EventArgs) Handles buteditmacfilter.Click
+        If rdomacpermit.Checked = True Then
+            wmacpdeny = "p"
+        ElseIf rdomacprevent.Checked = True Then
+            wmacpdeny = "d"
+        Else
+            wmacpdeny = ""
+        End If
+        gblnnetdgmclose = True
+        Dim objfrm As New frmmacaddfilterlist
+        objfrm.Show()
+    End Sub
+    Private Sub butdhcpclienttable_Click(sender As Object, e As EventArgs) Handles butdhcpclienttable.Click
+        Dim objfrm As New frmdhcpclienttable
+        objfrm.Show()
     End Sub
     ''' <summary>
     ''' Appends one AtoF character and one zerotoNine character per pass, four characters in all,

@@ -37,6 +37,7 @@ Partial Class frmaccesspoint
     Friend WithEvents rdowiremacdisable As System.Windows.Forms.RadioButton
     Friend WithEvents lblwiremacfilter As System.Windows.Forms.Label
     Friend WithEvents buteditmacfilter As System.Windows.Forms.Button
+    Friend WithEvents butdhcpclienttable As System.Windows.Forms.Button
     Friend WithEvents lblmacprevent As System.Windows.Forms.Label
     Friend WithEvents lblmacpermit1 As System.Windows.Forms.Label
     Friend WithEvents rdomacprevent As System.Windows.Forms.RadioButton

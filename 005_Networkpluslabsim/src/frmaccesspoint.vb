@@ -4,6 +4,36 @@ Option Explicit On
 Partial Public Class frmaccesspoint
     Inherits Form
 
+    Private Sub txtsetupgateway1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsetupgateway1.KeyPress
+
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' First octet of the static gateway. A valid entry moves on to the second box.
+    ''' </summary>
+    Private Sub txtsetupgateway1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtsetupgateway1.TextChanged
+
+        If Len(txtsetupgateway1.Text) >= 3 Then
+            If Val(txtsetupgateway1.Text) >= 0 And Val(txtsetupgateway1.Text) <= 255 Then
+                txtsetupgateway2.Focus()
+            Else
+                MsgBox("Invalid ip address,please enter the value between 0-255")
+                txtsetupgateway1.Text = ""
+                txtsetupgateway1.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Sub txtsetupgateway2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsetupgateway2.KeyPress
+
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
     ''' <summary>
     ''' Checks the second gateway octet once it reaches three characters, then moves focus to the
     ''' third box. Shorter entries are not checked or advanced by this handler.
@@ -34,7 +64,7 @@ Partial Public Class frmaccesspoint
     End Sub
 
     ''' <summary>
-    ''' Key filter for the third gateway octet. It lets through only digits, the dot and backspace,
+    ''' Key filter for the third gateway octet. It lets through only digits and backspace,
     ''' and swallows every other typed character by setting Handled.
     ''' </summary>
     Private Sub txtsetupgateway3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsetupgateway3.KeyPress
@@ -43,7 +73,7 @@ Partial Public Class frmaccesspoint
         ' marking the event handled would stop it from deleting. The Delete key raises no KeyPress
         ' and is not filtered. Text assigned in code does not pass through KeyPress either, so
         ' only the TextChanged check applies to it.
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -66,11 +96,11 @@ Partial Public Class frmaccesspoint
     End Sub
 
     ''' <summary>
-    ''' Uses the same filter as the third gateway box: digits, dot and backspace only.
+    ''' Uses the same filter as the third gateway box: digits and backspace only.
     ''' </summary>
     Private Sub txtsetupgateway4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsetupgateway4.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -95,7 +125,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtsetupstatic1dns1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsetupstatic1dns1.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -120,7 +150,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtsetupstatic2dns1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsetupstatic2dns1.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -141,7 +171,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtsetupstatic3dns1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsetupstatic3dns1.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -161,7 +191,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtsetupstatic4dns1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtsetupstatic4dns1.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -185,7 +215,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtstatic1dns2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtstatic1dns2.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -205,7 +235,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtstatic2dns2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtstatic2dns2.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -225,7 +255,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtstatic3dns2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtstatic3dns2.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -245,7 +275,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtstatic4dns2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtstatic4dns2.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -269,7 +299,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtstatic1dns3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtstatic1dns3.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -293,7 +323,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtstatic2dns3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtstatic2dns3.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -313,7 +343,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtstatic3dns3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtstatic3dns3.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -333,7 +363,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtstatic4dns3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtstatic4dns3.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -351,9 +381,9 @@ Partial Public Class frmaccesspoint
         End If
     End Sub
 
-    Private Sub txtlocalip1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtlocalip1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtlocalip1.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -361,7 +391,7 @@ Partial Public Class frmaccesspoint
     ''' <summary>
     ''' Applies the same range check to the first local IP octet, then moves to the second.
     ''' </summary>
-    Private Sub txtlocalip1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtlocalip1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtlocalip1.TextChanged
         If Len(txtlocalip1.Text) >= 3 Then
             If Val(txtlocalip1.Text) >= 0 And Val(txtlocalip1.Text) <= 255 Then
                 txtlocalip2.Focus()
@@ -373,14 +403,14 @@ Partial Public Class frmaccesspoint
         End If
     End Sub
 
-    Private Sub txtlocalip2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtlocalip2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtlocalip2.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub txtlocalip2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtlocalip2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtlocalip2.TextChanged
         If Len(txtlocalip2.Text) >= 3 Then
             If Val(txtlocalip2.Text) >= 0 And Val(txtlocalip2.Text) <= 255 Then
                 txtlocalip3.Focus()
@@ -392,14 +422,14 @@ Partial Public Class frmaccesspoint
         End If
     End Sub
 
-    Private Sub txtlocalip3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtlocalip3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtlocalip3.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub txtlocalip3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtlocalip3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtlocalip3.TextChanged
         If Len(txtlocalip3.Text) >= 3 Then
             If Val(txtlocalip3.Text) >= 0 And Val(txtlocalip3.Text) <= 255 Then
                 txtlocalip4.Focus()
@@ -411,9 +441,9 @@ Partial Public Class frmaccesspoint
         End If
     End Sub
 
-    Private Sub txtlocalip4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtlocalip4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtlocalip4.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -421,7 +451,7 @@ Partial Public Class frmaccesspoint
     ''' <summary>
     ''' The fourth local IP octet hands focus to the subnet mask combo box, cmblocalsubmask.
     ''' </summary>
-    Private Sub txtlocalip4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtlocalip4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtlocalip4.TextChanged
         If Len(txtlocalip4.Text) >= 3 Then
             If Val(txtlocalip4.Text) >= 0 And Val(txtlocalip4.Text) <= 255 Then
                 cmblocalsubmask.Focus()
@@ -439,7 +469,7 @@ Partial Public Class frmaccesspoint
     ''' </summary>
     Private Sub txtdns1i1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dns1Octet1Box.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -461,7 +491,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtdns1i2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dns1Octet2Box.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -480,7 +510,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtdns1i3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dns1Octet3Box.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -499,7 +529,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtdns1i4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dns1Octet4Box.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -522,7 +552,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtdns2i1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dns2Octet1Box.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -541,7 +571,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtdns2i2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dns2Octet2Box.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -560,7 +590,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtdns2i3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dns2Octet3Box.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -579,7 +609,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtdns2i4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dns2Octet4Box.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -602,7 +632,7 @@ Partial Public Class frmaccesspoint
 
     Private Sub txtdns3i1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dns3Octet1Box.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -623,9 +653,9 @@ Partial Public Class frmaccesspoint
         End If
     End Sub
 
-    Private Sub txtdns3i2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtdns3i2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtdns3i2.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -634,7 +664,7 @@ Partial Public Class frmaccesspoint
     ''' Reads and clears txtdns3i2 itself, so the value checked is always the box that raised the
     ''' event.
     ''' </summary>
-    Private Sub txtdns3i2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtdns3i2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtdns3i2.TextChanged
         If Len(txtdns3i2.Text) >= 3 Then
             If Val(txtdns3i2.Text) >= 0 And Val(txtdns3i2.Text) <= 255 Then
                 txtdns3i3.Focus()
@@ -646,14 +676,14 @@ Partial Public Class frmaccesspoint
         End If
     End Sub
 
-    Private Sub txtdns3i3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtdns3i3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtdns3i3.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub txtdns3i3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtdns3i3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtdns3i3.TextChanged
         If Len(txtdns3i3.Text) >= 3 Then
             If Val(txtdns3i3.Text) >= 0 And Val(txtdns3i3.Text) <= 255 Then
                 txtdns3i4.Focus()
@@ -665,9 +695,9 @@ Partial Public Class frmaccesspoint
         End If
     End Sub
 
-    Private Sub txtdns3i4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtdns3i4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtdns3i4.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub
@@ -675,7 +705,7 @@ Partial Public Class frmaccesspoint
     ''' <summary>
     ''' Last octet of this address. A valid entry moves focus to Dns1Octet1Box.
     ''' </summary>
-    Private Sub txtdns3i4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtdns3i4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtdns3i4.TextChanged
         If Len(txtdns3i4.Text) >= 3 Then
             If Val(txtdns3i4.Text) >= 0 And Val(txtdns3i4.Text) <= 255 Then
                 Dns1Octet1Box.Focus()
@@ -688,12 +718,12 @@ Partial Public Class frmaccesspoint
     End Sub
 
     ''' <summary>
-    ''' Uses the same key filter for the first octet of the DHCP start address: digits, dot and
+    ''' Uses the same key filter for the first octet of the DHCP start address: digits and
     ''' backspace only.
     ''' </summary>
-    Private Sub txtdhcpstartip1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtdhcpstartip1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtdhcpstartip1.KeyPress
 
-        If Not ("0123456789" & ChrW(Keys.Back) & ".").Contains(e.KeyChar) Then
+        If Not ("0123456789" & ChrW(Keys.Back)).Contains(e.KeyChar) Then
             e.Handled = True
         End If
     End Sub

@@ -12,6 +12,10 @@ Public Class frmmacaddfilterlist
         ElseIf wmacpdeny = "d" Then
             blndeny = True
         End If
+        ' The list replaces the one saved before for this device.
+        Dim cmddel As New OleDb.OleDbCommand("delete from accpoint_macfilter where devname=?", con)
+        cmddel.Parameters.AddWithValue("@devname", "" & deviceused)
+        cmddel.ExecuteNonQuery()
         ' After Load the array has eleven slots with an empty last one, so stopping at UBound - 1
         ' saves exactly the ten boxes.
         For i As Integer = 0 To UBound(txtmac) - 1
@@ -66,6 +70,16 @@ Public Class frmmacaddfilterlist
             ReDim Preserve txtmac(UBound(txtmac) + 1)
             AddHandler txtmac(i).KeyPress, AddressOf txtmac_KeyPress
         Next i
+        ' The saved list fills the boxes in the order it was saved; NA is an empty box.
+        Dim cmd As New OleDb.OleDbCommand("select clientmacaddr from accpoint_macfilter where devname=?", con)
+        cmd.Parameters.AddWithValue("@devname", "" & deviceused)
+        Dim dr As OleDb.OleDbDataReader = cmd.ExecuteReader
+        i = 0
+        While i <= 9 AndAlso dr.Read()
+            If dr(0) <> "NA" Then txtmac(i).Text = dr(0)
+            i = i + 1
+        End While
+        dr.Close()
         Me.TopMost = True
     End Sub
     Private Sub txtmac_KeyPress(sender As Object, e As KeyPressEventArgs)
