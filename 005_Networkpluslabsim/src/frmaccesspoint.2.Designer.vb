@@ -562,7 +562,7 @@ Partial Class frmaccesspoint
         Me.wirelesstablepanellayout.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 27.43222!))
         Me.wirelesstablepanellayout.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 72.56778!))
         Me.wirelesstablepanellayout.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 208.0!))
-        Me.wirelesstablepanellayout.Controls.Add(Me.panelwirelesssecurity, 0, 0)
+        Me.wirelesstablepanellayout.Controls.Add(Me.panelwirelesssecurity, 1, 0)
         Me.wirelesstablepanellayout.Controls.Add(Me.panelwirelesstext, 0, 0)
         Me.wirelesstablepanellayout.Controls.Add(Me.panelwirelessdescr, 2, 0)
         Me.wirelesstablepanellayout.Dock = System.Windows.Forms.DockStyle.Fill

@@ -146,4 +146,109 @@ Partial Public Class frmdhcpserver
             MyBase.Dispose(disposing)
         End Try
     End Sub
+
+    ' The nine addresses of the window, four octet boxes each, in the column order of dhcpserver_tbl.
+    Private txtipgroup()() As TextBox
+
+    ''' <summary>
+    ''' Opens with this server's saved addresses and its user login.
+    ''' </summary>
+    Private Sub frmdhcpserver_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim dr As OleDb.OleDbDataReader
+        Dim i, j As Integer
+        Dim stroct() As String
+        txtipgroup = New TextBox()() {New TextBox() {txtservipadd1, txtservipadd2, txtservipadd3, txtservipadd4},
+            New TextBox() {txtservsubmask1, txtservsubmask2, txtservsubmask3, txtservsubmask4},
+            New TextBox() {txtserdefgate1, txtserdefgate2, txtserdefgate3, txtserdefgate4},
+            New TextBox() {txtstartipadd1, txtstartipadd2, txtstartipadd3, txtstartipadd4},
+            New TextBox() {txtendipadd1, txtendipadd2, txtendipadd3, txtendipadd4},
+            New TextBox() {txtsubmask1, txtsubmask2, txtsubmask3, txtsubmask4},
+            New TextBox() {txtdefgate1, txtdefgate2, txtdefgate3, txtdefgate4},
+            New TextBox() {txtdns1add1, txtdns1add2, txtdns1add3, txtdns1add4},
+            New TextBox() {txtdns2add1, txtdns2add2, txtdns2add3, txtdns2add4}}
+
+        Dim cmd As New OleDb.OleDbCommand("select * from dhcpserver_tbl where hostname=?", con)
+        cmd.Parameters.AddWithValue("@hostname", deviceused & "")
+        dr = cmd.ExecuteReader
+        If dr.Read() Then
+            ' Column 0 is the host name; the addresses follow, "UA" for one never set.
+            For i = 0 To 8
+                If dr(i + 1) <> "UA" Then
+                    stroct = Split(dr(i + 1), ".")
+                    For j = 0 To 3
+                        txtipgroup(i)(j).Text = stroct(j)
+                    Next
+                End If
+            Next
+        End If
+        dr.Close()
+        cmd = New OleDb.OleDbCommand("select username,passwd from dhcp_userlogin where hostname=?", con)
+        cmd.Parameters.AddWithValue("@hostname", deviceused & "")
+        dr = cmd.ExecuteReader
+        If dr.Read() Then
+            txtusername.Text = dr(0)
+            txtpassword.Text = dr(1)
+        End If
+        dr.Close()
+        TabControl1.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Saves the addresses and the user login, then closes. An invalid octet keeps the window
+    ''' open and saves nothing.
+    ''' </summary>
+    Private Sub butok_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butok.Click
+        Dim stripadd(8) As String
+        Dim i As Integer
+        Dim cmd As OleDb.OleDbCommand
+        Dim dr As OleDb.OleDbDataReader
+
+        For i = 0 To 8
+            stripadd(i) = fetch_ipaddfromboxes(txtipgroup(i))
+            If stripadd(i) = "" Then Exit Sub
+        Next
+        cmd = New OleDb.OleDbCommand("delete from dhcpserver_tbl where hostname=?", con)
+        cmd.Parameters.AddWithValue("@hostname", deviceused & "")
+        cmd.ExecuteNonQuery()
+        cmd = New OleDb.OleDbCommand("insert into dhcpserver_tbl(hostname,serv_ipadd,serv_subnetmask,serv_defgateway,start_ipadd,end_ipadd,subnetmask,def_gateway,dns1,dns2) values (?,?,?,?,?,?,?,?,?,?)", con)
+        cmd.Parameters.AddWithValue("@hostname", deviceused & "")
+        For i = 0 To 8
+            cmd.Parameters.AddWithValue("?", stripadd(i))
+        Next
+        cmd.ExecuteNonQuery()
+
+        If txtusername.Text <> "" Then
+            cmd = New OleDb.OleDbCommand("select username from dhcp_userlogin where username=?", con)
+            cmd.Parameters.AddWithValue("@username", txtusername.Text)
+            dr = cmd.ExecuteReader
+            blnexist = dr.HasRows
+            dr.Close()
+            If blnexist = True Then
+                cmd = New OleDb.OleDbCommand("update dhcp_userlogin set passwd=?,hostname=? where username=?", con)
+                cmd.Parameters.AddWithValue("@passwd", txtpassword.Text)
+                cmd.Parameters.AddWithValue("@hostname", deviceused & "")
+                cmd.Parameters.AddWithValue("@username", txtusername.Text)
+            Else
+                cmd = New OleDb.OleDbCommand("insert into dhcp_userlogin(username,passwd,hostname) values (?,?,?)", con)
+                cmd.Parameters.AddWithValue("@username", txtusername.Text)
+                cmd.Parameters.AddWithValue("@passwd", txtpassword.Text)
+                cmd.Parameters.AddWithValue("@hostname", deviceused & "")
+                blnadduser = True
+            End If
+            cmd.ExecuteNonQuery()
+        End If
+        Me.Close()
+    End Sub
+
+    Private Sub butcancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butcancel.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Lets the simulator open device windows again.
+    ''' </summary>
+    Private Sub frmdhcpserver_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        blnisfrunning = False
+        Call proctoenable_simconsole()
+    End Sub
 End Class

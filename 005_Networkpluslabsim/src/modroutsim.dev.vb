@@ -10,4 +10,29 @@ Partial Public Module modroutsim
             frmsim.txtconsole.Focus()
         Next
     End Sub
+
+    ''' <summary>
+    ''' Joins four octet boxes into a dotted address, "UA" when any box is blank. Returns "" after
+    ''' telling the user, with the box brought into view, when an octet is not a number 0-255.
+    ''' </summary>
+    Public Function fetch_ipaddfromboxes(ByVal txtoct() As TextBox) As String
+        Dim i As Integer
+        Dim ctl As Control
+        For i = 0 To 3
+            If txtoct(i).Text = "" Then Return "UA"
+        Next
+        For i = 0 To 3
+            If txtoct(i).Text Like "*[!0-9]*" OrElse Val(txtoct(i).Text) > 255 Then
+                MsgBox("Invalid ip address,please enter the value between 0-255")
+                ctl = txtoct(i)
+                Do Until ctl Is Nothing OrElse TypeOf ctl Is TabPage
+                    ctl = ctl.Parent
+                Loop
+                If ctl IsNot Nothing Then CType(ctl.Parent, TabControl).SelectedTab = ctl
+                txtoct(i).Focus()
+                Return ""
+            End If
+        Next
+        Return txtoct(0).Text & "." & txtoct(1).Text & "." & txtoct(2).Text & "." & txtoct(3).Text
+    End Function
 End Module
