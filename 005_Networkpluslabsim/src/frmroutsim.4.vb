@@ -500,9 +500,9 @@ Partial Public Class frmroutsim
         If gblnopenexp = True Then
             chkstr = Mid(ndgmpath, 1, impos)
             chkstr = chkstr & "jpeg"
-            Me.NetworkDiagramPicture.Load(chkstr)
+            Me.NetworkDiagramPicture.Load(chkstr.Replace("\", "/"))
         Else
-            Me.NetworkDiagramPicture.Load(ndgmpath)
+            Me.NetworkDiagramPicture.Load(ndgmpath.Replace("\", "/"))
         End If
         If gblnopenexp = False Then
             If expfilepath <> "" Then

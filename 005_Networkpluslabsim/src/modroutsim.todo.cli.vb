@@ -1,9 +1,6 @@
 ' TEMPORARY placeholders so that the build compiles while this area is written.
 ' The helper that owns the cli area replaces each one with the real procedure and deletes this file.
 Partial Public Module modroutsim
-    Public Sub add_sw_riplist()
-        Throw New NotImplementedException()
-    End Sub
     Public Sub rempcswitchfrom_inttbl()
         Throw New NotImplementedException()
     End Sub

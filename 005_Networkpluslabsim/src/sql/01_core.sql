@@ -1,0 +1,243 @@
+-- Simulator core: the default network (R1, SW1, WS1, AP1, Server1) and every table of the
+-- simulator's start and of device configuration. Column order is the order the code reads by
+-- position and dumps with SELECT *; the _def twins have the layout of their live tables.
+
+-- Devices: dev_index is the device type (1 router, 2 switch, 3 workstation, 4 access point,
+-- 5 server), Dev_cat the category the diagram click opens a window for.
+CREATE TABLE device_def (dev_index INTEGER NOT NULL, Dev_cat TEXT COLLATE NOCASE NOT NULL, Device_Name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE device (dev_index INTEGER NOT NULL, Dev_cat TEXT COLLATE NOCASE NOT NULL, Device_Name TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO device_def VALUES (1, 'Router', 'R1');
+INSERT INTO device_def VALUES (2, 'Switch', 'SW1');
+INSERT INTO device_def VALUES (3, 'Work Station', 'WS1');
+INSERT INTO device_def VALUES (4, 'AccessPoint', 'AP1');
+INSERT INTO device_def VALUES (5, 'Server', 'Server1');
+
+-- Per-device settings: Config_Variable, then per device a default column and a working column
+-- named after the device (Load copies each default into its working column).
+CREATE TABLE config_template (Config_Variable TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO config_template VALUES ('HostName');
+INSERT INTO config_template VALUES ('enable_password');
+INSERT INTO config_template VALUES ('secret_password');
+INSERT INTO config_template VALUES ('lineconsole_pass');
+INSERT INTO config_template VALUES ('startup-config');
+CREATE TABLE routervariables_def (Config_Variable TEXT COLLATE NOCASE NOT NULL,
+  R1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', R1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  SW1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', SW1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  WS1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', WS1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  AP1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', AP1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  Server1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', Server1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill');
+INSERT INTO routervariables_def VALUES ('HostName', 'R1', 'R1', 'SW1', 'SW1', 'WS1', 'WS1', 'AP1', 'AP1', 'Server1', 'Server1');
+INSERT INTO routervariables_def (Config_Variable) VALUES ('enable_password');
+INSERT INTO routervariables_def (Config_Variable) VALUES ('secret_password');
+INSERT INTO routervariables_def (Config_Variable) VALUES ('lineconsole_pass');
+INSERT INTO routervariables_def (Config_Variable) VALUES ('startup-config');
+-- The working table of a loaded lab; loading drops and makes it again from config_template.
+CREATE TABLE routervariables (Config_Variable TEXT COLLATE NOCASE NOT NULL,
+  R1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', SW1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  WS1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', AP1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  Server1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill');
+INSERT INTO routervariables VALUES ('HostName', 'R1', 'SW1', 'WS1', 'AP1', 'Server1');
+INSERT INTO routervariables (Config_Variable) VALUES ('enable_password');
+INSERT INTO routervariables (Config_Variable) VALUES ('secret_password');
+INSERT INTO routervariables (Config_Variable) VALUES ('lineconsole_pass');
+INSERT INTO routervariables (Config_Variable) VALUES ('startup-config');
+
+-- Routing: devices with routed interfaces (dev_no) and their interfaces (ref = dev_no).
+-- 'UA' = unassigned. R1 fastethernet0/0 is cabled to WS1 ethernet0.
+CREATE TABLE rout_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE rout_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO rout_dev_def VALUES (1, 'R1');
+INSERT INTO rout_dev_def VALUES (2, 'WS1');
+CREATE TABLE route_ip_def (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, rip_index INTEGER NOT NULL,
+  in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_outside_int BIT NOT NULL DEFAULT 0, nat_inside_int BIT NOT NULL DEFAULT 0, mac_addr TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE route_ip (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, rip_index INTEGER NOT NULL,
+  in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_outside_int BIT NOT NULL DEFAULT 0, nat_inside_int BIT NOT NULL DEFAULT 0, mac_addr TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+INSERT INTO route_ip_def (int_name, next_hop_devname, next_hop_intname, ref, rip_index) VALUES ('fastethernet0/0', 'WS1', 'ethernet0', 1, 1);
+INSERT INTO route_ip_def (int_name, next_hop_devname, next_hop_intname, ref, rip_index) VALUES ('ethernet0', 'R1', 'fastethernet0/0', 2, 2);
+
+CREATE TABLE ospf_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL, device_id TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE ospf_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL, device_id TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+INSERT INTO ospf_dev_def (dev_no, dev_name) VALUES (1, 'R1');
+INSERT INTO ospf_dev_def (dev_no, dev_name) VALUES (2, 'WS1');
+CREATE TABLE ospf_ip_def (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, osip_index INTEGER NOT NULL,
+  int_area_num INTEGER NOT NULL DEFAULT -1, int_area_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', con_to_backbone BIT NOT NULL DEFAULT 0,
+  nxt_int_area_num INTEGER NOT NULL DEFAULT -1, nxt_int_area_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', nxt_con_to_backbone BIT NOT NULL DEFAULT 0,
+  nat_outside_int BIT NOT NULL DEFAULT 0, in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_inside_int BIT NOT NULL DEFAULT 0);
+CREATE TABLE ospf_ip (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, osip_index INTEGER NOT NULL,
+  int_area_num INTEGER NOT NULL DEFAULT -1, int_area_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', con_to_backbone BIT NOT NULL DEFAULT 0,
+  nxt_int_area_num INTEGER NOT NULL DEFAULT -1, nxt_int_area_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', nxt_con_to_backbone BIT NOT NULL DEFAULT 0,
+  nat_outside_int BIT NOT NULL DEFAULT 0, in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_inside_int BIT NOT NULL DEFAULT 0);
+INSERT INTO ospf_ip_def (int_name, next_hop_devname, next_hop_intname, ref, osip_index) VALUES ('fastethernet0/0', 'WS1', 'ethernet0', 1, 1);
+INSERT INTO ospf_ip_def (int_name, next_hop_devname, next_hop_intname, ref, osip_index) VALUES ('ethernet0', 'R1', 'fastethernet0/0', 2, 2);
+
+CREATE TABLE eigrp_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE eigrp_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO eigrp_dev_def VALUES (1, 'R1');
+INSERT INTO eigrp_dev_def VALUES (2, 'WS1');
+CREATE TABLE eigrp_ip_def (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, eiip_index INTEGER NOT NULL,
+  in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_outside_int BIT NOT NULL DEFAULT 0, nat_inside_int BIT NOT NULL DEFAULT 0);
+CREATE TABLE eigrp_ip (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, eiip_index INTEGER NOT NULL,
+  in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_outside_int BIT NOT NULL DEFAULT 0, nat_inside_int BIT NOT NULL DEFAULT 0);
+INSERT INTO eigrp_ip_def (int_name, next_hop_devname, next_hop_intname, ref, eiip_index) VALUES ('fastethernet0/0', 'WS1', 'ethernet0', 1, 1);
+INSERT INTO eigrp_ip_def (int_name, next_hop_devname, next_hop_intname, ref, eiip_index) VALUES ('ethernet0', 'R1', 'fastethernet0/0', 2, 2);
+
+-- BGP: rebuilt from rout_dev/route_ip at every start. In the dev/ip join, column 4 is int_name
+-- and 7, 8 the next-hop device and interface.
+CREATE TABLE bgp_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE bgp_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE bgp_ip_def (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', as_number INTEGER NOT NULL DEFAULT 0,
+  int_name TEXT COLLATE NOCASE NOT NULL, ip_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL, local_pref INTEGER NOT NULL DEFAULT 100);
+CREATE TABLE bgp_ip (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', as_number INTEGER NOT NULL DEFAULT 0,
+  int_name TEXT COLLATE NOCASE NOT NULL, ip_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL, local_pref INTEGER NOT NULL DEFAULT 100);
+CREATE TABLE bgp_negtbl (dev_name TEXT COLLATE NOCASE NOT NULL, as_number INTEGER NOT NULL DEFAULT 0,
+  neighbor_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', remote_as INTEGER NOT NULL DEFAULT 0);
+
+-- NAT and frame relay.
+CREATE TABLE nat_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE nat_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE nat_inout_def (ref INTEGER NOT NULL, nat_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  inside_local TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', inside_global TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  acl_num INTEGER NOT NULL DEFAULT -1, pool_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', overload BIT NOT NULL DEFAULT 0);
+CREATE TABLE nat_inout (ref INTEGER NOT NULL, nat_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  inside_local TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', inside_global TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  acl_num INTEGER NOT NULL DEFAULT -1, pool_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', overload BIT NOT NULL DEFAULT 0);
+CREATE TABLE nat_pool (dev_name TEXT COLLATE NOCASE NOT NULL, pool_name TEXT COLLATE NOCASE NOT NULL,
+  start_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', end_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', netmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE frame_device_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE frame_device (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE frame_ip_def (ref INTEGER NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  encapsulation TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', lmi_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dlci INTEGER NOT NULL DEFAULT 0);
+CREATE TABLE frame_ip (ref INTEGER NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  encapsulation TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', lmi_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dlci INTEGER NOT NULL DEFAULT 0);
+CREATE TABLE frame_map_def (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dlci INTEGER NOT NULL DEFAULT 0, broadcast BIT NOT NULL DEFAULT 0);
+CREATE TABLE frame_map (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dlci INTEGER NOT NULL DEFAULT 0, broadcast BIT NOT NULL DEFAULT 0);
+
+-- Router interfaces shown by the console: int_device groups the interfaces of a device
+-- (exactly two columns), int_det holds one interface (1 name, 2 ip, 3 mask, 7 description,
+-- 24 ref = int_device.int_index).
+CREATE TABLE int_device_def (int_index INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE int_device (int_index INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO int_device_def VALUES (1, 'R1');
+CREATE TABLE int_det_def (int_index INTEGER NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  ip_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  spare4 TEXT NOT NULL DEFAULT '', spare5 TEXT NOT NULL DEFAULT '', spare6 TEXT NOT NULL DEFAULT '',
+  description TEXT NOT NULL DEFAULT '',
+  spare8 TEXT NOT NULL DEFAULT '', spare9 TEXT NOT NULL DEFAULT '', spare10 TEXT NOT NULL DEFAULT '', spare11 TEXT NOT NULL DEFAULT '',
+  spare12 TEXT NOT NULL DEFAULT '', spare13 TEXT NOT NULL DEFAULT '', spare14 TEXT NOT NULL DEFAULT '', spare15 TEXT NOT NULL DEFAULT '',
+  spare16 TEXT NOT NULL DEFAULT '', spare17 TEXT NOT NULL DEFAULT '', spare18 TEXT NOT NULL DEFAULT '', spare19 TEXT NOT NULL DEFAULT '',
+  spare20 TEXT NOT NULL DEFAULT '', spare21 TEXT NOT NULL DEFAULT '', spare22 TEXT NOT NULL DEFAULT '', spare23 TEXT NOT NULL DEFAULT '',
+  ref INTEGER NOT NULL);
+CREATE TABLE int_det (int_index INTEGER NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  ip_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  spare4 TEXT NOT NULL DEFAULT '', spare5 TEXT NOT NULL DEFAULT '', spare6 TEXT NOT NULL DEFAULT '',
+  description TEXT NOT NULL DEFAULT '',
+  spare8 TEXT NOT NULL DEFAULT '', spare9 TEXT NOT NULL DEFAULT '', spare10 TEXT NOT NULL DEFAULT '', spare11 TEXT NOT NULL DEFAULT '',
+  spare12 TEXT NOT NULL DEFAULT '', spare13 TEXT NOT NULL DEFAULT '', spare14 TEXT NOT NULL DEFAULT '', spare15 TEXT NOT NULL DEFAULT '',
+  spare16 TEXT NOT NULL DEFAULT '', spare17 TEXT NOT NULL DEFAULT '', spare18 TEXT NOT NULL DEFAULT '', spare19 TEXT NOT NULL DEFAULT '',
+  spare20 TEXT NOT NULL DEFAULT '', spare21 TEXT NOT NULL DEFAULT '', spare22 TEXT NOT NULL DEFAULT '', spare23 TEXT NOT NULL DEFAULT '',
+  ref INTEGER NOT NULL);
+INSERT INTO int_det_def (int_index, int_name, ref) VALUES (1, 'fastethernet0/0', 1);
+
+-- Interface lists kept beside the routing tables.
+CREATE TABLE eth_iplist (ip_add TEXT COLLATE NOCASE NOT NULL, mask_add TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE sw_riplist (nwnum TEXT COLLATE NOCASE NOT NULL, mask_add TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE IPV_Info (int_name TEXT COLLATE NOCASE NOT NULL, next_hop_dev TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', ref INTEGER NOT NULL, ipv6_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE dhcp_info_tbl (int_name TEXT COLLATE NOCASE NOT NULL, next_hop_dev TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', ref INTEGER NOT NULL, helper_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE ARP (dev_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL, mac_addr TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE switch_macaddr (mac_addr TEXT COLLATE NOCASE NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE staticroutedet (dev_name TEXT COLLATE NOCASE NOT NULL, dest_nw TEXT COLLATE NOCASE NOT NULL, dest_mask TEXT COLLATE NOCASE NOT NULL,
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', exit_int TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', admin_dist INTEGER NOT NULL DEFAULT 1);
+CREATE TABLE redist_tbl (dev_name TEXT COLLATE NOCASE NOT NULL, from_prot TEXT COLLATE NOCASE NOT NULL, to_prot TEXT COLLATE NOCASE NOT NULL, metric INTEGER NOT NULL DEFAULT 0);
+CREATE TABLE rout_map_tbl (dev_name TEXT COLLATE NOCASE NOT NULL, map_name TEXT COLLATE NOCASE NOT NULL, seq_num INTEGER NOT NULL DEFAULT 10,
+  map_action TEXT COLLATE NOCASE NOT NULL DEFAULT 'permit', match_cond TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', set_cond TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE eigrp_asnum (dev_name TEXT COLLATE NOCASE NOT NULL, as_number INTEGER NOT NULL);
+
+-- Access lists.
+CREATE TABLE access_list (dev_name TEXT COLLATE NOCASE NOT NULL, acl_num INTEGER NOT NULL, acl_action TEXT COLLATE NOCASE NOT NULL,
+  src_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', src_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE Ext_Aclist (dev_name TEXT COLLATE NOCASE NOT NULL, acl_num INTEGER NOT NULL, acl_action TEXT COLLATE NOCASE NOT NULL,
+  protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'ip', src_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', src_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  dest_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dest_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  port_operator TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', port_num TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE Namd_Aclist (dev_name TEXT COLLATE NOCASE NOT NULL, acl_name TEXT COLLATE NOCASE NOT NULL, acl_type TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE Namd_Aclist_Det (dev_name TEXT COLLATE NOCASE NOT NULL, acl_name TEXT COLLATE NOCASE NOT NULL, acl_action TEXT COLLATE NOCASE NOT NULL,
+  protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'ip', src_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', src_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  dest_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dest_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  port_operator TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', port_num TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+
+-- Switching.
+CREATE TABLE vlan_info (dev_name TEXT COLLATE NOCASE NOT NULL, vlan_num INTEGER NOT NULL, vlan_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', int_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE mac_addr (dev_name TEXT COLLATE NOCASE NOT NULL, mac_addr TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  vlan_num INTEGER NOT NULL DEFAULT 1, addr_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'DYNAMIC');
+CREATE TABLE port_security (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL, max_mac INTEGER NOT NULL DEFAULT 1,
+  violation TEXT COLLATE NOCASE NOT NULL DEFAULT 'shutdown', mac_addr TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', sticky BIT NOT NULL DEFAULT 0);
+CREATE TABLE stp_info (dev_name TEXT COLLATE NOCASE NOT NULL, vlan_num INTEGER NOT NULL DEFAULT 1, bridge_priority INTEGER NOT NULL DEFAULT 32768, root_bridge BIT NOT NULL DEFAULT 0);
+CREATE TABLE stp_portinfo (dev_name TEXT COLLATE NOCASE NOT NULL, vlan_num INTEGER NOT NULL DEFAULT 1, int_name TEXT COLLATE NOCASE NOT NULL,
+  port_state TEXT COLLATE NOCASE NOT NULL DEFAULT 'FWD', port_cost INTEGER NOT NULL DEFAULT 19, port_priority INTEGER NOT NULL DEFAULT 128);
+
+-- IPv6.
+CREATE TABLE IPV6_OSPF_Info (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL, ipv6_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  process_id INTEGER NOT NULL DEFAULT 0, area_num INTEGER NOT NULL DEFAULT 0);
+CREATE TABLE IPV6_rip_info (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL, ipv6_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  rip_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE IPV6_riprouter_info (dev_name TEXT COLLATE NOCASE NOT NULL, rip_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE IPV6_eigrp_info (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL, ipv6_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  as_number INTEGER NOT NULL DEFAULT 0);
+
+-- The network diagram: netdgm_devcoord is filled from the <img_coordinates> section of
+-- certsim.exp at start (a click inside a 'Panel' row selects the device named in column 6);
+-- devicenames holds the devices of a user's own network (1 name, 2 x, 3 y).
+CREATE TABLE netdgm_devcoord (CtlIndex INTEGER NOT NULL, CtlType TEXT COLLATE NOCASE NOT NULL,
+  CtlLeft REAL NOT NULL, CtlTop REAL NOT NULL, CtlWidth REAL NOT NULL, CtlHeight REAL NOT NULL, CtlName TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE devicenames (Dev_cat TEXT COLLATE NOCASE NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL, xpos REAL NOT NULL, ypos REAL NOT NULL);
+CREATE TABLE dev_conntype (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL, next_hop_intname TEXT COLLATE NOCASE NOT NULL, conn_type TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE tempnetdes (statusof_netdes BIT NOT NULL);
+CREATE TABLE HsIconCoord (Qid INTEGER NOT NULL, CtlIndex INTEGER NOT NULL, CtlLeft REAL NOT NULL, CtlTop REAL NOT NULL,
+  CtlWidth REAL NOT NULL, CtlHeight REAL NOT NULL, CtlPath TEXT NOT NULL DEFAULT '', AnsCor BIT NOT NULL DEFAULT 0);
