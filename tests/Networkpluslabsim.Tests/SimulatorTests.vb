@@ -5,7 +5,7 @@ Public Class SimulatorTests
     ' which is the test host here.)
     <Fact>
     Public Sub LabSimulatorOpensOnDefaultNetworkAndPicksDevices()
-        modroutsim.procto_accdatabase()
+        TestDb.Fresh()
         Dim main As New frmnetsimmain
         CType(CType(main.Controls.Find("MenuStrip1", True)(0), MenuStrip).Items("mnusim"), ToolStripMenuItem).DropDownItems("mnunetsim").PerformClick()
         Dim sim As frmroutsim = Application.OpenForms.OfType(Of frmroutsim)().Single()
