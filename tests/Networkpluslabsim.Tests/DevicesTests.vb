@@ -246,4 +246,31 @@ Public Class DevicesTests
         frm.butcancel.PerformClick()
         Assert.Equal(False, Query("select ipautomatic from pcipv4prop").Single()(0))
     End Sub
+
+    ' Clicking a device's box in the simulator's diagram (certsim.exp) opens its window; while it
+    ' is open no other opens, and closing it gives the console back.
+    <Fact>
+    Public Sub DiagramClickOpensTheDeviceWindows()
+        TestDb.Fresh()
+        blnisfrunning = False
+        Dim main As New frmnetsimmain
+        CType(CType(main.Controls.Find("MenuStrip1", True)(0), MenuStrip).Items("mnusim"), ToolStripMenuItem).DropDownItems("mnunetsim").PerformClick()
+        Dim sim As frmroutsim = Application.OpenForms.OfType(Of frmroutsim)().Single()
+        Dim click = Sub(x As Integer, y As Integer) GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sim.NetworkDiagramPicture, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+        click(340, 145)
+        Dim ap As frmaccesspoint = Application.OpenForms.OfType(Of frmaccesspoint)().Single()
+        Assert.True(sim.txtconsole.ReadOnly)
+        click(420, 45)
+        Assert.Empty(Application.OpenForms.OfType(Of frmdhcpserver)())
+        ap.Close()
+        Assert.False(sim.txtconsole.ReadOnly)
+        click(420, 45)
+        Application.OpenForms.OfType(Of frmdhcpserver)().Single().Close()
+        click(160, 145)
+        Assert.Equal("WS1", deviceused)
+        Application.OpenForms.OfType(Of frmipv4properties)().Single().Close()
+        Assert.False(blnisfrunning)
+        sim.Dispose()
+        main.Dispose()
+    End Sub
 End Class
