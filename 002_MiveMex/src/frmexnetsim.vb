@@ -5,7 +5,7 @@ Public Class frmexnetsim
     Private Sub butback_Click(sender As Object, e As EventArgs) Handles butback.Click
         Dim newfrm As New frmsingleuser
         newfrm.Show()
-        Dispose(False)
+        Dispose()
     End Sub
 
     Private Sub butexit_Click(sender As Object, e As EventArgs) Handles butexit.Click
@@ -27,7 +27,7 @@ Public Class frmexnetsim
             Dim newfrm As New frmmode
             newfrm.rdoprevreport.Visible = True
             newfrm.Show()
-            Dispose(False)
+            Dispose()
 
         End If
     End Sub
