@@ -64,9 +64,10 @@ Public Class LauncherTests
         Return Application.OpenForms.OfType(Of frmexnetsim)().Single()
     End Function
 
-    ' Waits for the simulator's process, kills it and gives its command line (arguments split by
-    ' NUL), or "" if it did not start within 30 seconds.
+    ' Waits for the simulator's process (a child of this test's process), kills it and gives its
+    ' command line (arguments split by NUL), or "" if it did not start within 30 seconds.
     Private Shared Function KillSimulator() As String
+        Dim strparent As String = "PPid:" & vbTab & Process.GetCurrentProcess().Id & vbLf
         Dim dtend As Date = Now.AddSeconds(30)
         Do While Now < dtend
             For Each strdir As String In Directory.GetDirectories("/proc")
@@ -74,6 +75,7 @@ Public Class LauncherTests
                 If Not Integer.TryParse(Path.GetFileName(strdir), intpid) Then Continue For
                 Dim strcmd As String
                 Try
+                    If Not File.ReadAllText(strdir & "/status").Contains(strparent) Then Continue For
                     strcmd = File.ReadAllText(strdir & "/cmdline")
                 Catch ex As Exception
                     Continue For
