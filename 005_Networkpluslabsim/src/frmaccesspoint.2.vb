@@ -475,6 +475,7 @@ Partial Public Class frmaccesspoint
         dr = CreateCommand("select * from accpoint_wireless where hostname=?", deviceused).ExecuteReader
         If dr.Read() Then
             rdowiremanual.Checked = (dr("wireless_conf") = "Manual")
+            txtwirenetwmode.Text = dr("netw_mode")
             txtssidname.Text = IIf(dr("ssid") = "UA", "", dr("ssid"))
             cmbwirelesschannel.SelectedIndex = cmbwirelesschannel.FindStringExact(dr("channel"))
             rdossidenable.Checked = dr("ssid_broadcast")
