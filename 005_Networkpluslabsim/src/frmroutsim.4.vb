@@ -502,7 +502,7 @@ Partial Public Class frmroutsim
             chkstr = chkstr & "jpeg"
             Me.NetworkDiagramPicture.Load(chkstr)
         Else
-            Me.NetworkDiagramPicture.Load(ndgmpath)
+            Me.NetworkDiagramPicture.Load(ndgmpath.Replace("\", "/"))
         End If
         If gblnopenexp = False Then
             If expfilepath <> "" Then

@@ -524,6 +524,9 @@ Partial Public Class frmroutsim
         Select Case keyasci
             Case 13
                 Call procfor_keyasci13()
+                ' Mono's TextBox breaks the line with LF alone, and the console splits its lines
+                ' at CRLF, so the handler puts in the CRLF the box puts in on Windows.
+                e.Handled = True
             Case 8
                 Call procforkeyascii8(keyasci)
             Case 9, 32
@@ -545,6 +548,7 @@ Partial Public Class frmroutsim
         End Select
         If initmessage Then
             Call condforinitmes()
+            If keyasci = 13 Then txtconsole.SelectedText = vbCrLf
             Exit Sub
         End If
         telsuspend = False
@@ -557,6 +561,7 @@ Partial Public Class frmroutsim
             dispa = dispa + 1
         End While
         ambcmd = False
+        If keyasci = 13 Then txtconsole.SelectedText = vbCrLf
     End Sub
 
     Private Sub condforinitmes()

@@ -215,7 +215,169 @@ Partial Public Module modroutsim
         Return functodisp_ipconfig(False)
     End Function
 
+    ''' <summary>
+    ''' arp -a: the address table (ARP) entries in the networks of the workstation's address.
+    ''' </summary>
+    Public Function proctodisp_pcarpdet() As String
+        Dim strresult As String = ""
+        Dim dtarp As New DataTable
+        Dim da As New OleDbDataAdapter("select ip, mac_addr from ARP order by ip", con)
+        da.Fill(dtarp)
+        For Each drsrc As DataRow In functofetch_devaddresses(deviceused).Rows
+            If drsrc(1) <> "UA" Then
+                strresult = strresult & "Interface: " & drsrc(1) & " --- 0x2" & vbCrLf & "  Internet Address      Physical Address      Type"
+                For Each drarp As DataRow In dtarp.Rows
+                    If drarp(0) <> drsrc(1) And functoget_nwnum(drarp(0), drsrc(2)) = functoget_nwnum(drsrc(1), drsrc(2)) Then
+                        strresult = strresult & vbCrLf & "  " & drarp(0) & Space(Math.Max(22 - Len(drarp(0)), 1)) & drarp(1) & Space(Math.Max(22 - Len(drarp(1)), 1)) & "dynamic"
+                    End If
+                Next
+            End If
+        Next
+        If strresult = "" Then strresult = "No ARP Entries Found"
+        Return strresult
+    End Function
+
     Public Function proctodisp_netstatdet() As String
         Return "Active Connections" & vbCrLf & vbCrLf & "  Proto  Local Address          Foreign Address        State"
     End Function
+
+    ''' <summary>
+    ''' Fills the address table (ARP) with the address and MAC of every interface that has both:
+    ''' the route table's interfaces and the workstations' IPv4 properties (their MAC from the
+    ''' switch's table when the properties give none).
+    ''' </summary>
+    Public Sub populate_arptable()
+        Dim dt As New DataTable
+        Dim cmd As New OleDbCommand("delete * from ARP", con)
+        cmd.ExecuteNonQuery()
+        Dim da As New OleDbDataAdapter("SELECT [" & rdevtble & "].[dev_name], [" & riptbl & "].[ip], [" & riptbl & "].[mac_addr], [" & riptbl & "].[int_name] FROM " & rdevtble & " INNER JOIN " & riptbl & " ON [" & rdevtble & "].[dev_no] = [" & riptbl & "].[ref] where [" & riptbl & "].[ip] <> 'UA' and [" & riptbl & "].[mac_addr] <> 'UA' " &
+            "union all select p.hostname, p.ipadd, coalesce(nullif(nullif(p.macaddr, 'UA'), ''), s.mac_addr), 'ethernet0' from pcipv4prop p left join switch_macaddr s on s.dev_name = p.hostname where p.ipadd <> 'UA'", con)
+        da.Fill(dt)
+        For Each dr As DataRow In dt.Rows
+            If Not IsDBNull(dr(2)) Then
+                cmd = New OleDbCommand("insert into ARP (dev_name, ip, mac_addr, int_name) values (?, ?, ?, ?)", con)
+                For i As Integer = 0 To 3
+                    cmd.Parameters.AddWithValue("?", dr(i))
+                Next
+                cmd.ExecuteNonQuery()
+            End If
+        Next
+    End Sub
+
+    ' Records the address of a router's Ethernet interface in the Ethernet address list.
+    Public Sub ip_router_populate_new(ByVal ipadd As String, ByVal maskadd As String)
+        Dim cmd As New OleDbCommand("insert into eth_iplist (ip, mask) values (?, ?)", con)
+        cmd.Parameters.AddWithValue("?", ipadd)
+        cmd.Parameters.AddWithValue("?", maskadd)
+        cmd.ExecuteNonQuery()
+        If ipaddarr(UBound(ipaddarr)) <> "" Then ReDim Preserve ipaddarr(UBound(ipaddarr) + 1)
+        ipaddarr(UBound(ipaddarr)) = ipadd
+    End Sub
+
+    ''' <summary>
+    ''' After a load: records the address of each router Ethernet interface that has one, as the
+    ''' simulator's start does (procto_loadethiplist_table).
+    ''' </summary>
+    Public Sub fetchdatafrom_ethiplisttable()
+        Dim dt As New DataTable
+        Dim da As New OleDbDataAdapter("SELECT [" & riptbl & "].[ip], [" & riptbl & "].[mask] FROM (" & rdevtble & " INNER JOIN " & riptbl & " ON [" & rdevtble & "].[dev_no] = [" & riptbl & "].[ref]) INNER JOIN device ON device.Device_Name = [" & rdevtble & "].[dev_name] " &
+            "where device.dev_index = 1 and [" & riptbl & "].[int_name] like '%ethernet%' and [" & riptbl & "].[ip] <> 'UA' and [" & riptbl & "].[ip] <> 'NA'", con)
+        da.Fill(dt)
+        For Each dr As DataRow In dt.Rows
+            ip_router_populate_new(dr(0), dr(1))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds the switches' list of router addresses (sw_riplist): each router interface with an
+    ''' address that is linked to a switch.
+    ''' </summary>
+    Public Sub add_sw_riplist()
+        Dim cmd As New OleDbCommand("delete * from sw_riplist", con)
+        cmd.ExecuteNonQuery()
+        cmd = New OleDbCommand("insert into sw_riplist (dev_name, ip, mask) SELECT [" & riptbl & "].[next_hop_devname], [" & riptbl & "].[ip], [" & riptbl & "].[mask] FROM " & riptbl & " where [" & riptbl & "].[ip] <> 'UA' and [" & riptbl & "].[ip] <> 'NA' " &
+            "and [" & riptbl & "].[next_hop_devname] in (select Device_Name from device where dev_index = 2)", con)
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>
+    ''' After a lab or configuration load (one column per device in routervariables): puts the
+    ''' console on the first device, as procto_setthestartingprompt does at the start.
+    ''' </summary>
+    Public Sub fetchthedevusedandind()
+        Dim cmd As New OleDbCommand("select * from " & rvblestble & " where Config_Variable = 'HostName'", con)
+        Dim rdr As OleDbDataReader = cmd.ExecuteReader
+        If rdr.Read Then
+            device = rdr(1)
+            deviceused = rdr.GetName(1)
+            prevdev = device : prevdevused = deviceused
+        End If
+        rdr.Close()
+        cmd = New OleDbCommand("select * from device where Device_Name = ?", con)
+        cmd.Parameters.AddWithValue("?", If(deviceused, ""))
+        rdr = cmd.ExecuteReader
+        If rdr.Read Then
+            dev_used_ind = rdr(0)
+            device_cat = rdr(1)
+        End If
+        rdr.Close()
+        prompt = If(dev_used_ind = 3, ":", ">")
+        prompt1 = device & prompt
+    End Sub
+
+    ' The workstations' interfaces are always up (a workstation has no shutdown).
+    Public Sub updateintstatefor_pc()
+        Dim cmd As New OleDbCommand("update " & riptbl & " set int_status = true where ref in (select dev_no from " & rdevtble & " where dev_name in (select Device_Name from device where Dev_cat in ('PC', 'Work Station', 'Wireless PC')))", con)
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ' The interface tables (int_device, int_det) describe router interfaces: a load's workstation
+    ' and switch entries are taken out.
+    Public Sub rempcswitchfrom_inttbl()
+        Dim strdevs As String = "(select Device_Name from device where Dev_cat in ('PC', 'Work Station', 'Wireless PC', 'Switch'))"
+        Dim cmd As New OleDbCommand("delete * from int_det where ref in (select int_index from int_device where dev_name in " & strdevs & ")", con)
+        cmd.ExecuteNonQuery()
+        cmd = New OleDbCommand("delete * from int_device where dev_name in " & strdevs, con)
+        cmd.ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>
+    ''' Leaving an ISDN BRI interface: its layer 2 is up (l2_isdn) when the interface is up with an
+    ''' address.
+    ''' </summary>
+    Public Sub L2isdn_check()
+        Call proctoset_l2state("l2_isdn", "int_status = true and ip <> 'UA'")
+    End Sub
+
+    ''' <summary>
+    ''' Leaving a serial interface or subinterface: its frame relay layer 2 is up (l2_frame) when the
+    ''' interface is up with an address and the frame relay map table has a map for it.
+    ''' </summary>
+    Public Sub L2frame_check()
+        Call proctoset_l2state("l2_frame", "int_status = true and ip <> 'UA' and exists (select * from " & frmaptble & " where dev_name = ? and int_name = ?)")
+    End Sub
+
+    ' Sets a layer-2 flag of the interface being configured in the route tables that keep one.
+    Private Sub proctoset_l2state(ByVal strcolumn As String, ByVal strcondition As String)
+        For Each strtbl As String() In {New String() {riptbl, rdevtble}, New String() {osiptbl, osdevtble}}
+            Dim cmd As New OleDbCommand("update " & strtbl(0) & " set " & strcolumn & " = (" & strcondition & ") where int_name = ? and ref in (select dev_no from " & strtbl(1) & " where dev_name = ?)", con)
+            If InStr(strcondition, "?") > 0 Then
+                cmd.Parameters.AddWithValue("?", deviceused)
+                cmd.Parameters.AddWithValue("?", interface_type)
+            End If
+            cmd.Parameters.AddWithValue("?", interface_type)
+            cmd.Parameters.AddWithValue("?", deviceused)
+            cmd.ExecuteNonQuery()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' After a configuration file is loaded by a copy: the interface details (int_det) take the
+    ''' addresses the loaded route table gives the routers' interfaces.
+    ''' </summary>
+    Public Sub fetch_runningconfigdetails()
+        Dim strrow As String = "from " & riptbl & " r inner join " & rdevtble & " d on d.dev_no = r.ref inner join int_device i on i.dev_name = d.dev_name where i.int_index = int_det.ref and r.int_name = int_det.int_name"
+        Dim cmd As New OleDbCommand("update int_det set ip = (select r.ip " & strrow & "), mask = (select r.mask " & strrow & ") where exists (select * " & strrow & ")", con)
+        cmd.ExecuteNonQuery()
+    End Sub
 End Module
