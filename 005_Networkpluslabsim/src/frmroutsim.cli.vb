@@ -269,7 +269,7 @@ Partial Public Class frmroutsim
             cmd.ExecuteNonQuery()
         Next
         If UBound(values) = 2 Then
-            cmd = New OleDbCommand("UPDATE int_det SET ip = ?, mask = ? where int_name = ? and ref in (select int_index from int_device where dev_name = ?)", con)
+            cmd = New OleDbCommand("UPDATE int_det SET ip_add = ?, mask_add = ? where int_name = ? and ref in (select int_index from int_device where dev_name = ?)", con)
             cmd.Parameters.AddWithValue("?", values(0))
             cmd.Parameters.AddWithValue("?", values(1))
             cmd.Parameters.AddWithValue("?", interface_type)
@@ -289,7 +289,7 @@ Partial Public Class frmroutsim
         Dim da As New OleDbDataAdapter(cmd)
         da.Fill(dt)
         strconf = "version 12.0" & vbCrLf & "service timestamps debug uptime" & vbCrLf & "service timestamps log uptime" & vbCrLf &
-            "no service password-encryption" & vbCrLf & "!" & vbCrLf & "hostname " & device & vbCrLf & "!" & vbCrLf
+            "no service password-encryption" & vbCrLf & "!" & vbCrLf & "hostname " & device & vbCrLf
         strvalue = functofetch_routervariable("secret_password")
         If strvalue <> "nill" Then strconf = strconf & "enable secret " & strvalue & vbCrLf
         strvalue = functofetch_routervariable("enable_password")

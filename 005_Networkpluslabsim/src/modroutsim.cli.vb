@@ -266,7 +266,7 @@ Partial Public Module modroutsim
 
     ' Records the address of a router's Ethernet interface in the Ethernet address list.
     Public Sub ip_router_populate_new(ByVal ipadd As String, ByVal maskadd As String)
-        Dim cmd As New OleDbCommand("insert into eth_iplist (ip, mask) values (?, ?)", con)
+        Dim cmd As New OleDbCommand("insert into eth_iplist (ip_add, mask_add) values (?, ?)", con)
         cmd.Parameters.AddWithValue("?", ipadd)
         cmd.Parameters.AddWithValue("?", maskadd)
         cmd.ExecuteNonQuery()
@@ -289,15 +289,25 @@ Partial Public Module modroutsim
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the switches' list of router addresses (sw_riplist): each router interface with an
-    ''' address that is linked to a switch.
+    ''' Rebuilds the switches' list of networks (sw_riplist): the network of each router Ethernet
+    ''' address in the Ethernet address list, once each.
     ''' </summary>
     Public Sub add_sw_riplist()
+        Dim dt As New DataTable
+        Dim strnw As String
         Dim cmd As New OleDbCommand("delete * from sw_riplist", con)
         cmd.ExecuteNonQuery()
-        cmd = New OleDbCommand("insert into sw_riplist (dev_name, ip, mask) SELECT [" & riptbl & "].[next_hop_devname], [" & riptbl & "].[ip], [" & riptbl & "].[mask] FROM " & riptbl & " where [" & riptbl & "].[ip] <> 'UA' and [" & riptbl & "].[ip] <> 'NA' " &
-            "and [" & riptbl & "].[next_hop_devname] in (select Device_Name from device where dev_index = 2)", con)
-        cmd.ExecuteNonQuery()
+        Dim da As New OleDbDataAdapter("select ip_add, mask_add from eth_iplist", con)
+        da.Fill(dt)
+        For Each dr As DataRow In dt.Rows
+            strnw = functoget_nwnum(dr(0), dr(1))
+            cmd = New OleDbCommand("insert into sw_riplist (nwnum, mask_add) select ?, ? where not exists (select * from sw_riplist where nwnum = ? and mask_add = ?)", con)
+            cmd.Parameters.AddWithValue("?", strnw)
+            cmd.Parameters.AddWithValue("?", dr(1))
+            cmd.Parameters.AddWithValue("?", strnw)
+            cmd.Parameters.AddWithValue("?", dr(1))
+            cmd.ExecuteNonQuery()
+        Next
     End Sub
 
     ''' <summary>
@@ -377,7 +387,7 @@ Partial Public Module modroutsim
     ''' </summary>
     Public Sub fetch_runningconfigdetails()
         Dim strrow As String = "from " & riptbl & " r inner join " & rdevtble & " d on d.dev_no = r.ref inner join int_device i on i.dev_name = d.dev_name where i.int_index = int_det.ref and r.int_name = int_det.int_name"
-        Dim cmd As New OleDbCommand("update int_det set ip = (select r.ip " & strrow & "), mask = (select r.mask " & strrow & ") where exists (select * " & strrow & ")", con)
+        Dim cmd As New OleDbCommand("update int_det set ip_add = (select r.ip " & strrow & "), mask_add = (select r.mask " & strrow & ") where exists (select * " & strrow & ")", con)
         cmd.ExecuteNonQuery()
     End Sub
 End Module

@@ -25,9 +25,14 @@ Public Class CliTests
         txt = frm.Controls.Find("txtconsole", True)(0)
         txt.Focus()
         Idle()
+        Pick("R1")
+    End Sub
+
+    ' Picks a device in the window's device list, as a user does.
+    Private Sub Pick(ByVal strdev As String)
         Dim cbo As ComboBox = frm.Controls.Find("cboDevicelist", True)(0)
         cbo.SelectedIndex = -1
-        cbo.SelectedItem = "R1"
+        cbo.SelectedItem = strdev
         Idle()
     End Sub
 
@@ -64,8 +69,17 @@ Public Class CliTests
         Return txt.Text.TrimEnd(vbCr, vbLf).Split({vbCrLf}, StringSplitOptions.None).Last()
     End Function
 
+    ' Runs SQL on the program's database (its OleDb stand-in).
+    Private Shared Sub Sql(ByVal strsql As String)
+        Dim con As Object = Networkpluslabsim.modroutsim.con
+        Dim cmd As Object = Activator.CreateInstance(con.GetType().Assembly.GetType("System.Data.OleDb.OleDbCommand"), strsql, con)
+        cmd.ExecuteNonQuery()
+    End Sub
+
     <Fact>
     Public Sub ConsoleConfiguresRouter()
+        ' Two more interfaces, as a lab's network gives R1, make the configuration a page long.
+        Sql("insert into route_ip_def (int_name, ref, rip_index) values ('serial0/0', 1, 3), ('serial0/1', 1, 4)")
         Assert.Equal("R1>", LastLine())
         Assert.Equal("R1#", Run("enable"))
         Assert.Equal("R1(config)#", Run("conf t"))
@@ -129,5 +143,36 @@ Public Class CliTests
         Assert.Equal("password:", Run("cisca"))
         Assert.Contains("wrong Password", txt.Text)
         Assert.Equal("R1#", Run("cisco"))
+    End Sub
+
+    ' Router commands through the console; the workstation's address as its properties window
+    ' saves it.
+    Private Sub SetUp(ByVal ParamArray lines() As String)
+        Pick("R1")
+        For Each line As String In {"enable", "conf t", "int fa 0/0"}.Concat(lines).Concat({"end"})
+            Run(line)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub PingNeedsAnUpInterfaceInTheSameNetwork()
+        Sql("insert into pcipv4prop values ('WS1', '10.0.0.2', 'UA', 0, '255.0.0.0', '10.0.0.1', 0, 'UA', 'UA')")
+        SetUp("ip address 10.0.0.1 255.0.0.0", "no shutdown")
+        Run("ping 10.0.0.2")
+        Assert.Contains("Success rate is 100 percent (5/5)", txt.Text)
+        Pick("WS1")
+        Assert.Equal("WS1:", LastLine())
+        Run("ping 10.0.0.1")
+        Assert.Contains("Reply from 10.0.0.1: bytes=32 time<1ms TTL=255", txt.Text)
+
+        SetUp("shutdown")
+        Pick("WS1")
+        Dim before As Integer = txt.TextLength
+        Run("ping 10.0.0.1")
+        Assert.Contains("Destination is unknown or destination unreachable", txt.Text.Substring(before))
+        SetUp("ip address 192.168.1.1 255.255.255.0", "no shutdown")
+        Run("ping 10.0.0.2")
+        Assert.Contains("Destination is unknown or destination unreachable", txt.Text.Substring(before))
+        Assert.DoesNotContain("Success rate", txt.Text.Substring(before))
     End Sub
 End Class

@@ -1,43 +1,224 @@
--- TEMPORARY (cli helper): the tables the simulator's start and the console need, until the core
--- and dev parts land in main; delete this file then.
-CREATE TABLE device_def (dev_index INTEGER, Dev_cat TEXT COLLATE NOCASE, Device_Name TEXT COLLATE NOCASE);
-CREATE TABLE device (dev_index INTEGER, Dev_cat TEXT COLLATE NOCASE, Device_Name TEXT COLLATE NOCASE);
-INSERT INTO device_def VALUES (1, 'Router', 'R1'), (3, 'Work Station', 'WS1'), (2, 'Switch', 'SW1');
-CREATE TABLE routervariables_def (Config_Variable TEXT COLLATE NOCASE, R1_def TEXT NOT NULL, R1 TEXT NOT NULL, WS1_def TEXT NOT NULL, WS1 TEXT NOT NULL, SW1_def TEXT NOT NULL, SW1 TEXT NOT NULL);
-INSERT INTO routervariables_def VALUES ('HostName','R1','R1','WS1','WS1','SW1','SW1'), ('enable_password','nill','nill','nill','nill','nill','nill'), ('secret_password','nill','nill','nill','nill','nill','nill'), ('lineconsole_pass','nill','nill','nill','nill','nill','nill'), ('startup-config','nill','nill','nill','nill','nill','nill');
-CREATE TABLE rout_dev_def (dev_no INTEGER, dev_name TEXT COLLATE NOCASE);
-INSERT INTO rout_dev_def VALUES (1,'R1'), (2,'WS1'), (3,'SW1');
-CREATE TABLE route_ip_def (nw_protocol TEXT, nwnum TEXT, int_name TEXT COLLATE NOCASE, ip TEXT, mask TEXT, next_hop_devname TEXT COLLATE NOCASE, next_hop_intname TEXT COLLATE NOCASE, next_hopip TEXT, next_hopmask TEXT, metric INTEGER, int_status BIT, ref INTEGER, l2_isdn BIT, l2_frame BIT, rip_index INTEGER, in_acl_num INTEGER, out_acl_num INTEGER, nat_outside_int BIT, nat_inside_int BIT, mac_addr TEXT);
-INSERT INTO route_ip_def VALUES ('d','UA','fastethernet0/0','UA','UA','SW1','fastethernet0/1','UA','UA',0,0,1,0,0,1,-1,-1,0,0,'UA'),
- ('d','UA','serial0/0','UA','UA','NA','NA','UA','UA',0,0,1,0,0,2,-1,-1,0,0,'UA'),
- ('d','UA','ethernet0','UA','UA','SW1','fastethernet0/2','UA','UA',0,0,2,0,0,3,-1,-1,0,0,'UA');
-CREATE TABLE ospf_ip_def (nw_protocol TEXT, nwnum TEXT, int_name TEXT COLLATE NOCASE, ip TEXT, mask TEXT, next_hop_devname TEXT, next_hop_intname TEXT, next_hopip TEXT, next_hopmask TEXT, metric INTEGER, int_status BIT, ref INTEGER, l2_isdn BIT, l2_frame BIT, osip_index INTEGER, int_area_num INTEGER, nxt_int_area_num INTEGER, in_acl_num INTEGER, out_acl_num INTEGER, nat_outside_int BIT);
-CREATE TABLE ospf_dev_def (dev_no INTEGER, dev_name TEXT COLLATE NOCASE, device_id TEXT);
-CREATE TABLE eigrp_ip_def (nw_protocol TEXT, nwnum TEXT, int_name TEXT COLLATE NOCASE, ip TEXT, mask TEXT, next_hop_devname TEXT, next_hop_intname TEXT, next_hopip TEXT, next_hopmask TEXT, metric INTEGER, int_status BIT, ref INTEGER, eiip_index INTEGER, in_acl_num INTEGER, out_acl_num INTEGER, nat_outside_int BIT);
-CREATE TABLE eigrp_dev_def (dev_no INTEGER, dev_name TEXT COLLATE NOCASE);
-CREATE TABLE bgp_ip_def (nw_protocol TEXT, as_number INTEGER, int_name TEXT COLLATE NOCASE, ip_add TEXT, mask_add TEXT, next_hop_devname TEXT, next_hop_intname TEXT, next_hopip TEXT, next_hopmask TEXT, ref INTEGER, metric INTEGER, int_status BIT, local_pref INTEGER);
-CREATE TABLE bgp_dev_def (dev_no INTEGER, dev_name TEXT COLLATE NOCASE);
-CREATE TABLE nat_inout_def (x TEXT);
-CREATE TABLE frame_map_def (x TEXT);
-CREATE TABLE int_device_def (int_index INTEGER, dev_name TEXT COLLATE NOCASE);
-INSERT INTO int_device_def VALUES (1,'R1');
-CREATE TABLE int_det_def (int_index INTEGER, int_name TEXT COLLATE NOCASE, ip TEXT DEFAULT 'UA', mask TEXT DEFAULT 'UA', c4 TEXT DEFAULT '', c5 TEXT DEFAULT '', c6 TEXT DEFAULT '', description TEXT DEFAULT '', c8 TEXT, c9 TEXT, c10 TEXT, c11 TEXT, c12 TEXT, c13 TEXT, c14 TEXT, c15 TEXT, c16 TEXT, c17 TEXT, c18 TEXT, c19 TEXT, c20 TEXT, c21 TEXT, c22 TEXT, c23 TEXT, ref INTEGER);
-INSERT INTO int_det_def (int_index, int_name, ref) VALUES (1,'fastethernet0/0',1), (2,'serial0/0',1);
-CREATE TABLE int_device (int_index INTEGER, dev_name TEXT COLLATE NOCASE);
-CREATE TABLE int_det (int_index INTEGER, int_name TEXT COLLATE NOCASE, ip TEXT DEFAULT 'UA', mask TEXT DEFAULT 'UA', c4 TEXT DEFAULT '', c5 TEXT DEFAULT '', c6 TEXT DEFAULT '', description TEXT DEFAULT '', ref INTEGER);
-CREATE TABLE switch_macaddr (mac_addr TEXT, dev_name TEXT COLLATE NOCASE);
-CREATE TABLE ARP (dev_name TEXT COLLATE NOCASE, ip TEXT, mac_addr TEXT, int_name TEXT COLLATE NOCASE);
-CREATE TABLE eth_iplist (ip TEXT, mask TEXT);
-CREATE TABLE sw_riplist (dev_name TEXT COLLATE NOCASE, ip TEXT, mask TEXT);
-CREATE TABLE IPV_Info (int_name TEXT, next_hop_dev TEXT, next_hop_intname TEXT, ref INTEGER);
-CREATE TABLE dhcp_info_tbl (int_name TEXT, next_hop_dev TEXT, next_hop_intname TEXT, ref INTEGER);
-CREATE TABLE vlan_info (x TEXT); CREATE TABLE mac_addr (x TEXT); CREATE TABLE port_security (x TEXT);
-CREATE TABLE access_list (x TEXT); CREATE TABLE Ext_Aclist (x TEXT); CREATE TABLE Namd_Aclist (x TEXT); CREATE TABLE Namd_Aclist_Det (x TEXT);
-CREATE TABLE staticroutedet (x TEXT); CREATE TABLE IPV6_OSPF_Info (x TEXT); CREATE TABLE IPV6_rip_info (x TEXT); CREATE TABLE IPV6_riprouter_info (x TEXT); CREATE TABLE IPV6_eigrp_info (x TEXT);
-CREATE TABLE stp_info (x TEXT); CREATE TABLE stp_portinfo (x TEXT); CREATE TABLE nat_pool (x TEXT); CREATE TABLE bgp_negtbl (x TEXT); CREATE TABLE rout_map_tbl (x TEXT); CREATE TABLE redist_tbl (x TEXT);
-CREATE TABLE eigrp_asnum (x TEXT); CREATE TABLE dev_conntype (x TEXT);
-CREATE TABLE netdgm_devcoord (CtlName TEXT, CtlType TEXT, CtlLeft REAL, CtlTop REAL, CtlHeight REAL, CtlWidth REAL, devname TEXT);
-CREATE TABLE Lab_Exercises (labind INTEGER, labname TEXT, bookmark TEXT, path TEXT, last_attempted BIT, lab_completed BIT, lab_reset BIT, lab_conf_filename TEXT);
+-- TEMPORARY (cli helper): copies of the core, dev and labs (Lab_Exercises) tables from their branches until they land in main; delete this file then.
+
+CREATE TABLE device_def (dev_index INTEGER NOT NULL, Dev_cat TEXT COLLATE NOCASE NOT NULL, Device_Name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE device (dev_index INTEGER NOT NULL, Dev_cat TEXT COLLATE NOCASE NOT NULL, Device_Name TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO device_def VALUES (1, 'Router', 'R1');
+INSERT INTO device_def VALUES (2, 'Switch', 'SW1');
+INSERT INTO device_def VALUES (3, 'Work Station', 'WS1');
+INSERT INTO device_def VALUES (4, 'AccessPoint', 'AP1');
+INSERT INTO device_def VALUES (5, 'Server', 'Server1');
+
+CREATE TABLE config_template (Config_Variable TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO config_template VALUES ('HostName');
+INSERT INTO config_template VALUES ('enable_password');
+INSERT INTO config_template VALUES ('secret_password');
+INSERT INTO config_template VALUES ('lineconsole_pass');
+INSERT INTO config_template VALUES ('startup-config');
+CREATE TABLE routervariables_def (Config_Variable TEXT COLLATE NOCASE NOT NULL,
+  R1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', R1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  SW1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', SW1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  WS1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', WS1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  AP1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', AP1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  Server1_def TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', Server1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill');
+INSERT INTO routervariables_def VALUES ('HostName', 'R1', 'R1', 'SW1', 'SW1', 'WS1', 'WS1', 'AP1', 'AP1', 'Server1', 'Server1');
+INSERT INTO routervariables_def (Config_Variable) VALUES ('enable_password');
+INSERT INTO routervariables_def (Config_Variable) VALUES ('secret_password');
+INSERT INTO routervariables_def (Config_Variable) VALUES ('lineconsole_pass');
+INSERT INTO routervariables_def (Config_Variable) VALUES ('startup-config');
+CREATE TABLE routervariables (Config_Variable TEXT COLLATE NOCASE NOT NULL,
+  R1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', SW1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  WS1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill', AP1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill',
+  Server1 TEXT COLLATE NOCASE NOT NULL DEFAULT 'nill');
+INSERT INTO routervariables VALUES ('HostName', 'R1', 'SW1', 'WS1', 'AP1', 'Server1');
+INSERT INTO routervariables (Config_Variable) VALUES ('enable_password');
+INSERT INTO routervariables (Config_Variable) VALUES ('secret_password');
+INSERT INTO routervariables (Config_Variable) VALUES ('lineconsole_pass');
+INSERT INTO routervariables (Config_Variable) VALUES ('startup-config');
+
+CREATE TABLE rout_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE rout_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO rout_dev_def VALUES (1, 'R1');
+INSERT INTO rout_dev_def VALUES (2, 'WS1');
+CREATE TABLE route_ip_def (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, rip_index INTEGER NOT NULL,
+  in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_outside_int BIT NOT NULL DEFAULT 0, nat_inside_int BIT NOT NULL DEFAULT 0, mac_addr TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE route_ip (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, rip_index INTEGER NOT NULL,
+  in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_outside_int BIT NOT NULL DEFAULT 0, nat_inside_int BIT NOT NULL DEFAULT 0, mac_addr TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+INSERT INTO route_ip_def (int_name, next_hop_devname, next_hop_intname, ref, rip_index) VALUES ('fastethernet0/0', 'WS1', 'ethernet0', 1, 1);
+INSERT INTO route_ip_def (int_name, next_hop_devname, next_hop_intname, ref, rip_index) VALUES ('ethernet0', 'R1', 'fastethernet0/0', 2, 2);
+
+CREATE TABLE ospf_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL, device_id TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE ospf_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL, device_id TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+INSERT INTO ospf_dev_def (dev_no, dev_name) VALUES (1, 'R1');
+INSERT INTO ospf_dev_def (dev_no, dev_name) VALUES (2, 'WS1');
+CREATE TABLE ospf_ip_def (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, osip_index INTEGER NOT NULL,
+  int_area_num INTEGER NOT NULL DEFAULT -1, int_area_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', con_to_backbone BIT NOT NULL DEFAULT 0,
+  nxt_int_area_num INTEGER NOT NULL DEFAULT -1, nxt_int_area_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', nxt_con_to_backbone BIT NOT NULL DEFAULT 0,
+  nat_outside_int BIT NOT NULL DEFAULT 0, in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_inside_int BIT NOT NULL DEFAULT 0);
+CREATE TABLE ospf_ip (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, osip_index INTEGER NOT NULL,
+  int_area_num INTEGER NOT NULL DEFAULT -1, int_area_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', con_to_backbone BIT NOT NULL DEFAULT 0,
+  nxt_int_area_num INTEGER NOT NULL DEFAULT -1, nxt_int_area_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', nxt_con_to_backbone BIT NOT NULL DEFAULT 0,
+  nat_outside_int BIT NOT NULL DEFAULT 0, in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_inside_int BIT NOT NULL DEFAULT 0);
+INSERT INTO ospf_ip_def (int_name, next_hop_devname, next_hop_intname, ref, osip_index) VALUES ('fastethernet0/0', 'WS1', 'ethernet0', 1, 1);
+INSERT INTO ospf_ip_def (int_name, next_hop_devname, next_hop_intname, ref, osip_index) VALUES ('ethernet0', 'R1', 'fastethernet0/0', 2, 2);
+
+CREATE TABLE eigrp_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE eigrp_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO eigrp_dev_def VALUES (1, 'R1');
+INSERT INTO eigrp_dev_def VALUES (2, 'WS1');
+CREATE TABLE eigrp_ip_def (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, eiip_index INTEGER NOT NULL,
+  in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_outside_int BIT NOT NULL DEFAULT 0, nat_inside_int BIT NOT NULL DEFAULT 0);
+CREATE TABLE eigrp_ip (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', nwnum TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  int_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL,
+  l2_isdn BIT NOT NULL DEFAULT 0, l2_frame BIT NOT NULL DEFAULT 0, eiip_index INTEGER NOT NULL,
+  in_acl_num INTEGER NOT NULL DEFAULT -1, out_acl_num INTEGER NOT NULL DEFAULT -1,
+  nat_outside_int BIT NOT NULL DEFAULT 0, nat_inside_int BIT NOT NULL DEFAULT 0);
+INSERT INTO eigrp_ip_def (int_name, next_hop_devname, next_hop_intname, ref, eiip_index) VALUES ('fastethernet0/0', 'WS1', 'ethernet0', 1, 1);
+INSERT INTO eigrp_ip_def (int_name, next_hop_devname, next_hop_intname, ref, eiip_index) VALUES ('ethernet0', 'R1', 'fastethernet0/0', 2, 2);
+
+CREATE TABLE bgp_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE bgp_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE bgp_ip_def (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', as_number INTEGER NOT NULL DEFAULT 0,
+  int_name TEXT COLLATE NOCASE NOT NULL, ip_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL, local_pref INTEGER NOT NULL DEFAULT 100);
+CREATE TABLE bgp_ip (nw_protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'd', as_number INTEGER NOT NULL DEFAULT 0,
+  int_name TEXT COLLATE NOCASE NOT NULL, ip_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', next_hopmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  metric INTEGER NOT NULL DEFAULT 0, int_status BIT NOT NULL DEFAULT 0, ref INTEGER NOT NULL, local_pref INTEGER NOT NULL DEFAULT 100);
+CREATE TABLE bgp_negtbl (dev_name TEXT COLLATE NOCASE NOT NULL, as_number INTEGER NOT NULL DEFAULT 0,
+  neighbor_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', remote_as INTEGER NOT NULL DEFAULT 0);
+
+CREATE TABLE nat_dev_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE nat_dev (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE nat_inout_def (ref INTEGER NOT NULL, nat_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  inside_local TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', inside_global TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  acl_num INTEGER NOT NULL DEFAULT -1, pool_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', overload BIT NOT NULL DEFAULT 0);
+CREATE TABLE nat_inout (ref INTEGER NOT NULL, nat_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  inside_local TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', inside_global TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  acl_num INTEGER NOT NULL DEFAULT -1, pool_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', overload BIT NOT NULL DEFAULT 0);
+CREATE TABLE nat_pool (dev_name TEXT COLLATE NOCASE NOT NULL, pool_name TEXT COLLATE NOCASE NOT NULL,
+  start_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', end_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', netmask TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE frame_device_def (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE frame_device (dev_no INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE frame_ip_def (ref INTEGER NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  encapsulation TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', lmi_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dlci INTEGER NOT NULL DEFAULT 0);
+CREATE TABLE frame_ip (ref INTEGER NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  encapsulation TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', lmi_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dlci INTEGER NOT NULL DEFAULT 0);
+CREATE TABLE frame_map_def (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dlci INTEGER NOT NULL DEFAULT 0, broadcast BIT NOT NULL DEFAULT 0);
+CREATE TABLE frame_map (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dlci INTEGER NOT NULL DEFAULT 0, broadcast BIT NOT NULL DEFAULT 0);
+
+CREATE TABLE int_device_def (int_index INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE int_device (int_index INTEGER NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+INSERT INTO int_device_def VALUES (1, 'R1');
+CREATE TABLE int_det_def (int_index INTEGER NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  ip_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  spare4 TEXT NOT NULL DEFAULT '', spare5 TEXT NOT NULL DEFAULT '', spare6 TEXT NOT NULL DEFAULT '',
+  description TEXT NOT NULL DEFAULT '',
+  spare8 TEXT NOT NULL DEFAULT '', spare9 TEXT NOT NULL DEFAULT '', spare10 TEXT NOT NULL DEFAULT '', spare11 TEXT NOT NULL DEFAULT '',
+  spare12 TEXT NOT NULL DEFAULT '', spare13 TEXT NOT NULL DEFAULT '', spare14 TEXT NOT NULL DEFAULT '', spare15 TEXT NOT NULL DEFAULT '',
+  spare16 TEXT NOT NULL DEFAULT '', spare17 TEXT NOT NULL DEFAULT '', spare18 TEXT NOT NULL DEFAULT '', spare19 TEXT NOT NULL DEFAULT '',
+  spare20 TEXT NOT NULL DEFAULT '', spare21 TEXT NOT NULL DEFAULT '', spare22 TEXT NOT NULL DEFAULT '', spare23 TEXT NOT NULL DEFAULT '',
+  ref INTEGER NOT NULL);
+CREATE TABLE int_det (int_index INTEGER NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  ip_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', mask_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  spare4 TEXT NOT NULL DEFAULT '', spare5 TEXT NOT NULL DEFAULT '', spare6 TEXT NOT NULL DEFAULT '',
+  description TEXT NOT NULL DEFAULT '',
+  spare8 TEXT NOT NULL DEFAULT '', spare9 TEXT NOT NULL DEFAULT '', spare10 TEXT NOT NULL DEFAULT '', spare11 TEXT NOT NULL DEFAULT '',
+  spare12 TEXT NOT NULL DEFAULT '', spare13 TEXT NOT NULL DEFAULT '', spare14 TEXT NOT NULL DEFAULT '', spare15 TEXT NOT NULL DEFAULT '',
+  spare16 TEXT NOT NULL DEFAULT '', spare17 TEXT NOT NULL DEFAULT '', spare18 TEXT NOT NULL DEFAULT '', spare19 TEXT NOT NULL DEFAULT '',
+  spare20 TEXT NOT NULL DEFAULT '', spare21 TEXT NOT NULL DEFAULT '', spare22 TEXT NOT NULL DEFAULT '', spare23 TEXT NOT NULL DEFAULT '',
+  ref INTEGER NOT NULL);
+INSERT INTO int_det_def (int_index, int_name, ref) VALUES (1, 'fastethernet0/0', 1);
+
+CREATE TABLE eth_iplist (ip_add TEXT COLLATE NOCASE NOT NULL, mask_add TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE sw_riplist (nwnum TEXT COLLATE NOCASE NOT NULL, mask_add TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE IPV_Info (int_name TEXT COLLATE NOCASE NOT NULL, next_hop_dev TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', ref INTEGER NOT NULL, ipv6_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE dhcp_info_tbl (int_name TEXT COLLATE NOCASE NOT NULL, next_hop_dev TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  next_hop_intname TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', ref INTEGER NOT NULL, helper_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE ARP (dev_name TEXT COLLATE NOCASE NOT NULL, ip TEXT COLLATE NOCASE NOT NULL, mac_addr TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE switch_macaddr (mac_addr TEXT COLLATE NOCASE NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE staticroutedet (dev_name TEXT COLLATE NOCASE NOT NULL, dest_nw TEXT COLLATE NOCASE NOT NULL, dest_mask TEXT COLLATE NOCASE NOT NULL,
+  next_hopip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', exit_int TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', admin_dist INTEGER NOT NULL DEFAULT 1);
+CREATE TABLE redist_tbl (dev_name TEXT COLLATE NOCASE NOT NULL, from_prot TEXT COLLATE NOCASE NOT NULL, to_prot TEXT COLLATE NOCASE NOT NULL, metric INTEGER NOT NULL DEFAULT 0);
+CREATE TABLE rout_map_tbl (dev_name TEXT COLLATE NOCASE NOT NULL, map_name TEXT COLLATE NOCASE NOT NULL, seq_num INTEGER NOT NULL DEFAULT 10,
+  map_action TEXT COLLATE NOCASE NOT NULL DEFAULT 'permit', match_cond TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', set_cond TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE eigrp_asnum (dev_name TEXT COLLATE NOCASE NOT NULL, as_number INTEGER NOT NULL);
+
+CREATE TABLE access_list (dev_name TEXT COLLATE NOCASE NOT NULL, acl_num INTEGER NOT NULL, acl_action TEXT COLLATE NOCASE NOT NULL,
+  src_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', src_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE Ext_Aclist (dev_name TEXT COLLATE NOCASE NOT NULL, acl_num INTEGER NOT NULL, acl_action TEXT COLLATE NOCASE NOT NULL,
+  protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'ip', src_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', src_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  dest_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dest_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  port_operator TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', port_num TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE Namd_Aclist (dev_name TEXT COLLATE NOCASE NOT NULL, acl_name TEXT COLLATE NOCASE NOT NULL, acl_type TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE Namd_Aclist_Det (dev_name TEXT COLLATE NOCASE NOT NULL, acl_name TEXT COLLATE NOCASE NOT NULL, acl_action TEXT COLLATE NOCASE NOT NULL,
+  protocol TEXT COLLATE NOCASE NOT NULL DEFAULT 'ip', src_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', src_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  dest_ip TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', dest_wildcard TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  port_operator TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', port_num TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+
+CREATE TABLE vlan_info (dev_name TEXT COLLATE NOCASE NOT NULL, vlan_num INTEGER NOT NULL, vlan_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', int_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE mac_addr (dev_name TEXT COLLATE NOCASE NOT NULL, mac_addr TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  vlan_num INTEGER NOT NULL DEFAULT 1, addr_type TEXT COLLATE NOCASE NOT NULL DEFAULT 'DYNAMIC');
+CREATE TABLE port_security (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL, max_mac INTEGER NOT NULL DEFAULT 1,
+  violation TEXT COLLATE NOCASE NOT NULL DEFAULT 'shutdown', mac_addr TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', sticky BIT NOT NULL DEFAULT 0);
+CREATE TABLE stp_info (dev_name TEXT COLLATE NOCASE NOT NULL, vlan_num INTEGER NOT NULL DEFAULT 1, bridge_priority INTEGER NOT NULL DEFAULT 32768, root_bridge BIT NOT NULL DEFAULT 0);
+CREATE TABLE stp_portinfo (dev_name TEXT COLLATE NOCASE NOT NULL, vlan_num INTEGER NOT NULL DEFAULT 1, int_name TEXT COLLATE NOCASE NOT NULL,
+  port_state TEXT COLLATE NOCASE NOT NULL DEFAULT 'FWD', port_cost INTEGER NOT NULL DEFAULT 19, port_priority INTEGER NOT NULL DEFAULT 128);
+
+CREATE TABLE IPV6_OSPF_Info (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL, ipv6_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  process_id INTEGER NOT NULL DEFAULT 0, area_num INTEGER NOT NULL DEFAULT 0);
+CREATE TABLE IPV6_rip_info (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL, ipv6_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  rip_name TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA');
+CREATE TABLE IPV6_riprouter_info (dev_name TEXT COLLATE NOCASE NOT NULL, rip_name TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE IPV6_eigrp_info (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL, ipv6_add TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA',
+  as_number INTEGER NOT NULL DEFAULT 0);
+
+CREATE TABLE netdgm_devcoord (CtlIndex INTEGER NOT NULL, CtlType TEXT COLLATE NOCASE NOT NULL,
+  CtlLeft REAL NOT NULL, CtlTop REAL NOT NULL, CtlWidth REAL NOT NULL, CtlHeight REAL NOT NULL, CtlName TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE devicenames (Dev_cat TEXT COLLATE NOCASE NOT NULL, dev_name TEXT COLLATE NOCASE NOT NULL, xpos REAL NOT NULL, ypos REAL NOT NULL);
+CREATE TABLE dev_conntype (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT COLLATE NOCASE NOT NULL,
+  next_hop_devname TEXT COLLATE NOCASE NOT NULL, next_hop_intname TEXT COLLATE NOCASE NOT NULL, conn_type TEXT COLLATE NOCASE NOT NULL);
+CREATE TABLE tempnetdes (statusof_netdes BIT NOT NULL);
+CREATE TABLE HsIconCoord (Qid INTEGER NOT NULL, CtlIndex INTEGER NOT NULL, CtlLeft REAL NOT NULL, CtlTop REAL NOT NULL,
+  CtlWidth REAL NOT NULL, CtlHeight REAL NOT NULL, CtlPath TEXT NOT NULL DEFAULT '', AnsCor BIT NOT NULL DEFAULT 0);
 CREATE TABLE pcipv4prop (hostname TEXT COLLATE NOCASE, ipadd TEXT COLLATE NOCASE, macaddr TEXT COLLATE NOCASE, ipautomatic BIT, subnetmask TEXT COLLATE NOCASE, def_gateway TEXT COLLATE NOCASE, dnsautomatic BIT, dns1 TEXT COLLATE NOCASE, dns2 TEXT COLLATE NOCASE);
 CREATE TABLE pcwirelessconf (hostname TEXT COLLATE NOCASE, ssid TEXT COLLATE NOCASE, sec_mode TEXT COLLATE NOCASE, sec_key TEXT COLLATE NOCASE);
 CREATE TABLE accpoint_setup_staticip (localip_add TEXT COLLATE NOCASE, local_subnetmask TEXT COLLATE NOCASE, def_gateway TEXT COLLATE NOCASE, dhcp_startadd TEXT COLLATE NOCASE, max_dhcpusers INTEGER, client_leasetime INTEGER, staticdns1 TEXT COLLATE NOCASE, staticdns2 TEXT COLLATE NOCASE, hostname TEXT COLLATE NOCASE, interfacetype TEXT COLLATE NOCASE, dhcpmacadd TEXT COLLATE NOCASE, router_macadd TEXT COLLATE NOCASE, router_name TEXT COLLATE NOCASE, host_name TEXT COLLATE NOCASE, domain_name TEXT COLLATE NOCASE);
@@ -46,3 +227,4 @@ CREATE TABLE accpoint_macfilter (devname TEXT COLLATE NOCASE, clientmacaddr TEXT
 CREATE TABLE accpoint_wireless (hostname TEXT COLLATE NOCASE, wireless_conf TEXT COLLATE NOCASE, netw_mode TEXT COLLATE NOCASE, ssid TEXT COLLATE NOCASE, channel TEXT COLLATE NOCASE, ssid_broadcast BIT, sec_mode TEXT COLLATE NOCASE, sec_key TEXT COLLATE NOCASE, macfilter_enabled BIT, macfilter_mode TEXT COLLATE NOCASE);
 CREATE TABLE dhcpserver_tbl (hostname TEXT COLLATE NOCASE, serv_ipadd TEXT COLLATE NOCASE, serv_subnetmask TEXT COLLATE NOCASE, serv_defgateway TEXT COLLATE NOCASE, start_ipadd TEXT COLLATE NOCASE, end_ipadd TEXT COLLATE NOCASE, subnetmask TEXT COLLATE NOCASE, def_gateway TEXT COLLATE NOCASE, dns1 TEXT COLLATE NOCASE, dns2 TEXT COLLATE NOCASE);
 CREATE TABLE dhcp_userlogin (username TEXT COLLATE NOCASE, passwd TEXT COLLATE NOCASE, hostname TEXT COLLATE NOCASE);
+CREATE TABLE Lab_Exercises (labind INTEGER PRIMARY KEY, labname TEXT COLLATE NOCASE NOT NULL, lab_namedest TEXT COLLATE NOCASE NOT NULL, labexpfilename TEXT COLLATE NOCASE NOT NULL, last_attempted BIT NOT NULL DEFAULT 0, lab_reset BIT NOT NULL DEFAULT 0, lab_completed BIT NOT NULL DEFAULT 0, lab_conf_filename TEXT COLLATE NOCASE NOT NULL DEFAULT 'NA', lab_bookmarked BIT NOT NULL DEFAULT 0, labtype TEXT COLLATE NOCASE NOT NULL DEFAULT 'CG');
