@@ -500,7 +500,7 @@ Partial Public Class frmroutsim
         If gblnopenexp = True Then
             chkstr = Mid(ndgmpath, 1, impos)
             chkstr = chkstr & "jpeg"
-            Me.NetworkDiagramPicture.Load(chkstr)
+            Me.NetworkDiagramPicture.Load(chkstr.Replace("\", "/"))
         Else
             Me.NetworkDiagramPicture.Load(ndgmpath.Replace("\", "/"))
         End If

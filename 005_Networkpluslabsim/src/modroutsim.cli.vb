@@ -289,28 +289,6 @@ Partial Public Module modroutsim
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the switches' list of networks (sw_riplist): the network of each router Ethernet
-    ''' address in the Ethernet address list, once each.
-    ''' </summary>
-    Public Sub add_sw_riplist()
-        Dim dt As New DataTable
-        Dim strnw As String
-        Dim cmd As New OleDbCommand("delete * from sw_riplist", con)
-        cmd.ExecuteNonQuery()
-        Dim da As New OleDbDataAdapter("select ip_add, mask_add from eth_iplist", con)
-        da.Fill(dt)
-        For Each dr As DataRow In dt.Rows
-            strnw = functoget_nwnum(dr(0), dr(1))
-            cmd = New OleDbCommand("insert into sw_riplist (nwnum, mask_add) select ?, ? where not exists (select * from sw_riplist where nwnum = ? and mask_add = ?)", con)
-            cmd.Parameters.AddWithValue("?", strnw)
-            cmd.Parameters.AddWithValue("?", dr(1))
-            cmd.Parameters.AddWithValue("?", strnw)
-            cmd.Parameters.AddWithValue("?", dr(1))
-            cmd.ExecuteNonQuery()
-        Next
-    End Sub
-
-    ''' <summary>
     ''' After a lab or configuration load (one column per device in routervariables): puts the
     ''' console on the first device, as procto_setthestartingprompt does at the start.
     ''' </summary>
