@@ -164,7 +164,7 @@ Partial Public Class frmroutsim
         If UBound(words) > 9 Then Return "notfound"
         For level = 0 To UBound(words)
             If Not blnsub Then Return "notfound"
-            dt = functofetch_cmdlevelrows(level, If(level = 0, 0, tblind(Math.Max(level - 1, 0))), strprompt)
+            dt = functofetch_cmdlevelrows(level, If(level = 0, 0, tblind(level - 1)), strprompt)
             dr = functomatch_cmdword(dt, level, words(level), intmatch)
             If intmatch > 1 Then Return "ambiguous"
             If dr Is Nothing Then Return "notfound"

@@ -191,8 +191,10 @@ Partial Public Module modroutsim
             lngend = ((CLng(ipparts(0)) * 256 + ipparts(1)) * 256 + ipparts(2)) * 256 + ipparts(3)
             Do While lngip <= lngend
                 strip = (lngip \ 16777216) & "." & ((lngip \ 65536) Mod 256) & "." & ((lngip \ 256) Mod 256) & "." & (lngip Mod 256)
-                If dtused.Select("dev_name <> '" & deviceused.Replace("'", "''") & "' and ip = '" & strip & "'").Length = 0 Then Exit Do
-                strip = ""
+                For Each drused As DataRow In dtused.Rows
+                    If StrComp(drused(0), deviceused, CompareMethod.Text) <> 0 And drused(1) = strip Then strip = ""
+                Next
+                If strip <> "" Then Exit Do
                 lngip = lngip + 1
             Loop
         End If

@@ -7,6 +7,12 @@ Public Class CliTests
     Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal w As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal n As Integer) As Integer
     End Function
 
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XDeleteProperty(ByVal display As IntPtr, ByVal w As IntPtr, ByVal prop As IntPtr) As Integer
+    End Function
+
+    Private Shared ReadOnly x11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+    Private Shared ReadOnly flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
     Private ReadOnly frm As Networkpluslabsim.frmroutsim
     Private ReadOnly txt As TextBox
 
@@ -17,9 +23,7 @@ Public Class CliTests
         frm = New Networkpluslabsim.frmroutsim
         frm.Show()
         Idle()
-        Dim x11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
         Dim hwnd As Object = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd").GetMethod("ObjectFromHandle").Invoke(Nothing, {frm.Handle})
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
         XChangeProperty(x11.GetField("DisplayHandle", flags).GetValue(Nothing), x11.GetField("RootWindow", flags).GetValue(Nothing),
                         x11.GetField("_NET_ACTIVE_WINDOW", flags).GetValue(Nothing), New IntPtr(33), 32, 0, hwnd.GetType().GetField("whole_window", flags).GetValue(hwnd), 1)
         txt = frm.Controls.Find("txtconsole", True)(0)
@@ -39,6 +43,8 @@ Public Class CliTests
     Public Sub Dispose() Implements IDisposable.Dispose
         frm.Close()
         frm.Dispose()
+        Idle()
+        XDeleteProperty(x11.GetField("DisplayHandle", flags).GetValue(Nothing), x11.GetField("RootWindow", flags).GetValue(Nothing), x11.GetField("_NET_ACTIVE_WINDOW", flags).GetValue(Nothing))
     End Sub
 
     Private Shared Sub Idle()
