@@ -273,4 +273,29 @@ Public Class DevicesTests
         sim.Dispose()
         main.Dispose()
     End Sub
+
+    ' ipconfig on the workstation (the console's proctodisp_ipconfigall) shows what its IPv4
+    ' properties window saved; with the address obtained automatically, ipconfig /renew takes the
+    ' first address of the range the DHCP server window saved.
+    <Fact>
+    Public Sub IpconfigShowsTheSavedPropertiesAndRenewTakesTheServersRange()
+        TestDb.Fresh()
+        Dim frm As frmipv4properties = OpenIpv4Properties()
+        frm.rdoipstatic.Checked = True
+        TypeIp("192.168.1.10", frm.txtipadd1, frm.txtipadd2, frm.txtipadd3, frm.txtipadd4)
+        TypeIp("255.255.255.0", frm.txtsubmask1, frm.txtsubmask2, frm.txtsubmask3, frm.txtsubmask4)
+        frm.butok.PerformClick()
+        Assert.Contains("IP Address. . . . . . . . . . . . : 192.168.1.10", proctodisp_ipconfigall())
+
+        Dim srv As frmdhcpserver = OpenDhcpServer()
+        TypeIp("192.168.1.100", srv.txtstartipadd1, srv.txtstartipadd2, srv.txtstartipadd3, srv.txtstartipadd4)
+        TypeIp("192.168.1.150", srv.txtendipadd1, srv.txtendipadd2, srv.txtendipadd3, srv.txtendipadd4)
+        TypeIp("255.255.255.0", srv.txtsubmask1, srv.txtsubmask2, srv.txtsubmask3, srv.txtsubmask4)
+        srv.butok.PerformClick()
+        frm = OpenIpv4Properties()
+        frm.rdoipautomatic.Checked = True
+        frm.butok.PerformClick()
+        Assert.Contains("IP Address. . . . . . . . . . . . : 192.168.1.100", proctodisp_ipconfigrenew())
+        Assert.Equal("192.168.1.100", Query("select ipadd from pcipv4prop where hostname='WS1'").Single()(0))
+    End Sub
 End Class
