@@ -259,6 +259,9 @@ Partial Public Class frmroutsim
             device_cat = dr(1)
         End If
         dr.Close()
+        ' A server's console starts with its login: the next Enter asks User Name: and password:,
+        ' checked against the users saved in its DHCP server window.
+        serveruname = (device_cat = "Server")
         ' Devices with index 3 use ":" as their prompt, and all others start in ">" mode. If no
         ' row matches, dev_used_ind and device_cat keep their previous values.
         If dev_used_ind = 3 Then

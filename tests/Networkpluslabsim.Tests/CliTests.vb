@@ -181,4 +181,22 @@ Public Class CliTests
         Assert.Contains("Destination is unknown or destination unreachable", txt.Text.Substring(before))
         Assert.DoesNotContain("Success rate", txt.Text.Substring(before))
     End Sub
+
+    ' Selecting the server starts its console login, which takes a user its DHCP server window saved.
+    <Fact>
+    Public Sub ServerLoginTakesTheSavedUser()
+        Pick("Server1")
+        Dim srv As New Networkpluslabsim.frmdhcpserver
+        srv.Show()
+        srv.txtusername.Text = "admin"
+        srv.txtpassword.Text = "cisco"
+        srv.butok.PerformClick()
+        txt.Focus()
+        Assert.Equal("User Name:", Run(""))
+        Assert.Equal("password:", Run("admin"))
+        Assert.Equal("User Name:", Run("cisca"))
+        Assert.Contains("wrong username or password please check", txt.Text)
+        Run("admin")
+        Assert.Equal("Server1:", Run("cisco"))
+    End Sub
 End Class
