@@ -260,8 +260,11 @@ Partial Public Class frmroutsim
         End If
         dr.Close()
         ' A server's console starts with its login: the next Enter asks User Name: and password:,
-        ' checked against the users saved in its DHCP server window.
+        ' checked against the users saved in its DHCP server window. A login left pending on
+        ' another selection ends.
         serveruname = (device_cat = "Server")
+        serverpass = False
+        suspass = False
         ' Devices with index 3 use ":" as their prompt, and all others start in ">" mode. If no
         ' row matches, dev_used_ind and device_cat keep their previous values.
         If dev_used_ind = 3 Then

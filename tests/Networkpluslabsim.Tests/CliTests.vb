@@ -182,7 +182,8 @@ Public Class CliTests
         Assert.DoesNotContain("Success rate", txt.Text.Substring(before))
     End Sub
 
-    ' Selecting the server starts its console login, which takes a user its DHCP server window saved.
+    ' Selecting the server starts its console login, which takes a user its DHCP server window
+    ' saved.
     <Fact>
     Public Sub ServerLoginTakesTheSavedUser()
         Pick("Server1")
@@ -196,6 +197,11 @@ Public Class CliTests
         Assert.Equal("password:", Run("admin"))
         Assert.Equal("User Name:", Run("cisca"))
         Assert.Contains("wrong username or password please check", txt.Text)
+        ' Another device ends a pending login; selecting the server again starts it anew.
+        Pick("R1")
+        Assert.Equal("R1#", Run("enable"))
+        Pick("Server1")
+        Run("")
         Run("admin")
         Assert.Equal("Server1:", Run("cisco"))
     End Sub
