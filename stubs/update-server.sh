@@ -1,6 +1,8 @@
 #!/usr/bin/env bash
 # Starts the stand-in update server (stubs/UpdateServer) for the programs' "Check for updates".
-#   stubs/update-server.sh newer|same [programs folder, default bin/] [seconds to run, default until stopped]
+#   stubs/update-server.sh newer|same|none [programs folder, default bin/] [seconds to run, default until stopped]
+# newer/same: netsims.xml offers each program a version above / equal to its own; none: the name is
+# pointed here but nothing answers (as when no server is reachable).
 # The programs fetch https://updates.example/CE-Updates/SE/netsims.xml; so that they reach the
 # stand-in without changing that URL, this script (as root) makes a local certificate authority and
 # a certificate for updates.example (openssl), makes the system and Mono trust the authority
@@ -10,12 +12,16 @@
 set -euo pipefail
 here="$(cd "$(dirname "$0")" && pwd)"
 repo="$(dirname "$here")"
-mode="${1:?usage: update-server.sh newer|same [programs folder] [seconds]}"
+mode="${1:?usage: update-server.sh newer|same|none [programs folder] [seconds]}"
 programs="$(cd "${2:-$repo/bin}" && pwd)"
 seconds="${3:-0}"
 host=updates.example
 state="$repo/bin/update-server"
 mkdir -p "$state"
+# One stand-in at a time on this machine (tests of several programs may start it at once): the lock
+# is held until the server (which inherits it) ends.
+exec 9>/tmp/update-server-stand-in.lock
+flock -w 120 9
 
 if [ ! -f "$state/server.pfx" ]; then
   openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=Update server stand-in CA" \
@@ -35,6 +41,11 @@ if ! cmp -s "$state/ca.crt" "$trusted"; then
 fi
 grep -qE "^127\.0\.0\.1[[:space:]]+$host\$" /etc/hosts || echo "127.0.0.1 $host" >> /etc/hosts
 
+if [ "$mode" = none ]; then
+  echo "update server stand-in: none ($host answers nothing)"
+  [ "$seconds" = 0 ] && exec sleep infinity
+  exec sleep "$seconds"
+fi
 server="$here/UpdateServer/bin/UpdateServer.exe"
 [ -f "$server" ] || dotnet build "$here/UpdateServer/UpdateServer.vbproj" >/dev/null
 exec mono "$server" "$mode" "$state/server.pfx" "$programs" "$seconds"

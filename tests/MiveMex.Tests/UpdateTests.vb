@@ -1,0 +1,25 @@
+' Check for updates of the launcher (the chooser's File menu) against the stand-in update server.
+Public Class UpdateTests
+    ' Clicks File > Check for Updates on the chooser and returns the messages it showed.
+    Private Shared Function check_updates(ByVal answer As DialogResult) As List(Of String)
+        Using closer As New ModalCloser With {.Answer = answer}, frm As New frmexnetsim
+            frm.mnucheckforupdates.PerformClick()
+            Return closer.Messages
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub NewerVersionIsOffered()
+        Using New StandInUpdateServer("newer")
+            Assert.Equal({"New version of Network+ Examsim w/Labsim is available.Do you want to update now?"}, check_updates(DialogResult.No))
+        End Using
+        Assert.Equal("https://updates.example/CE-Updates/SE/NetplusCBT-setup.exe", DwLink)
+    End Sub
+
+    <Fact>
+    Public Sub SameVersionIsLatest()
+        Using New StandInUpdateServer("same")
+            Assert.Equal({"You have latest Network+ Examsim w/Labsim"}, check_updates(DialogResult.OK))
+        End Using
+    End Sub
+End Class
