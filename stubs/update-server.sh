@@ -33,11 +33,13 @@ if [ ! -f "$state/server.pfx" ]; then
   openssl pkcs12 -export -passout pass: -certpbe PBE-SHA1-3DES -keypbe PBE-SHA1-3DES -macalg sha1 -inkey "$state/server.key" -in "$state/server.crt" -out "$state/server.pfx"
 fi
 # The system's list of authorities gets the stand-in's; update-ca-certificates then hands the whole
-# list to Mono (its hook runs cert-sync, which keeps only what the list holds).
+# list to Mono: its hook runs cert-sync, which is run again here since the hook does not always
+# reach the store Mono's TLS reads.
 trusted=/usr/local/share/ca-certificates/update-server-stand-in.crt
 if ! cmp -s "$state/ca.crt" "$trusted"; then
   cp "$state/ca.crt" "$trusted"
   update-ca-certificates >/dev/null 2>&1
+  cert-sync /etc/ssl/certs/ca-certificates.crt >/dev/null 2>&1
 fi
 grep -qE "^127\.0\.0\.1[[:space:]]+$host\$" /etc/hosts || echo "127.0.0.1 $host" >> /etc/hosts
 
