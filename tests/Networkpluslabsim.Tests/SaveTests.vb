@@ -121,4 +121,3 @@ Public Class SaveTests
         End Using
     End Sub
 End Class
-
