@@ -14,7 +14,7 @@ Public Class frmmain
 
         Dim frm As New frmnetsimmain
         frm.Show()
-        Dispose(False)
+        Close()
 
     End Sub
 

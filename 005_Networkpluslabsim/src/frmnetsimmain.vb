@@ -59,7 +59,7 @@ Partial Public Class frmnetsimmain
 
         condto_checkfornetdes()
 
-        PictureBox2.Load(modroutsim.App_path() & "\" & "LabManual.jpg")
+        PictureBox2.Load(modroutsim.App_path() & "/" & "LabManual.jpg")
         CreateMyStatusBar()
         statusBar1.Visible = False
         Dim command2 As New OleDbCommand("update Lab_Exercises set lab_reset=no ", con)
@@ -76,11 +76,11 @@ Partial Public Class frmnetsimmain
     End Sub
     Private Sub procload_images()
         Dim assemblypath As String = Application.ExecutablePath
-        Dim path As String = assemblypath.Substring(0, assemblypath.LastIndexOf("\"))
+        Dim path As String = assemblypath.Substring(0, assemblypath.LastIndexOfAny("\/"))
 
-        images.Add(Image.FromFile(path & "\LabManual.jpg"))
-        images.Add(Image.FromFile(path & "\LabSimulatorScreen.jpg"))
-        images.Add(Image.FromFile(path & "\NetworkEssentialsManual.jpg"))
+        images.Add(Image.FromFile(path & "/LabManual.jpg"))
+        images.Add(Image.FromFile(path & "/LabSimulatorScreen.jpg"))
+        images.Add(Image.FromFile(path & "/NetworkEssentialsManual.jpg"))
         imagenames.Add("Lab Manual")
         imagenames.Add("Lab Simulator Screen")
         imagenames.Add("Network Essentials Manual")
