@@ -76,7 +76,7 @@ Partial Public Class frmnetsimmain
     End Sub
     Private Sub procload_images()
         Dim assemblypath As String = Application.ExecutablePath
-        Dim path As String = assemblypath.Substring(0, assemblypath.LastIndexOfAny("\/"))
+        Dim path As String = assemblypath.Substring(0, assemblypath.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
         images.Add(Image.FromFile(path & "/LabManual.jpg"))
         images.Add(Image.FromFile(path & "/LabSimulatorScreen.jpg"))

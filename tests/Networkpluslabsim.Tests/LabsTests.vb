@@ -1,0 +1,348 @@
+' The lab manual and the main window: start, menus, lab tree, bookmarks, resets, profiles, logins,
+' the networking essentials manual, backup and restore of the lab tables.
+Public Class LabsTests
+    Implements IDisposable
+
+    Private Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    Public Sub New()
+        TestDb.Fresh()
+        mnulabmanual = False : from_exlabs = False : blnisfrunning = False : gintlabind = 0 : lab_name = "" : strparentnode = ""
+        Saveconf("blnconfiglabopen") = False : Saveconf("gstrlabprofile") = "" : Saveconf("IsProfileLoading") = False
+        ' The install step of the Adobe Reader stand-in (stubs/AxAcroPDF-install.sh) sets this key.
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Adobe\Acrobat Reader\11.0\InstallPath").SetValue("", App_path())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            frm.Dispose()
+        Next
+    End Sub
+
+    ' A global of the (Friend) module Modsaveconf.
+    Private Shared Property Saveconf(ByVal name As String) As Object
+        Get
+            Return GetType(frmlabs).Assembly.GetType("Networkpluslabsim.Modsaveconf").GetField(name).GetValue(Nothing)
+        End Get
+        Set(ByVal value As Object)
+            GetType(frmlabs).Assembly.GetType("Networkpluslabsim.Modsaveconf").GetField(name).SetValue(Nothing, value)
+        End Set
+    End Property
+
+    ' A member of a form (control, menu item, field) by name, whatever its access.
+    Private Shared Function Member(ByVal obj As Object, ByVal name As String) As Object
+        Dim prop = obj.GetType().GetProperty(name, Flags)
+        If prop IsNot Nothing Then Return prop.GetValue(obj)
+        Return obj.GetType().GetField(name, Flags).GetValue(obj)
+    End Function
+
+    ' Calls a form's own handler or procedure by name.
+    Private Shared Function Run(ByVal obj As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return obj.GetType().GetMethod(name, Flags).Invoke(obj, args)
+    End Function
+
+    ' The first column of the first row of a query on the program's database (or runs a statement).
+    Private Shared Function Sql(ByVal text As String) As Object
+        Dim cmd As Object = Activator.CreateInstance(con.GetType().Assembly.GetType("System.Data.OleDb.OleDbCommand"), text, con)
+        If Not text.StartsWith("select", StringComparison.OrdinalIgnoreCase) Then Return cmd.ExecuteNonQuery()
+        Dim dr As Object = cmd.ExecuteReader()
+        Sql = If(dr.Read(), dr(0), Nothing)
+        dr.Close()
+    End Function
+
+    Private Shared Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Single()
+    End Function
+
+    Private Shared Function Tree(ByVal frm As Form) As TreeView
+        Return CType(frm.Controls.Find("trlabexercise", True)(0), TreeView)
+    End Function
+
+    Private Shared Sub ClickNode(ByVal frm As Form, ByVal node As TreeNode, ByVal button As MouseButtons)
+        Run(frm, "trlabexercise_NodeMouseClick", Tree(frm), New TreeNodeMouseClickEventArgs(node, button, 1, 0, 0))
+    End Sub
+
+    ' Does the test's action on a dialog once it is shown (the dialog's modal loop runs the timer),
+    ' then closes it if the action left it open.
+    Private Shared Function OnDialog(ByVal name As String, ByVal action As Action(Of Form)) As Timer
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 Dim dlg = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = name AndAlso f.Visible)
+                                 If dlg IsNot Nothing Then
+                                     tmr.Stop()
+                                     action(dlg)
+                                     If Not dlg.IsDisposed Then dlg.Close()
+                                 End If
+                             End Sub
+        tmr.Start()
+        Return tmr
+    End Function
+
+    ' The lab manual as the main window's Lab Workout menu opens it.
+    Private Shared Function OpenLabManual() As frmlabs
+        Dim main As New frmnetsimmain
+        CType(Member(main, "mnulabex"), ToolStripMenuItem).PerformClick()
+        Return OpenForm(Of frmlabs)()
+    End Function
+
+    ' The program exits at once without an argument; with one it opens the database and keeps the
+    ' main window up, whose Load has run its SQL (lab_reset cleared) against the shipped database.
+    ' (The test keeps a window of its own, so that the X server does not reset between the runs.)
+    <Fact>
+    Public Sub ProgramStartsOnlyWithAnArgument()
+        Dim keep As New Form
+        keep.Show()
+        Sql("update Lab_Exercises set lab_reset=1")
+        con.Close()
+        Dim exe As String = Path.Combine(App_path(), "Networkpluslabsim-demo.exe")
+        Using p = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
+            Assert.True(p.WaitForExit(20000))
+            Assert.Equal(0, p.ExitCode)
+        End Using
+        Using p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ labsimdemo") With {.UseShellExecute = False})
+            Threading.Thread.Sleep(8000)
+            Assert.False(p.HasExited)
+            p.Kill()
+        End Using
+        procto_accdatabase()
+        Assert.Equal(0L, Sql("select count(*) from Lab_Exercises where lab_reset=1"))
+    End Sub
+
+    ' Help > About and Register open their windows, Contents and Disclaimer call Help.ShowHelp,
+    ' hovering a menu item shows its hint in the status bar.
+    <Fact>
+    Public Sub MainWindowMenusOpenTheirWindowsAndShowHints()
+        Dim main As New frmnetsimmain
+        Dim seen As New List(Of String)
+        Using OnDialog("frmabout", Sub(d) seen.Add(d.Text & "|" & Member(d, "lblversion").Text))
+            CType(Member(main, "mnuabout"), ToolStripMenuItem).PerformClick()
+        End Using
+        Using OnDialog("frmhelpregister", Sub(d) seen.Add(d.Text))
+            CType(Member(main, "mnureg"), ToolStripMenuItem).PerformClick()
+        End Using
+        CType(Member(main, "mnucont"), ToolStripMenuItem).PerformClick()
+        CType(Member(main, "mnudiscl"), ToolStripMenuItem).PerformClick()
+        Assert.Equal({"About Networkpluslabsim-demo|Version 1.0.0.0", "Register"}, seen)
+
+        Dim item As ToolStripItem = Member(main, "mnulabex")
+        GetType(ToolStripItem).GetMethod("OnMouseHover", Flags).Invoke(item, {EventArgs.Empty})
+        Assert.True(CType(Member(main, "statusBar1"), StatusBar).Visible)
+        Assert.Equal("Opens Lab Manual. You will find several pre-defined labs for hands-on practice.", CType(Member(main, "panel1"), StatusBarPanel).Text)
+        main.Dispose()
+    End Sub
+
+    ' Lab Workout opens the manual: sections and labs of labs-sim.txt coloured by status, the
+    ' manual in the viewer; clicking a lab and View Lab shows the lab's place in the manual.
+    <Fact>
+    Public Sub LabWorkoutShowsLabTreeWithStatusAndLabPlace()
+        Sql("update Lab_Exercises set last_attempted=1, lab_completed=1 where labind=1")
+        Sql("update Lab_Exercises set last_attempted=1 where labind=2")
+        Dim labs = OpenLabManual()
+        Dim tv = Tree(labs)
+        Assert.True(mnulabmanual)
+        Assert.Equal({"Router Configuration and Troubleshooting Labs", "Switch Configuration and Troubleshooting Labs"}, tv.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        Assert.Equal({Drawing.Color.LightGreen, Drawing.Color.Orange}, tv.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.ForeColor))
+        Assert.Equal(Drawing.Color.Black, tv.Nodes(1).Nodes(0).ForeColor)
+        Assert.EndsWith("Complab-Manual.pdf: first page", labs.adobereader.Text)
+
+        Using OnDialog("frmviewandloadlab", Sub(d) CType(Member(d, "butviewlab"), Button).PerformClick())
+            ClickNode(labs, tv.Nodes(0).Nodes(1), MouseButtons.Left)
+        End Using
+        Assert.EndsWith("named destination lab2", labs.adobereader.Text)
+        ClickNode(labs, tv.Nodes(1), MouseButtons.Left)
+        Assert.EndsWith("named destination switchconflabs", labs.adobereader.Text)
+    End Sub
+
+    ' Bookmarking a lab and a whole section from the tree's popup menu, and clearing them.
+    <Fact>
+    Public Sub BookmarksOnALabAndOnASection()
+        Dim labs = OpenLabManual()
+        Dim tv = Tree(labs)
+        Dim mnubookmark As ToolStripMenuItem = Member(labs, "mnubookmarklab")
+        ClickNode(labs, tv.Nodes(0).Nodes(0), MouseButtons.Right)
+        Assert.Equal("Bookmark lab", mnubookmark.Text)
+        mnubookmark.PerformClick()
+        Assert.True(CBool(Sql("select lab_bookmarked from Lab_Exercises where labind=1")))
+        Assert.True(tv.Nodes(0).Nodes(0).NodeFont.Bold)
+
+        ClickNode(labs, tv.Nodes(0), MouseButtons.Right)
+        Assert.Equal("Clear all bookmarks", mnubookmark.Text)
+        ClickNode(labs, tv.Nodes(1), MouseButtons.Right)
+        Assert.Equal("Bookmark all labs", mnubookmark.Text)
+        mnubookmark.PerformClick()
+        Assert.True(CBool(Sql("select lab_bookmarked from Lab_Exercises where labind=3")))
+        Assert.False(CBool(Sql("select lab_bookmarked from Lab_Exercises where labind=2")))
+    End Sub
+
+    ' Reset of one lab from the tree, then of all labs from the File menu.
+    <Fact>
+    Public Sub ResetOneLabAndAllLabsFromTheTree()
+        Sql("update Lab_Exercises set last_attempted=1, lab_completed=1")
+        Sql("update LabConsole_Answers set userans=1")
+        Dim labs = OpenLabManual()
+        Dim tv = Tree(labs)
+        Using closer As New ModalCloser With {.Answer = DialogResult.Yes}
+            ClickNode(labs, tv.Nodes(0).Nodes(0), MouseButtons.Right)
+            CType(Member(labs, "mnuresetlabs"), ToolStripMenuItem).PerformClick()
+            Assert.Contains("Lab has been reset to default values", closer.Messages)
+        End Using
+        Assert.Equal(Drawing.Color.Black, tv.Nodes(0).Nodes(0).ForeColor)
+        Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(1).ForeColor)
+        Assert.Equal(0L, Sql("select count(*) from LabConsole_Answers where labind=1 and userans=1"))
+
+        Run(labs, "mnufile_Click", Nothing, EventArgs.Empty)
+        CType(Member(labs, "mnuresetalllabs"), ToolStripMenuItem).PerformClick()
+        Assert.Equal(0L, Sql("select count(*) from Lab_Exercises where last_attempted=1 or lab_completed=1"))
+        Assert.Equal(0L, Sql("select count(*) from LabConsole_Answers where userans=1"))
+        Assert.All(tv.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()), Sub(n) Assert.Equal(Drawing.Color.Black, n.ForeColor))
+    End Sub
+
+    ' A lab completed under the Student profile is completed there only: the default profile's
+    ' status stays apart, and labs the profile does not enable are greyed.
+    <Fact>
+    Public Sub AProfileKeepsItsOwnLabStatus()
+        Dim labs = OpenLabManual()
+        Dim tv = Tree(labs)
+        Using OnDialog("frmselectprofiles", Sub(d)
+                                                 CType(Member(d, "cboprofile"), ComboBox).SelectedItem = "Student"
+                                                 CType(Member(d, "butloadprof"), Button).PerformClick()
+                                             End Sub)
+            CType(Member(labs, "mnuselprofiles"), ToolStripMenuItem).PerformClick()
+        End Using
+        Assert.Equal("Student", Saveconf("gstrlabprofile"))
+        ' Lab 1 done under Student: all its answers right, then the progress is saved.
+        gintlabind = 1 : expfilepath = "\labs\lab1.exp"
+        Sql("update Lab_Answers set labsuccess=1 where labind=1")
+        GetType(frmlabs).Assembly.GetType("Networkpluslabsim.Modsaveconf").GetMethod("save_labcompleted").Invoke(Nothing, Nothing)
+        labs.proctochange_forecolorof_particularnode()
+        Assert.True(CBool(Sql("select lab_completed from lab_conf where profind=1 and labind=1")))
+        Assert.False(CBool(Sql("select lab_completed from Lab_Exercises where labind=1")))
+        Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(0).ForeColor)
+        Assert.Equal(Drawing.Color.DarkGray, tv.Nodes(1).Nodes(0).ForeColor)
+
+        Saveconf("gstrlabprofile") = "DefaultProfile" : Saveconf("IsProfileLoading") = True : gintlabind = 0
+        labs.proctochange_forecolorof_particularnode()
+        Assert.Equal(Drawing.Color.Black, tv.Nodes(0).Nodes(0).ForeColor)
+        Assert.Equal(Drawing.Color.Black, tv.Nodes(1).Nodes(0).ForeColor)
+    End Sub
+
+    ' Lab Configuration > Add: the administrator login refuses an empty or wrong entry, then a new
+    ' profile is saved with the labs ticked; Edit/Delete changes and deletes it.
+    <Fact>
+    Public Sub AdminLoginAddsEditsAndDeletesProfiles()
+        Dim adm As New frmadminlogin("a")
+        adm.Show()
+        Dim login As Button = Member(adm, "butlogin")
+        Using closer As New ModalCloser
+            login.PerformClick()
+            Member(adm, "txtuname").Text = "admin" : Member(adm, "txtpass").Text = "wrong"
+            login.PerformClick()
+            Assert.Equal({"User Name cannot be empty,Please enter user name", "Invalid user name or password"}, closer.Messages)
+            Assert.False(CBool(Saveconf("blnconfiglabopen")))
+            Member(adm, "txtpass").Text = "admin"
+            login.PerformClick()
+            Assert.True(CBool(Saveconf("blnconfiglabopen")))
+            Member(adm, "txtprofile").Text = "Tutor"
+            CType(Member(adm, "chklabs"), CheckedListBox).SetItemChecked(2, True)
+            CType(Member(adm, "butsave"), Button).PerformClick()
+        End Using
+        adm.Close()
+        Assert.False(CBool(Saveconf("blnconfiglabopen")))
+        Dim tutor As Long = Sql("select profind from lab_profconfig where profname='Tutor' and userprof=1")
+        Assert.Equal(3L, Sql("select labind from lab_conf where profind=" & tutor))
+
+        adm = New frmadminlogin("e")
+        adm.Show()
+        Member(adm, "txtuname").Text = "admin" : Member(adm, "txtpass").Text = "admin"
+        Using closer As New ModalCloser With {.Answer = DialogResult.Yes}
+            CType(Member(adm, "butlogin"), Button).PerformClick()
+            CType(Member(adm, "cboprofile"), ComboBox).SelectedItem = "Tutor"
+            Dim chk As CheckedListBox = Member(adm, "chklabs")
+            Assert.Equal({2}, chk.CheckedIndices.Cast(Of Integer)())
+            chk.SetItemChecked(0, True) : chk.SetItemChecked(2, False)
+            CType(Member(adm, "butsave"), Button).PerformClick()
+            Assert.Equal(1L, Sql("select labind from lab_conf where profind=" & tutor))
+            CType(Member(adm, "butdelete"), Button).PerformClick()
+        End Using
+        Assert.Equal(0L, Sql("select count(*) from lab_profconfig where profname='Tutor'"))
+        Assert.Equal(0L, Sql("select count(*) from lab_conf where profind=" & tutor))
+    End Sub
+
+    ' The user login's Enter: an empty name is refused; Guest enters unrecorded, a named user is
+    ' recorded; both go on to the main window. (That window's Load then fails here, as it reads its
+    ' pictures beside Application.ExecutablePath, the test host.)
+    <Fact>
+    Public Sub UserLoginRefusesEmptyNameAndRecordsUser()
+        For Each name As String In {"", "Guest", "Alice"}
+            Dim frm As New frmuserlogin
+            Member(frm, "txtuname").Text = name
+            Using closer As New ModalCloser
+                Try
+                    Run(frm, "butenter_Click", Nothing, EventArgs.Empty)
+                    Assert.Equal({"User Name cannot be empty,Please enter user name"}, closer.Messages)
+                Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is ObjectDisposedException
+                    Assert.Equal(name, gstrsuser)
+                End Try
+            End Using
+        Next
+        Assert.Equal("Alice", Sql("select group_concat(User_Name) from Singuser_login"))
+    End Sub
+
+    ' Networking Essentials opens its topic tree and manual; clicking a topic or a section goes
+    ' to its place.
+    <Fact>
+    Public Sub NetworkingEssentialsGoesToTopics()
+        Dim main As New frmnetsimmain
+        CType(Member(main, "mnunetess"), ToolStripMenuItem).PerformClick()
+        Dim ess = OpenForm(Of frmnetworkess)()
+        Dim tv = Tree(ess)
+        Dim viewer As Control = Member(ess, "adobreader")
+        Assert.True(blnisfrunning)
+        Assert.Equal({"Introduction", "Numbering Systems and Conversion"}, tv.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        Assert.EndsWith("Basic-Networking-Lab-Manual.pdf: first page", viewer.Text)
+        Run(ess, "trlabexercise_NodeMouseClick", tv, New TreeNodeMouseClickEventArgs(tv.Nodes(0).Nodes(1), MouseButtons.Left, 1, 0, 0))
+        Assert.EndsWith("named destination osimodel", viewer.Text)
+        Run(ess, "trlabexercise_NodeMouseClick", tv, New TreeNodeMouseClickEventArgs(tv.Nodes(1), MouseButtons.Left, 1, 0, 0))
+        Assert.EndsWith("named destination NumberingSystemsandConversion", viewer.Text)
+        ess.Close()
+        Assert.False(blnisfrunning)
+    End Sub
+
+    ' Backup writes the lab tables and the saved configurations; after a lab is completed and
+    ' bookmarked and a profile's lab attempted, Restore brings them back and the tree shows it.
+    ' Restore without a backup says so.
+    <Fact>
+    Public Sub BackupAndRestoreTheLabTables()
+        Dim backupdir As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/user_backup/se-netpluslabsim"
+        If Directory.Exists(backupdir) Then Directory.Delete(backupdir, True)
+        Dim main As New frmnetsimmain
+        Using closer As New ModalCloser
+            CType(Member(main, "mnurestorelabconf"), ToolStripMenuItem).PerformClick()
+            Assert.Equal({"Could not restore ,backup files not exists"}, closer.Messages)
+        End Using
+        File.WriteAllText(Path.Combine(App_path(), "user_conf", "lab2_2-def.con"), "saved")
+        Sql("update Lab_Exercises set last_attempted=1, lab_conf_filename='lab2_2-def.con' where labind=2")
+        Using closer As New ModalCloser
+            CType(Member(main, "mnubackuplabconf"), ToolStripMenuItem).PerformClick()
+            Assert.StartsWith("Backedup successfuly", closer.Messages.Single())
+        End Using
+        Assert.True(File.Exists(backupdir & "/backup.xml"))
+        Assert.Equal("saved", File.ReadAllText(backupdir & "/lab2_2-def.con"))
+
+        Sql("update Lab_Exercises set last_attempted=1, lab_completed=1, lab_bookmarked=1 where labind=1")
+        Sql("update Lab_Exercises set last_attempted=0, lab_conf_filename='NA' where labind=2")
+        Sql("update lab_conf set last_attempted=1 where profind=1")
+        File.Delete(Path.Combine(App_path(), "user_conf", "lab2_2-def.con"))
+        Using closer As New ModalCloser
+            CType(Member(main, "mnurestorelabconf"), ToolStripMenuItem).PerformClick()
+            Assert.Equal({"Lab configuration restored successfuly"}, closer.Messages)
+        End Using
+        Assert.Equal(0L, Sql("select count(*) from Lab_Exercises where labind=1 and (lab_completed=1 or lab_bookmarked=1)"))
+        Assert.Equal("lab2_2-def.con", Sql("select lab_conf_filename from Lab_Exercises where labind=2"))
+        Assert.Equal(0L, Sql("select count(*) from lab_conf where last_attempted=1"))
+        Assert.True(File.Exists(Path.Combine(App_path(), "user_conf", "lab2_2-def.con")))
+        Dim tv = Tree(OpenLabManual())
+        Assert.Equal({Drawing.Color.Black, Drawing.Color.Orange}, tv.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.ForeColor))
+        File.Delete(Path.Combine(App_path(), "user_conf", "lab2_2-def.con"))
+    End Sub
+End Class
