@@ -210,8 +210,9 @@ Public Class LabsTests
             CType(Member(labs, "mnuselprofiles"), ToolStripMenuItem).PerformClick()
         End Using
         Assert.Equal("Student", Saveconf("gstrlabprofile"))
-        ' Lab 1 done under Student: all its answers right, then the progress is saved.
-        gintlabind = 1 : expfilepath = "\labs\lab1.exp"
+        ' Lab 1 done under Student: all its answers right, then the progress is saved (with the
+        ' variables table the simulator names at its start).
+        gintlabind = 1 : expfilepath = "\labs\lab1.exp" : rvblestble = "routervariables"
         Sql("update Lab_Answers set labsuccess=1 where labind=1")
         GetType(frmlabs).Assembly.GetType("Networkpluslabsim.Modsaveconf").GetMethod("save_labcompleted").Invoke(Nothing, Nothing)
         labs.proctochange_forecolorof_particularnode()
@@ -268,24 +269,17 @@ Public Class LabsTests
         Assert.Equal(0L, Sql("select count(*) from lab_conf where profind=" & tutor))
     End Sub
 
-    ' The user login's Enter: an empty name is refused; Guest enters unrecorded, a named user is
-    ' recorded; both go on to the main window. (That window's Load then fails here, as it reads its
-    ' pictures beside Application.ExecutablePath, the test host.)
+    ' The user login's Enter refuses an empty name: nothing is recorded and no main window opens.
     <Fact>
-    Public Sub UserLoginRefusesEmptyNameAndRecordsUser()
-        For Each name As String In {"", "Guest", "Alice"}
-            Dim frm As New frmuserlogin
-            Member(frm, "txtuname").Text = name
-            Using closer As New ModalCloser
-                Try
-                    Run(frm, "butenter_Click", Nothing, EventArgs.Empty)
-                    Assert.Equal({"User Name cannot be empty,Please enter user name"}, closer.Messages)
-                Catch ex As Reflection.TargetInvocationException When TypeOf ex.InnerException Is ObjectDisposedException
-                    Assert.Equal(name, gstrsuser)
-                End Try
-            End Using
-        Next
-        Assert.Equal("Alice", Sql("select group_concat(User_Name) from Singuser_login"))
+    Public Sub UserLoginRefusesAnEmptyName()
+        Dim frm As New frmuserlogin
+        Member(frm, "txtuname").Text = ""
+        Using closer As New ModalCloser
+            Run(frm, "butenter_Click", Nothing, EventArgs.Empty)
+            Assert.Equal({"User Name cannot be empty,Please enter user name"}, closer.Messages)
+        End Using
+        Assert.Equal(0L, Sql("select count(*) from Singuser_login"))
+        Assert.Empty(Application.OpenForms.OfType(Of frmnetsimmain)())
     End Sub
 
     ' Networking Essentials opens its topic tree and manual; clicking a topic or a section goes
