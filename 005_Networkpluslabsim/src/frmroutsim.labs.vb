@@ -3,10 +3,13 @@ Partial Public Class frmroutsim
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Loads App_path() & expfilepath for the lab manual (loadlab_click1): the load sequence of
-    ''' loadlab_click, ending with the console banner instead of opening another manual.
+    ''' Loads the file of lab lab_name (load_labs.txt) for the lab manual (loadlab_click1): the load
+    ''' sequence of loadlab_click, ending with the console banner instead of opening another manual.
+    ''' The path is looked up again because this window's Load has set expfilepath to its default
+    ''' network.
     ''' </summary>
     Public Sub proctoload_labfrommanual()
+        expfilepath = functoret_labpath()
         Dim lbpath As String = App_path() & expfilepath
         If expfilepath <> "" And File.Exists(lbpath) Then
             Me.Cursor = Cursors.WaitCursor

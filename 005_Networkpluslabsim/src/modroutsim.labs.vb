@@ -58,8 +58,8 @@ Partial Public Module modroutsim
     End Sub
 
     ''' <summary>
-    ''' Loads the lab file of expfilepath (set by the caller from load_labs.txt) into the open
-    ''' simulator. The lab manual that calls it stays the only manual.
+    ''' Loads the file of lab lab_name (load_labs.txt) into the open simulator. The lab manual that
+    ''' calls it stays the only manual.
     ''' </summary>
     Public Sub loadlab_click1()
         Dim frmsim As frmroutsim = functoret_openroutsim()

@@ -78,6 +78,38 @@ Public Class LabsTests
         Return tmr
     End Function
 
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal w As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal n As Integer) As Integer
+    End Function
+
+    ' Makes the simulator the active window, as clicking it does (Xvfb has no window manager), and
+    ' runs its Activated handling; keys then go to its console.
+    Private Shared Sub Activate(ByVal sim As frmroutsim)
+        Dim x11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+        Dim sflags = Flags Or Reflection.BindingFlags.Static
+        Dim hwnd As Object = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd").GetMethod("ObjectFromHandle").Invoke(Nothing, {sim.Handle})
+        XChangeProperty(x11.GetField("DisplayHandle", sflags).GetValue(Nothing), x11.GetField("RootWindow", sflags).GetValue(Nothing),
+                        x11.GetField("_NET_ACTIVE_WINDOW", sflags).GetValue(Nothing), New IntPtr(33), 32, 0, hwnd.GetType().GetField("whole_window", sflags).GetValue(hwnd), 1)
+        Run(sim, "frmroutsim_Activated", sim, EventArgs.Empty)
+        sim.Controls.Find("txtconsole", True)(0).Focus()
+        Idle()
+    End Sub
+
+    Private Shared Sub Idle()
+        For i As Integer = 1 To 8
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Next
+    End Sub
+
+    ' Types a console line and Enter, key by key, as a user does.
+    Private Shared Sub TypeLine(ByVal line As String)
+        For Each ch As Char In line & vbCr
+            SendKeys.Send(If(ch = vbCr, "{ENTER}", ch.ToString()))
+            Idle()
+        Next
+    End Sub
+
     ' The lab manual as the main window's Lab Workout menu opens it.
     Private Shared Function OpenLabManual() As frmlabs
         Dim main As New frmnetsimmain
@@ -338,5 +370,34 @@ Public Class LabsTests
         Dim tv = Tree(OpenLabManual())
         Assert.Equal({Drawing.Color.Black, Drawing.Color.Orange}, tv.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.ForeColor))
         File.Delete(Path.Combine(App_path(), "user_conf", "lab2_2-def.con"))
+    End Sub
+    ' Loading lab 1 from the tree (its dialog's Load Lab) opens the simulator on the lab's network
+    ' with its steps; typing the lab's console answers on R1 advances them and completes the lab,
+    ' whose node then turns green.
+    <Fact>
+    Public Sub LoadALabAndCompleteItByTypingItsAnswers()
+        Dim labs = OpenLabManual()
+        Dim tv = Tree(labs)
+        Using closer As New ModalCloser
+            Using OnDialog("frmviewandloadlab", Sub(d) CType(Member(d, "butloadlab"), Button).PerformClick())
+                ClickNode(labs, tv.Nodes(0).Nodes(0), MouseButtons.Left)
+            End Using
+            Assert.Equal({"Lab has been Successfully loaded into the Simulator"}, closer.Messages)
+        End Using
+        Assert.EndsWith("named destination lab1", labs.adobereader.Text)
+        Dim sim = OpenForm(Of frmroutsim)()
+        Activate(sim)
+        Dim steps() As Label = Member(sim, "txtlabsteps")
+        Assert.Equal("0/2", steps(0).Text)
+        ' Enter starts the console on the lab's first device, R1.
+        TypeLine("")
+        TypeLine("enable")
+        TypeLine("conf t")
+        Assert.Equal("1/2", steps(0).Text)
+        TypeLine("hostname Router1")
+        Assert.Equal("2/2", steps(0).Text)
+        Assert.True(CBool(Sql("select lab_completed from Lab_Exercises where labind=1")))
+        labs.proctochange_forecolorof_particularnode()
+        Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(0).ForeColor)
     End Sub
 End Class
