@@ -219,6 +219,10 @@ Partial Public Class frmroutsim
         retLab.ExecuteNonQuery()
         retLab = New OleDb.OleDbCommand("update Lab_Answers set labsuccess=no where labind=" & gintlabind, con)
         retLab.ExecuteNonQuery()
+        retLab = New OleDb.OleDbCommand("update LabConsole_Answers set userans=no where labind=" & gintlabind, con)
+        retLab.ExecuteNonQuery()
+        retLab = New OleDb.OleDbCommand("update Lab_GUIAnswers set labsuccess=no where labind=" & gintlabind, con)
+        retLab.ExecuteNonQuery()
         proctoreset_currentlab()
     End Sub
     Private Sub fetchconfig_filename_delete(ByVal intlabind As Integer)

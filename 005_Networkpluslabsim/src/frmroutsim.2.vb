@@ -28,6 +28,8 @@ Partial Public Class frmroutsim
                 TableLayoutPanel1.RowStyles(5).Height = 75
                 Panel1.BorderStyle = BorderStyle.FixedSingle
                 lbllabsteps.Visible = True
+                butreset.Visible = True
+                butnext.Visible = True
                 proctoset_txtcontents()
             End If
         End If

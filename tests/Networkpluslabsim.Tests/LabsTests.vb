@@ -371,6 +371,16 @@ Public Class LabsTests
         Assert.Equal({Drawing.Color.Black, Drawing.Color.Orange}, tv.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.ForeColor))
         File.Delete(Path.Combine(App_path(), "user_conf", "lab2_2-def.con"))
     End Sub
+    ' Left-clicks a lab in the manual's tree and presses Load Lab in its dialog; returns the messages.
+    Private Shared Function LoadLab(ByVal labs As frmlabs, ByVal node As TreeNode) As List(Of String)
+        Using closer As New ModalCloser
+            Using OnDialog("frmviewandloadlab", Sub(d) CType(Member(d, "butloadlab"), Button).PerformClick())
+                ClickNode(labs, node, MouseButtons.Left)
+            End Using
+            Return closer.Messages
+        End Using
+    End Function
+
     ' Loading lab 1 from the tree (its dialog's Load Lab) opens the simulator on the lab's network
     ' with its steps; typing the lab's console answers on R1 advances them and completes the lab,
     ' whose node then turns green.
@@ -378,12 +388,7 @@ Public Class LabsTests
     Public Sub LoadALabAndCompleteItByTypingItsAnswers()
         Dim labs = OpenLabManual()
         Dim tv = Tree(labs)
-        Using closer As New ModalCloser
-            Using OnDialog("frmviewandloadlab", Sub(d) CType(Member(d, "butloadlab"), Button).PerformClick())
-                ClickNode(labs, tv.Nodes(0).Nodes(0), MouseButtons.Left)
-            End Using
-            Assert.Equal({"Lab has been Successfully loaded into the Simulator"}, closer.Messages)
-        End Using
+        Assert.Equal({"Lab has been Successfully loaded into the Simulator"}, LoadLab(labs, tv.Nodes(0).Nodes(0)))
         Assert.EndsWith("named destination lab1", labs.adobereader.Text)
         Dim sim = OpenForm(Of frmroutsim)()
         Activate(sim)
@@ -399,5 +404,43 @@ Public Class LabsTests
         Assert.True(CBool(Sql("select lab_completed from Lab_Exercises where labind=1")))
         labs.proctochange_forecolorof_particularnode()
         Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(0).ForeColor)
+    End Sub
+    ' In the simulator: Reset lab starts the lab's steps again, Next lab loads lab 2 (with its
+    ' manual), and loading lab 1 again resumes its last attempt with the steps done in it.
+    <Fact>
+    Public Sub SimulatorResetNextAndLastAttemptedLab()
+        Dim labs = OpenLabManual()
+        LoadLab(labs, Tree(labs).Nodes(0).Nodes(0))
+        Dim sim = OpenForm(Of frmroutsim)()
+        Activate(sim)
+        Dim steps() As Label = Member(sim, "txtlabsteps")
+        TypeLine("")
+        TypeLine("enable")
+        TypeLine("conf t")
+        Assert.Equal("1/2", steps(0).Text)
+        Using closer As New ModalCloser With {.Answer = DialogResult.Yes}
+            CType(Member(sim, "butreset"), Button).PerformClick()
+            Assert.Equal({"Do you want to reset the current lab?", "Lab has been reset to default values"}, closer.Messages)
+        End Using
+        Assert.Equal("0/2", steps(0).Text)
+        Activate(sim)
+        TypeLine("")
+        TypeLine("enable")
+        TypeLine("conf t")
+        Assert.Equal("1/2", steps(0).Text)
+
+        Using closer As New ModalCloser
+            CType(Member(sim, "butnext"), Button).PerformClick()
+            Assert.Equal({"Lab Exercise has been Successfully loaded into the Simulator"}, closer.Messages)
+        End Using
+        Assert.Equal(2, gintlabind)
+        Assert.True(CBool(Sql("select last_attempted from Lab_Exercises where labind=1")))
+        Dim labs2 = Application.OpenForms.OfType(Of frmlabs)().Single(Function(f) f.Visible)
+        Assert.EndsWith("named destination lab2", labs2.adobereader.Text)
+
+        Assert.Equal({"Previous Lab Exercise has been Successfully loaded into the Simulator"}, LoadLab(labs2, Tree(labs2).Nodes(0).Nodes(0)))
+        Activate(sim)
+        Assert.Equal(1, gintlabind)
+        Assert.Equal("1/2", steps(0).Text)
     End Sub
 End Class
