@@ -141,7 +141,7 @@ Public Class LabsTests
     End Sub
 
     ' Help > About and Register open their windows, Contents and Disclaimer call Help.ShowHelp,
-    ' hovering a menu item shows its hint in the status bar.
+    ' hovering a menu item shows its hint in the status bar, Exit refuses while a window is open.
     <Fact>
     Public Sub MainWindowMenusOpenTheirWindowsAndShowHints()
         Dim main As New frmnetsimmain
@@ -160,6 +160,14 @@ Public Class LabsTests
         GetType(ToolStripItem).GetMethod("OnMouseHover", Flags).Invoke(item, {EventArgs.Empty})
         Assert.True(CType(Member(main, "statusBar1"), StatusBar).Visible)
         Assert.Equal("Opens Lab Manual. You will find several pre-defined labs for hands-on practice.", CType(Member(main, "panel1"), StatusBarPanel).Text)
+        ' Exit refuses while the lab manual is open.
+        mnulabmanual = True
+        Run(main, "CreateHandle")
+        Using closer As New ModalCloser
+            CType(Member(main, "mnuexit"), ToolStripMenuItem).PerformClick()
+            Assert.Equal({"Please close all the opened windows before exiting the main window"}, closer.Messages)
+        End Using
+        Assert.False(main.IsDisposed)
         main.Dispose()
     End Sub
 
