@@ -119,11 +119,8 @@ Public Class LabsTests
 
     ' The program exits at once without an argument; with one it opens the database and keeps the
     ' main window up, whose Load has run its SQL (lab_reset cleared) against the shipped database.
-    ' (The test keeps a window of its own, so that the X server does not reset between the runs.)
     <Fact>
     Public Sub ProgramStartsOnlyWithAnArgument()
-        Dim keep As New Form
-        keep.Show()
         Sql("update Lab_Exercises set lab_reset=1")
         con.Close()
         Dim exe As String = Path.Combine(App_path(), "Networkpluslabsim-demo.exe")
