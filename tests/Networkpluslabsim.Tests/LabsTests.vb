@@ -310,6 +310,9 @@ Public Class LabsTests
     <Fact>
     Public Sub UserLoginRefusesAnEmptyName()
         Dim frm As New frmuserlogin
+        frm.Show()
+        ' Its Load makes the product id from the database's code and the drive's serial number.
+        Assert.Matches("^NETPLUSLABSIM-01[0-9]+$", Networkpluslabsim.modroutsim.StrPid)
         Member(frm, "txtuname").Text = ""
         Using closer As New ModalCloser
             Run(frm, "butenter_Click", Nothing, EventArgs.Empty)
@@ -317,6 +320,7 @@ Public Class LabsTests
         End Using
         Assert.Equal(0L, Sql("select count(*) from Singuser_login"))
         Assert.Empty(Application.OpenForms.OfType(Of frmnetsimmain)())
+        frm.Dispose()
     End Sub
 
     ' Networking Essentials opens its topic tree and manual; clicking a topic or a section goes
