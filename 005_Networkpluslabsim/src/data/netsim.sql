@@ -1,3 +1,9 @@
+-- netsim.mdb, the lab simulator's database (an SQLite file made from this text on first open).
+
+-- The product code.
+CREATE TABLE CodeInfo (Product_Name TEXT COLLATE NOCASE, Product_Code TEXT COLLATE NOCASE);
+INSERT INTO CodeInfo VALUES ('netpluswithlabsim', 'NETPLUSLABSIM-01');
+
 -- Simulator core: the default network (R1, SW1, WS1, AP1, Server1) and every table of the
 -- simulator's start and of device configuration. Column order is the order the code reads by
 -- position and dumps with SELECT *; the _def twins have the layout of their live tables.
@@ -241,3 +247,134 @@ CREATE TABLE dev_conntype (dev_name TEXT COLLATE NOCASE NOT NULL, int_name TEXT 
 CREATE TABLE tempnetdes (statusof_netdes BIT NOT NULL);
 CREATE TABLE HsIconCoord (Qid INTEGER NOT NULL, CtlIndex INTEGER NOT NULL, CtlLeft REAL NOT NULL, CtlTop REAL NOT NULL,
   CtlWidth REAL NOT NULL, CtlHeight REAL NOT NULL, CtlPath TEXT NOT NULL DEFAULT '', AnsCor BIT NOT NULL DEFAULT 0);
+
+-- The console's command tree. Level 0 (tblsublabcmds) holds the first word of each command, by
+-- device type (ref = device.dev_index: 1 router, 3 workstation) and mode (commandprompt); each
+-- level k below (tblsublabcmdsk) holds the words that may follow a row one level up
+-- (ref = its tbl_index). "<...>" rows stand for a typed value (syntaxtblecheck); an "end_cmd" row
+-- lets the command end at its parent. The code reads these tables by position: level 0 columns
+-- 0 tbl_index, 2 commandprompt, 3 command, 5 cmd_status, 13 has_sub, 15 commanddesc; levels
+-- 1-9 columns 0 tbl_index, 1 command, 7 has_sub, 9 commanddesc. The fldN columns are read by no code.
+CREATE TABLE tblsublabcmds (tbl_index INTEGER PRIMARY KEY, ref INTEGER, commandprompt TEXT COLLATE NOCASE, command TEXT COLLATE NOCASE, fld4 TEXT, cmd_status BIT, fld6 TEXT, fld7 TEXT, fld8 TEXT, fld9 TEXT, fld10 TEXT, fld11 TEXT, fld12 TEXT, has_sub BIT, fld14 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+CREATE TABLE tblsublabcmds1 (tbl_index INTEGER PRIMARY KEY, command TEXT COLLATE NOCASE, ref INTEGER, fld3 TEXT, fld4 TEXT, fld5 TEXT, fld6 TEXT, has_sub BIT, fld8 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+CREATE TABLE tblsublabcmds2 (tbl_index INTEGER PRIMARY KEY, command TEXT COLLATE NOCASE, ref INTEGER, fld3 TEXT, fld4 TEXT, fld5 TEXT, fld6 TEXT, has_sub BIT, fld8 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+CREATE TABLE tblsublabcmds3 (tbl_index INTEGER PRIMARY KEY, command TEXT COLLATE NOCASE, ref INTEGER, fld3 TEXT, fld4 TEXT, fld5 TEXT, fld6 TEXT, has_sub BIT, fld8 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+CREATE TABLE tblsublabcmds4 (tbl_index INTEGER PRIMARY KEY, command TEXT COLLATE NOCASE, ref INTEGER, fld3 TEXT, fld4 TEXT, fld5 TEXT, fld6 TEXT, has_sub BIT, fld8 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+CREATE TABLE tblsublabcmds5 (tbl_index INTEGER PRIMARY KEY, command TEXT COLLATE NOCASE, ref INTEGER, fld3 TEXT, fld4 TEXT, fld5 TEXT, fld6 TEXT, has_sub BIT, fld8 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+CREATE TABLE tblsublabcmds6 (tbl_index INTEGER PRIMARY KEY, command TEXT COLLATE NOCASE, ref INTEGER, fld3 TEXT, fld4 TEXT, fld5 TEXT, fld6 TEXT, has_sub BIT, fld8 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+CREATE TABLE tblsublabcmds7 (tbl_index INTEGER PRIMARY KEY, command TEXT COLLATE NOCASE, ref INTEGER, fld3 TEXT, fld4 TEXT, fld5 TEXT, fld6 TEXT, has_sub BIT, fld8 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+CREATE TABLE tblsublabcmds8 (tbl_index INTEGER PRIMARY KEY, command TEXT COLLATE NOCASE, ref INTEGER, fld3 TEXT, fld4 TEXT, fld5 TEXT, fld6 TEXT, has_sub BIT, fld8 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+CREATE TABLE tblsublabcmds9 (tbl_index INTEGER PRIMARY KEY, command TEXT COLLATE NOCASE, ref INTEGER, fld3 TEXT, fld4 TEXT, fld5 TEXT, fld6 TEXT, has_sub BIT, fld8 TEXT, commanddesc TEXT NOT NULL DEFAULT '');
+INSERT INTO tblsublabcmds (tbl_index, ref, commandprompt, command, cmd_status, has_sub, commanddesc) VALUES
+ (1, 1, '>', 'enable', 1, 0, 'Turn on privileged commands'),
+ (2, 1, '>', 'exit', 1, 0, 'Exit from the EXEC'),
+ (3, 1, '>', 'ping', 1, 1, 'Send echo messages'),
+ (4, 1, '#', 'configure', 1, 1, 'Enter configuration mode'),
+ (5, 1, '#', 'disable', 1, 0, 'Turn off privileged commands'),
+ (6, 1, '#', 'exit', 1, 0, 'Exit from the EXEC'),
+ (7, 1, '#', 'ping', 1, 1, 'Send echo messages'),
+ (8, 1, '#', 'show', 1, 1, 'Show running system information'),
+ (9, 1, '(config)#', 'enable', 1, 1, 'Modify enable password parameters'),
+ (10, 1, '(config)#', 'end', 1, 0, 'Exit from configure mode'),
+ (11, 1, '(config)#', 'exit', 1, 0, 'Exit from configure mode'),
+ (12, 1, '(config)#', 'hostname', 1, 1, 'Set system''s network name'),
+ (13, 1, '(config)#', 'interface', 1, 1, 'Select an interface to configure'),
+ (14, 1, '(config-if)#', 'end', 1, 0, 'Exit to privileged EXEC mode'),
+ (15, 1, '(config-if)#', 'exit', 1, 0, 'Exit from interface configuration mode'),
+ (16, 1, '(config-if)#', 'ip', 1, 1, 'Interface Internet Protocol config commands'),
+ (17, 1, '(config-if)#', 'no', 1, 1, 'Negate a command or set its defaults'),
+ (18, 1, '(config-if)#', 'shutdown', 1, 0, 'Shutdown the selected interface'),
+ (19, 3, ':', 'arp', 1, 1, 'Display the address resolution table'),
+ (20, 3, ':', 'ipconfig', 1, 1, 'Display IP configuration'),
+ (21, 3, ':', 'netstat', 1, 0, 'Display network connections'),
+ (22, 3, ':', 'ping', 1, 1, 'Send echo request');
+INSERT INTO tblsublabcmds1 (tbl_index, command, ref, has_sub, commanddesc) VALUES
+ (101, '<A.B.C.D>', 3, 0, 'Ping destination address'),
+ (102, 'terminal', 4, 0, 'Configure from the terminal'),
+ (103, '<A.B.C.D>', 7, 0, 'Ping destination address'),
+ (104, 'running-config', 8, 0, 'Current operating configuration'),
+ (105, 'password', 9, 1, 'Assign the privileged level password'),
+ (106, 'secret', 9, 1, 'Assign the privileged level secret'),
+ (107, '<WORD>', 12, 0, 'This system''s network name'),
+ (108, 'fastethernet', 13, 1, 'FastEthernet IEEE 802.3'),
+ (109, 'address', 16, 1, 'Set the IP address of an interface'),
+ (110, 'shutdown', 17, 0, 'Shutdown the selected interface'),
+ (111, '-a', 19, 0, 'Display the current ARP entries'),
+ (112, '/all', 20, 0, 'Display full configuration information'),
+ (113, '/release', 20, 0, 'Release the IPv4 address'),
+ (114, '/renew', 20, 0, 'Renew the IPv4 address'),
+ (115, 'end_cmd', 20, 0, ''),
+ (116, '<A.B.C.D>', 22, 0, 'Destination IP address');
+INSERT INTO tblsublabcmds2 (tbl_index, command, ref, has_sub, commanddesc) VALUES
+ (201, '<WORD>', 105, 0, 'The privileged level password'),
+ (202, '<WORD>', 106, 0, 'The privileged level secret'),
+ (203, '<slot/port>', 108, 0, 'FastEthernet interface number'),
+ (204, '<A.B.C.D>', 109, 1, 'IP address');
+INSERT INTO tblsublabcmds3 (tbl_index, command, ref, has_sub, commanddesc) VALUES
+ (301, '<A.B.C.D>', 204, 0, 'IP subnet mask');
+
+-- The device windows' tables: workstation IPv4 properties, access point and DHCP server.
+-- One row per device, keyed by the device's column name in the variables table (deviceused).
+-- Column order = the order the save/load files write them (SELECT *), "UA" = unassigned.
+CREATE TABLE pcipv4prop (hostname TEXT COLLATE NOCASE, ipadd TEXT COLLATE NOCASE, macaddr TEXT COLLATE NOCASE, ipautomatic BIT, subnetmask TEXT COLLATE NOCASE, def_gateway TEXT COLLATE NOCASE, dnsautomatic BIT, dns1 TEXT COLLATE NOCASE, dns2 TEXT COLLATE NOCASE);
+CREATE TABLE pcwirelessconf (hostname TEXT COLLATE NOCASE, ssid TEXT COLLATE NOCASE, sec_mode TEXT COLLATE NOCASE, sec_key TEXT COLLATE NOCASE);
+CREATE TABLE accpoint_setup_staticip (localip_add TEXT COLLATE NOCASE, local_subnetmask TEXT COLLATE NOCASE, def_gateway TEXT COLLATE NOCASE, dhcp_startadd TEXT COLLATE NOCASE, max_dhcpusers INTEGER, client_leasetime INTEGER, staticdns1 TEXT COLLATE NOCASE, staticdns2 TEXT COLLATE NOCASE, hostname TEXT COLLATE NOCASE, interfacetype TEXT COLLATE NOCASE, dhcpmacadd TEXT COLLATE NOCASE, router_macadd TEXT COLLATE NOCASE, router_name TEXT COLLATE NOCASE, host_name TEXT COLLATE NOCASE, domain_name TEXT COLLATE NOCASE);
+CREATE TABLE accpoint_setup_autoconfdhcp (localip_add TEXT COLLATE NOCASE, local_subnetmask TEXT COLLATE NOCASE, dhcp_startadd TEXT COLLATE NOCASE, max_dhcpusers INTEGER, client_leasetime INTEGER, staticdns1 TEXT COLLATE NOCASE, staticdns2 TEXT COLLATE NOCASE, hostname TEXT COLLATE NOCASE, interfacetype TEXT COLLATE NOCASE, dhcpmacadd TEXT COLLATE NOCASE, router_macadd TEXT COLLATE NOCASE, router_name TEXT COLLATE NOCASE, host_name TEXT COLLATE NOCASE, domain_name TEXT COLLATE NOCASE);
+CREATE TABLE accpoint_macfilter (devname TEXT COLLATE NOCASE, clientmacaddr TEXT COLLATE NOCASE, permit BIT, deny BIT);
+CREATE TABLE accpoint_wireless (hostname TEXT COLLATE NOCASE, wireless_conf TEXT COLLATE NOCASE, netw_mode TEXT COLLATE NOCASE, ssid TEXT COLLATE NOCASE, channel TEXT COLLATE NOCASE, ssid_broadcast BIT, sec_mode TEXT COLLATE NOCASE, sec_key TEXT COLLATE NOCASE, macfilter_enabled BIT, macfilter_mode TEXT COLLATE NOCASE);
+CREATE TABLE dhcpserver_tbl (hostname TEXT COLLATE NOCASE, serv_ipadd TEXT COLLATE NOCASE, serv_subnetmask TEXT COLLATE NOCASE, serv_defgateway TEXT COLLATE NOCASE, start_ipadd TEXT COLLATE NOCASE, end_ipadd TEXT COLLATE NOCASE, subnetmask TEXT COLLATE NOCASE, def_gateway TEXT COLLATE NOCASE, dns1 TEXT COLLATE NOCASE, dns2 TEXT COLLATE NOCASE);
+CREATE TABLE dhcp_userlogin (username TEXT COLLATE NOCASE, passwd TEXT COLLATE NOCASE, hostname TEXT COLLATE NOCASE);
+
+-- Labs, lab answers, lab profiles and users. Column order is the order the code reads by position.
+-- Lab_Exercises: 0 labind, 1 labname (= labs-sim.txt labname), 2 named destination in the manual,
+-- 3 lab file under labs\, 6 lab_completed (Modsaveconf reads it by position), 7 lab_conf_filename,
+-- 8 lab_bookmarked, 9 labtype (CG, DT1, DT2, DT3, HS or CP; fetchlabtypefromtable).
+CREATE TABLE Lab_Exercises (labind INTEGER PRIMARY KEY, labname TEXT COLLATE NOCASE NOT NULL, lab_namedest TEXT COLLATE NOCASE NOT NULL, labexpfilename TEXT COLLATE NOCASE NOT NULL, last_attempted BIT NOT NULL DEFAULT 0, lab_reset BIT NOT NULL DEFAULT 0, lab_completed BIT NOT NULL DEFAULT 0, lab_conf_filename TEXT COLLATE NOCASE NOT NULL DEFAULT 'NA', lab_bookmarked BIT NOT NULL DEFAULT 0, labtype TEXT COLLATE NOCASE NOT NULL DEFAULT 'CG');
+-- One row per device of a lab; labtype 'console' or 'gui' picks the answer table.
+CREATE TABLE Lab_Answers (labind INTEGER, devname TEXT COLLATE NOCASE, devtype TEXT COLLATE NOCASE, labsuccess BIT NOT NULL DEFAULT 0, labtype TEXT COLLATE NOCASE);
+-- One row per console line the lab expects: column 3, 2 and 1 joined (device, prompt, command).
+CREATE TABLE LabConsole_Answers (labind INTEGER, command TEXT COLLATE NOCASE, prompt TEXT COLLATE NOCASE, devprefix TEXT COLLATE NOCASE, devname TEXT COLLATE NOCASE, userans BIT NOT NULL DEFAULT 0);
+-- One row per step done in a device window (set by those windows).
+CREATE TABLE Lab_GUIAnswers (labind INTEGER, devname TEXT COLLATE NOCASE, devtype TEXT COLLATE NOCASE, stepvalue TEXT COLLATE NOCASE, labtype TEXT COLLATE NOCASE, labsuccess BIT NOT NULL DEFAULT 0);
+-- User lab profiles; a lab_conf row per (profile, enabled lab) keeps that profile's lab status.
+CREATE TABLE lab_profconfig (profind INTEGER PRIMARY KEY AUTOINCREMENT, profname TEXT COLLATE NOCASE UNIQUE, showanswer BIT NOT NULL DEFAULT 0, verifyans BIT NOT NULL DEFAULT 0, viewlab BIT NOT NULL DEFAULT 1, userprof BIT NOT NULL DEFAULT 1);
+CREATE TABLE lab_conf (profind INTEGER, labind INTEGER, last_attempted BIT NOT NULL DEFAULT 0, lab_completed BIT NOT NULL DEFAULT 0, lab_bookmarked BIT NOT NULL DEFAULT 0, lab_reset BIT NOT NULL DEFAULT 0, lab_conf_filename TEXT COLLATE NOCASE NOT NULL DEFAULT 'UA', PRIMARY KEY (profind, labind));
+-- Control panel labs: 1 the expected answer, 2 the user's answer.
+CREATE TABLE labcpex_answers (labind INTEGER, labanswers TEXT COLLATE NOCASE NOT NULL DEFAULT 'NA', labuseranswers TEXT COLLATE NOCASE NOT NULL DEFAULT 'NA');
+-- The demo's copies, touched by backup and restore only.
+CREATE TABLE Lab_DemoExercises (labind INTEGER PRIMARY KEY, labname TEXT COLLATE NOCASE NOT NULL, lab_namedest TEXT COLLATE NOCASE NOT NULL, labexpfilename TEXT COLLATE NOCASE NOT NULL, last_attempted BIT NOT NULL DEFAULT 0, lab_reset BIT NOT NULL DEFAULT 0, lab_completed BIT NOT NULL DEFAULT 0, lab_conf_filename TEXT COLLATE NOCASE NOT NULL DEFAULT 'NA', lab_bookmarked BIT NOT NULL DEFAULT 0, labtype TEXT COLLATE NOCASE NOT NULL DEFAULT 'CG');
+CREATE TABLE Lab_DemoAnswers (labind INTEGER, devname TEXT COLLATE NOCASE, devtype TEXT COLLATE NOCASE, labsuccess BIT NOT NULL DEFAULT 0, labtype TEXT COLLATE NOCASE);
+CREATE TABLE LabConsole_DemoAnswers (labind INTEGER, command TEXT COLLATE NOCASE, prompt TEXT COLLATE NOCASE, devprefix TEXT COLLATE NOCASE, devname TEXT COLLATE NOCASE, userans BIT NOT NULL DEFAULT 0);
+CREATE TABLE Lab_DemoGUIAnswers (labind INTEGER, devname TEXT COLLATE NOCASE, devtype TEXT COLLATE NOCASE, stepvalue TEXT COLLATE NOCASE, labtype TEXT COLLATE NOCASE, labsuccess BIT NOT NULL DEFAULT 0);
+-- Drag-and-drop labs (cleared by "reset all labs").
+CREATE TABLE dragndrop_matchtype1 (QID INTEGER, AnsSrno INTEGER, Question TEXT COLLATE NOCASE, AnsSel INTEGER DEFAULT 0, AnsRand INTEGER DEFAULT 0, AnsCor BIT NOT NULL DEFAULT 0, Quesctlvisible BIT NOT NULL DEFAULT 1, AnsCtlVisible BIT NOT NULL DEFAULT 1);
+CREATE TABLE dragndrop_matchtype2 (Qid INTEGER, AnsInd INTEGER, Answer TEXT COLLATE NOCASE, AnsSel TEXT COLLATE NOCASE);
+CREATE TABLE dragndrop_imagetext (QID INTEGER, AnsSrNo INTEGER, Answer TEXT COLLATE NOCASE, AnsSel INTEGER DEFAULT 0, AnsRnd INTEGER DEFAULT 0, dispcoranssrno INTEGER DEFAULT 0, AnsCtlVisible BIT NOT NULL DEFAULT 1);
+-- Users who logged in, and the lab configuration administrators (frmadminlogin).
+CREATE TABLE Singuser_login (id INTEGER PRIMARY KEY AUTOINCREMENT, User_Name TEXT COLLATE NOCASE);
+CREATE TABLE admin_login (username TEXT COLLATE NOCASE, passwd TEXT);
+
+-- Three console labs in two sections (labs-sim.txt); their files are in labs\.
+INSERT INTO Lab_Exercises (labind, labname, lab_namedest, labexpfilename) VALUES (1, 'Lab 1: Router host name', 'lab1', 'lab1.exp');
+INSERT INTO Lab_Exercises (labind, labname, lab_namedest, labexpfilename) VALUES (2, 'Lab 2: Router privileged mode', 'lab2', 'lab2.exp');
+INSERT INTO Lab_Exercises (labind, labname, lab_namedest, labexpfilename) VALUES (3, 'Lab 3: Switch host name', 'lab3', 'lab3.exp');
+INSERT INTO Lab_Answers VALUES (1, 'R1', 'router', 0, 'console');
+INSERT INTO Lab_Answers VALUES (2, 'R1', 'router', 0, 'console');
+INSERT INTO Lab_Answers VALUES (3, 'SW1', 'switch', 0, 'console');
+INSERT INTO LabConsole_Answers VALUES (1, 'configure terminal', '#', 'R1', 'R1', 0);
+INSERT INTO LabConsole_Answers VALUES (1, 'hostname Router1', '(config)#', 'R1', 'R1', 0);
+INSERT INTO LabConsole_Answers VALUES (2, 'enable', '>', 'R1', 'R1', 0);
+INSERT INTO LabConsole_Answers VALUES (3, 'configure terminal', '#', 'SW1', 'SW1', 0);
+INSERT INTO LabConsole_Answers VALUES (3, 'hostname Switch1', '(config)#', 'SW1', 'SW1', 0);
+INSERT INTO Lab_GUIAnswers VALUES (3, 'SW1', 'switch', 'NA', 'gui', 0);
+INSERT INTO labcpex_answers VALUES (3, 'NA', 'NA');
+-- A user profile with labs 1 and 2, and one administrator.
+INSERT INTO lab_profconfig (profname, showanswer, verifyans, viewlab, userprof) VALUES ('Student', 0, 0, 1, 1);
+INSERT INTO lab_conf (profind, labind) VALUES (1, 1);
+INSERT INTO lab_conf (profind, labind) VALUES (1, 2);
+INSERT INTO admin_login VALUES ('admin', 'admin');
+INSERT INTO Lab_DemoExercises SELECT * FROM Lab_Exercises;
+INSERT INTO Lab_DemoAnswers SELECT * FROM Lab_Answers;
+INSERT INTO LabConsole_DemoAnswers SELECT * FROM LabConsole_Answers;
+INSERT INTO Lab_DemoGUIAnswers SELECT * FROM Lab_GUIAnswers;
+

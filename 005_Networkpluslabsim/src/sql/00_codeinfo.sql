@@ -1,2 +1,0 @@
-CREATE TABLE CodeInfo (Product_Name TEXT COLLATE NOCASE, Product_Code TEXT COLLATE NOCASE);
-INSERT INTO CodeInfo VALUES ('netpluswithlabsim', 'NETPLUSLABSIM-01');
