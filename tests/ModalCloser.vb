@@ -29,6 +29,14 @@ Public Class ModalCloser
         Return If(fld Is Nothing, frm.Text, CStr(fld.GetValue(frm)))
     End Function
 
+    ' Does the action while answering its message boxes with answer; gives their texts.
+    Public Shared Function Shown(ByVal action As Action, Optional ByVal answer As DialogResult = DialogResult.OK) As List(Of String)
+        Using closer As New ModalCloser With {.Answer = answer}
+            action()
+            Return closer.Messages
+        End Using
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Stop()
         timer.Dispose()

@@ -2,9 +2,8 @@
 Public Class UpdateTests
     ' Clicks File > Check for Updates on the chooser and returns the messages it showed.
     Private Shared Function check_updates(ByVal answer As DialogResult) As List(Of String)
-        Using closer As New ModalCloser With {.Answer = answer}, frm As New frmexnetsim
-            frm.mnucheckforupdates.PerformClick()
-            Return closer.Messages
+        Using frm As New frmexnetsim
+            Return ModalCloser.Shown(AddressOf frm.mnucheckforupdates.PerformClick, answer)
         End Using
     End Function
 

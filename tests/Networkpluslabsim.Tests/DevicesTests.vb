@@ -8,31 +8,17 @@ Public Class DevicesTests
         Next
     End Sub
 
-    ' The program's OleDb stand-in (System.Data has classes of the same names).
-    Private Shared Function Command(ByVal sql As String) As Object
-        Return Activator.CreateInstance(con.GetType().Assembly.GetType("System.Data.OleDb.OleDbCommand"), sql, con)
-    End Function
-
-    Private Shared Function Query(ByVal sql As String) As List(Of Object())
-        Dim rows As New List(Of Object())
-        Dim dr As Object = Command(sql).ExecuteReader()
-        While dr.Read()
-            rows.Add(Enumerable.Range(0, dr.FieldCount).Select(Function(i) dr(i)).ToArray())
-        End While
-        Return rows
-    End Function
-
     ' Raises the key press a typed character gives; True when the box lets it through.
     Private Shared Function KeyAccepted(ByVal txt As TextBox, ByVal ch As Char) As Boolean
         Dim e As New KeyPressEventArgs(ch)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(txt, {e})
+        Run(txt, "OnKeyPress", e)
         Return Not e.Handled
     End Function
 
-    Private Shared Function OpenAccessPoint() As frmaccesspoint
-        deviceused = "AP1"
-        blnisfrunning = True
-        Dim frm As New frmaccesspoint
+    ' A device's window, as the diagram click opens it.
+    Private Shared Function Open(Of T As {Form, New})(ByVal strdev As String) As T
+        deviceused = strdev : blnisfrunning = True : riptbl = "route_ip" : rdevtble = "rout_dev"
+        Dim frm As New T
         frm.Show()
         Return frm
     End Function
@@ -40,7 +26,7 @@ Public Class DevicesTests
     <Fact>
     Public Sub AccessPointStaticSetupIsSavedCancelledAndReopened()
         TestDb.Fresh()
-        Dim frm As frmaccesspoint = OpenAccessPoint()
+        Dim frm = Open(Of frmaccesspoint)("AP1")
         Assert.Equal("Automatic Configuration - DHCP", frm.cmbbasicsetup.Text)
         frm.cmbbasicsetup.SelectedIndex = 1
         TypeIp("200.1.1.2", frm.txtsetuplocalip1, frm.txtsetuplocalip2, frm.txtsetuplocalip3, frm.txtsetuplocalip4)
@@ -58,7 +44,7 @@ Public Class DevicesTests
         frm.Close()
         Assert.False(blnisfrunning)
 
-        frm = OpenAccessPoint()
+        frm = Open(Of frmaccesspoint)("AP1")
         Assert.Equal("Static IP", frm.cmbbasicsetup.Text)
         Assert.Equal({"200", "1", "1", "1"}, {frm.txtsetupgateway1.Text, frm.txtsetupgateway2.Text, frm.txtsetupgateway3.Text, frm.txtsetupgateway4.Text})
         Assert.True(frm.rdodhcpenable.Checked)
@@ -75,7 +61,7 @@ Public Class DevicesTests
     <Fact>
     Public Sub AccessPointAddressBoxesTakeDigitsAndRefuseOctetsOver255()
         TestDb.Fresh()
-        Dim frm As frmaccesspoint = OpenAccessPoint()
+        Dim frm = Open(Of frmaccesspoint)("AP1")
         Using closer As New ModalCloser
             Assert.Equal({False, False, True}, "a.1".Select(Function(c) KeyAccepted(frm.txtsetupgateway1, c)))
             frm.txtsetupgateway1.Text = "300"
@@ -93,7 +79,7 @@ Public Class DevicesTests
     <Fact>
     Public Sub AccessPointWirelessPagesSaveAndReopen()
         TestDb.Fresh()
-        Dim frm As frmaccesspoint = OpenAccessPoint()
+        Dim frm = Open(Of frmaccesspoint)("AP1")
         frm.butwireless.PerformClick()
         Assert.True(frm.wirelesstablepanellayout.Visible And Not frm.basicsetuptablepanellayout.Visible)
         frm.rdowiremanual.Checked = True
@@ -114,7 +100,7 @@ Public Class DevicesTests
         frm.butwirelesssave.PerformClick()
         frm.Close()
 
-        frm = OpenAccessPoint()
+        frm = Open(Of frmaccesspoint)("AP1")
         Assert.Equal({"labnet", "6- 2.437GHz", "WPA2 - PSK", "secret12"}, {frm.txtssidname.Text, frm.cmbwirelesschannel.Text, frm.cmbsecmode.Text, frm.txtweppassword.Text})
         Assert.True(frm.rdowiremanual.Checked And frm.rdossidenable.Checked And frm.rdowiremacenable.Checked And frm.rdomacprevent.Checked)
         frm.Close()
@@ -123,14 +109,14 @@ Public Class DevicesTests
     <Fact>
     Public Sub MacFilterListRoundTrip()
         TestDb.Fresh()
-        Dim frm As frmaccesspoint = OpenAccessPoint()
+        Dim frm = Open(Of frmaccesspoint)("AP1")
         frm.butwireless.PerformClick()
         frm.WirelessStepThreeButton.PerformClick()
         frm.rdowiremacenable.Checked = True
         frm.rdomacpermit.Checked = True
         For pass As Integer = 1 To 2
             frm.buteditmacfilter.PerformClick()
-            Dim lst As frmmacaddfilterlist = Application.OpenForms.OfType(Of frmmacaddfilterlist)().Single()
+            Dim lst As frmmacaddfilterlist = OpenForm(Of frmmacaddfilterlist)()
             If pass = 2 Then Assert.Equal({"00A0.c914.1111", "", "00A0.c914.3333"}, {lst.Panel1.Controls("txtmac1").Text, lst.Panel1.Controls("txtmac2").Text, lst.Panel1.Controls("txtmac3").Text})
             lst.Panel1.Controls("txtmac1").Text = "00A0.c914.1111"
             lst.Panel1.Controls("txtmac3").Text = "00A0.c914.3333"
@@ -141,7 +127,7 @@ Public Class DevicesTests
         Assert.Equal({"00A0.c914.1111", True, False}, rows(0))
         ' Cancel leaves the saved list.
         frm.buteditmacfilter.PerformClick()
-        Dim lst2 As frmmacaddfilterlist = Application.OpenForms.OfType(Of frmmacaddfilterlist)().Single()
+        Dim lst2 As frmmacaddfilterlist = OpenForm(Of frmmacaddfilterlist)()
         lst2.Panel1.Controls("txtmac1").Text = ""
         lst2.butcancel.PerformClick()
         Assert.Equal("00A0.c914.1111", Query("select clientmacaddr from accpoint_macfilter").First()(0))
@@ -151,11 +137,11 @@ Public Class DevicesTests
     <Fact>
     Public Sub DhcpClientTableShowsTheAutomaticClients()
         TestDb.Fresh()
-        Command("insert into pcipv4prop(hostname,ipadd,macaddr,ipautomatic) values ('WS1','192.168.1.100','00A0.c914.f5c5',1)").ExecuteNonQuery()
-        Command("insert into pcipv4prop(hostname,ipadd,macaddr,ipautomatic) values ('WS2','10.0.0.5','00A0.c914.b0a5',0)").ExecuteNonQuery()
-        Dim frm As frmaccesspoint = OpenAccessPoint()
+        Exec("insert into pcipv4prop(hostname,ipadd,macaddr,ipautomatic) values ('WS1','192.168.1.100','00A0.c914.f5c5',1)")
+        Exec("insert into pcipv4prop(hostname,ipadd,macaddr,ipautomatic) values ('WS2','10.0.0.5','00A0.c914.b0a5',0)")
+        Dim frm = Open(Of frmaccesspoint)("AP1")
         frm.butdhcpclienttable.PerformClick()
-        Dim tbl As frmdhcpclienttable = Application.OpenForms.OfType(Of frmdhcpclienttable)().Single()
+        Dim tbl As frmdhcpclienttable = OpenForm(Of frmdhcpclienttable)()
         Assert.Equal(1, tbl.datagrddhcpclienttable.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
         Assert.Equal("192.168.1.100", tbl.datagrddhcpclienttable.Rows(0).Cells(1).Value)
         tbl.Button1.PerformClick()
@@ -163,18 +149,10 @@ Public Class DevicesTests
         frm.Close()
     End Sub
 
-    Private Shared Function OpenDhcpServer() As frmdhcpserver
-        deviceused = "Server1"
-        blnisfrunning = True
-        Dim frm As New frmdhcpserver
-        frm.Show()
-        Return frm
-    End Function
-
     <Fact>
     Public Sub DhcpServerSettingsAndLoginAreSavedAndReopened()
         TestDb.Fresh()
-        Dim frm As frmdhcpserver = OpenDhcpServer()
+        Dim frm = Open(Of frmdhcpserver)("Server1")
         TypeIp("192.168.1.2", frm.txtservipadd1, frm.txtservipadd2, frm.txtservipadd3, frm.txtservipadd4)
         TypeIp("192.168.1.100", frm.txtstartipadd1, frm.txtstartipadd2, frm.txtstartipadd3, frm.txtstartipadd4)
         TypeIp("192.168.1.150", frm.txtendipadd1, frm.txtendipadd2, frm.txtendipadd3, frm.txtendipadd4)
@@ -186,13 +164,13 @@ Public Class DevicesTests
         Assert.False(blnisfrunning)
         Assert.Equal({"Server1", "192.168.1.2", "UA", "UA", "192.168.1.100", "192.168.1.150", "255.255.255.0", "UA", "UA", "UA"}, Query("select * from dhcpserver_tbl").Single())
 
-        frm = OpenDhcpServer()
+        frm = Open(Of frmdhcpserver)("Server1")
         Assert.Equal({"192", "168", "1", "150"}, {frm.txtendipadd1.Text, frm.txtendipadd2.Text, frm.txtendipadd3.Text, frm.txtendipadd4.Text})
         Assert.Equal({"admin", "cisco"}, {frm.txtusername.Text, frm.txtpassword.Text})
         ' A changed password replaces the user's; Cancel keeps the tables as they were.
         frm.txtpassword.Text = "newpass"
         frm.butok.PerformClick()
-        frm = OpenDhcpServer()
+        frm = Open(Of frmdhcpserver)("Server1")
         frm.txtstartipadd4.Text = "120"
         frm.butcancel.PerformClick()
         Assert.Equal("192.168.1.100", Query("select start_ipadd from dhcpserver_tbl").Single()(0))
@@ -202,33 +180,21 @@ Public Class DevicesTests
     <Fact>
     Public Sub DhcpServerRefusesAnOctetOver255()
         TestDb.Fresh()
-        Dim frm As frmdhcpserver = OpenDhcpServer()
+        Dim frm = Open(Of frmdhcpserver)("Server1")
         TypeIp("192.168.1.256", frm.txtstartipadd1, frm.txtstartipadd2, frm.txtstartipadd3, frm.txtstartipadd4)
-        Using closer As New ModalCloser
-            frm.butok.PerformClick()
-            Assert.Equal({"Invalid ip address,please enter the value between 0-255"}, closer.Messages)
-        End Using
+        Assert.Equal({"Invalid ip address,please enter the value between 0-255"}, ModalCloser.Shown(AddressOf frm.butok.PerformClick))
         Assert.False(frm.IsDisposed)
         Assert.Same(frm.TabPage2, frm.TabControl1.SelectedTab)
         Assert.Empty(Query("select * from dhcpserver_tbl"))
         frm.Close()
     End Sub
 
-    Private Shared Function OpenIpv4Properties() As frmipv4properties
-        deviceused = "WS1"
-        riptbl = "route_ip"
-        rdevtble = "rout_dev"
-        Dim frm As New frmipv4properties
-        frm.Show()
-        Return frm
-    End Function
-
     <Fact>
     Public Sub Ipv4PropertiesSaveAStaticAddressToThePcAndItsInterface()
         TestDb.Fresh()
-        Command("insert into rout_dev(dev_no,dev_name) values (2,'WS1')").ExecuteNonQuery()
-        Command("insert into route_ip(int_name,ref,rip_index) values ('ethernet0',2,2)").ExecuteNonQuery()
-        Dim frm As frmipv4properties = OpenIpv4Properties()
+        Exec("insert into rout_dev(dev_no,dev_name) values (2,'WS1')")
+        Exec("insert into route_ip(int_name,ref,rip_index) values ('ethernet0',2,2)")
+        Dim frm = Open(Of frmipv4properties)("WS1")
         Assert.True(frm.rdoipautomatic.Checked And Not frm.txtipadd1.Enabled)
         frm.rdoipstatic.Checked = True
         Assert.True(frm.rdodnsstatic.Checked And frm.txtipadd1.Enabled)
@@ -239,7 +205,7 @@ Public Class DevicesTests
         Assert.Equal({"WS1", "192.168.1.10", "UA", False, "255.255.255.0", "192.168.1.1", False, "UA", "UA"}, Query("select * from pcipv4prop").Single())
         Assert.Equal({"192.168.1.10", "255.255.255.0"}, Query("select ip,mask from route_ip where ref=2").Single())
 
-        frm = OpenIpv4Properties()
+        frm = Open(Of frmipv4properties)("WS1")
         Assert.True(frm.rdoipstatic.Checked)
         Assert.Equal("10", frm.txtipadd4.Text)
         frm.rdoipautomatic.Checked = True
@@ -253,25 +219,22 @@ Public Class DevicesTests
     Public Sub DiagramClickOpensTheDeviceWindows()
         TestDb.Fresh()
         blnisfrunning = False
-        Dim main As New frmnetsimmain
-        CType(CType(main.Controls.Find("MenuStrip1", True)(0), MenuStrip).Items("mnusim"), ToolStripMenuItem).DropDownItems("mnunetsim").PerformClick()
-        Dim sim As frmroutsim = Application.OpenForms.OfType(Of frmroutsim)().Single()
-        Dim click = Sub(x As Integer, y As Integer) GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sim.NetworkDiagramPicture, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+        Dim sim = OpenFromMenu(Of frmroutsim)("mnunetsim")
+        Dim click = Sub(x As Integer, y As Integer) ClickDiagram(sim, x, y)
         click(340, 145)
-        Dim ap As frmaccesspoint = Application.OpenForms.OfType(Of frmaccesspoint)().Single()
+        Dim ap As frmaccesspoint = OpenForm(Of frmaccesspoint)()
         Assert.True(sim.txtconsole.ReadOnly)
         click(420, 45)
         Assert.Empty(Application.OpenForms.OfType(Of frmdhcpserver)())
         ap.Close()
         Assert.False(sim.txtconsole.ReadOnly)
         click(420, 45)
-        Application.OpenForms.OfType(Of frmdhcpserver)().Single().Close()
+        OpenForm(Of frmdhcpserver)().Close()
         click(160, 145)
         Assert.Equal("WS1", deviceused)
-        Application.OpenForms.OfType(Of frmipv4properties)().Single().Close()
+        OpenForm(Of frmipv4properties)().Close()
         Assert.False(blnisfrunning)
         sim.Dispose()
-        main.Dispose()
     End Sub
 
     ' ipconfig on the workstation (the console's proctodisp_ipconfigall) shows what its IPv4
@@ -280,19 +243,19 @@ Public Class DevicesTests
     <Fact>
     Public Sub IpconfigShowsTheSavedPropertiesAndRenewTakesTheServersRange()
         TestDb.Fresh()
-        Dim frm As frmipv4properties = OpenIpv4Properties()
+        Dim frm = Open(Of frmipv4properties)("WS1")
         frm.rdoipstatic.Checked = True
         TypeIp("192.168.1.10", frm.txtipadd1, frm.txtipadd2, frm.txtipadd3, frm.txtipadd4)
         TypeIp("255.255.255.0", frm.txtsubmask1, frm.txtsubmask2, frm.txtsubmask3, frm.txtsubmask4)
         frm.butok.PerformClick()
         Assert.Contains("IP Address. . . . . . . . . . . . : 192.168.1.10", proctodisp_ipconfigall())
 
-        Dim srv As frmdhcpserver = OpenDhcpServer()
+        Dim srv = Open(Of frmdhcpserver)("Server1")
         TypeIp("192.168.1.100", srv.txtstartipadd1, srv.txtstartipadd2, srv.txtstartipadd3, srv.txtstartipadd4)
         TypeIp("192.168.1.150", srv.txtendipadd1, srv.txtendipadd2, srv.txtendipadd3, srv.txtendipadd4)
         TypeIp("255.255.255.0", srv.txtsubmask1, srv.txtsubmask2, srv.txtsubmask3, srv.txtsubmask4)
         srv.butok.PerformClick()
-        frm = OpenIpv4Properties()
+        frm = Open(Of frmipv4properties)("WS1")
         frm.rdoipautomatic.Checked = True
         frm.butok.PerformClick()
         Assert.Contains("IP Address. . . . . . . . . . . . : 192.168.1.100", proctodisp_ipconfigrenew())

@@ -3,12 +3,10 @@
 Public Class LabsTests
     Implements IDisposable
 
-    Private Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-
     Public Sub New()
         TestDb.Fresh()
         mnulabmanual = False : from_exlabs = False : blnisfrunning = False : gintlabind = 0 : lab_name = "" : strparentnode = ""
-        Saveconf("blnconfiglabopen") = False : Saveconf("gstrlabprofile") = "" : Saveconf("IsProfileLoading") = False
+        Modsaveconf.blnconfiglabopen = False : Modsaveconf.gstrlabprofile = "" : Modsaveconf.IsProfileLoading = False
         ' The install step of the Adobe Reader stand-in (stubs/AxAcroPDF-install.sh) sets this key.
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Adobe\Acrobat Reader\11.0\InstallPath").SetValue("", App_path())
     End Sub
@@ -19,41 +17,6 @@ Public Class LabsTests
         Next
     End Sub
 
-    ' A global of the (Friend) module Modsaveconf.
-    Private Shared Property Saveconf(ByVal name As String) As Object
-        Get
-            Return GetType(frmlabs).Assembly.GetType("Networkpluslabsim.Modsaveconf").GetField(name).GetValue(Nothing)
-        End Get
-        Set(ByVal value As Object)
-            GetType(frmlabs).Assembly.GetType("Networkpluslabsim.Modsaveconf").GetField(name).SetValue(Nothing, value)
-        End Set
-    End Property
-
-    ' A member of a form (control, menu item, field) by name, whatever its access.
-    Private Shared Function Member(ByVal obj As Object, ByVal name As String) As Object
-        Dim prop = obj.GetType().GetProperty(name, Flags)
-        If prop IsNot Nothing Then Return prop.GetValue(obj)
-        Return obj.GetType().GetField(name, Flags).GetValue(obj)
-    End Function
-
-    ' Calls a form's own handler or procedure by name.
-    Private Shared Function Run(ByVal obj As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return obj.GetType().GetMethod(name, Flags).Invoke(obj, args)
-    End Function
-
-    ' The first column of the first row of a query on the program's database (or runs a statement).
-    Private Shared Function Sql(ByVal text As String) As Object
-        Dim cmd As Object = Activator.CreateInstance(con.GetType().Assembly.GetType("System.Data.OleDb.OleDbCommand"), text, con)
-        If Not text.StartsWith("select", StringComparison.OrdinalIgnoreCase) Then Return cmd.ExecuteNonQuery()
-        Dim dr As Object = cmd.ExecuteReader()
-        Sql = If(dr.Read(), dr(0), Nothing)
-        dr.Close()
-    End Function
-
-    Private Shared Function OpenForm(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().Single()
-    End Function
-
     Private Shared Function Tree(ByVal frm As Form) As TreeView
         Return CType(frm.Controls.Find("trlabexercise", True)(0), TreeView)
     End Function
@@ -62,66 +25,16 @@ Public Class LabsTests
         Run(frm, "trlabexercise_NodeMouseClick", Tree(frm), New TreeNodeMouseClickEventArgs(node, button, 1, 0, 0))
     End Sub
 
-    ' Does the test's action on a dialog once it is shown (the dialog's modal loop runs the timer),
-    ' then closes it if the action left it open.
-    Private Shared Function OnDialog(ByVal name As String, ByVal action As Action(Of Form)) As Timer
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 Dim dlg = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Name = name AndAlso f.Visible)
-                                 If dlg IsNot Nothing Then
-                                     tmr.Stop()
-                                     action(dlg)
-                                     If Not dlg.IsDisposed Then dlg.Close()
-                                 End If
-                             End Sub
-        tmr.Start()
-        Return tmr
-    End Function
-
-    <Runtime.InteropServices.DllImport("libX11")>
-    Private Shared Function XChangeProperty(ByVal display As IntPtr, ByVal w As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal n As Integer) As Integer
-    End Function
-
-    ' Makes the simulator the active window, as clicking it does (Xvfb has no window manager), and
-    ' runs its Activated handling; keys then go to its console.
-    Private Shared Sub Activate(ByVal sim As frmroutsim)
-        Dim x11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
-        Dim sflags = Flags Or Reflection.BindingFlags.Static
-        Dim hwnd As Object = GetType(Form).Assembly.GetType("System.Windows.Forms.Hwnd").GetMethod("ObjectFromHandle").Invoke(Nothing, {sim.Handle})
-        XChangeProperty(x11.GetField("DisplayHandle", sflags).GetValue(Nothing), x11.GetField("RootWindow", sflags).GetValue(Nothing),
-                        x11.GetField("_NET_ACTIVE_WINDOW", sflags).GetValue(Nothing), New IntPtr(33), 32, 0, hwnd.GetType().GetField("whole_window", sflags).GetValue(hwnd), 1)
-        Run(sim, "frmroutsim_Activated", sim, EventArgs.Empty)
-        sim.Controls.Find("txtconsole", True)(0).Focus()
-        Idle()
-    End Sub
-
-    Private Shared Sub Idle()
-        For i As Integer = 1 To 8
-            Application.DoEvents()
-            Threading.Thread.Sleep(5)
-        Next
-    End Sub
-
-    ' Types a console line and Enter, key by key, as a user does.
-    Private Shared Sub TypeLine(ByVal line As String)
-        For Each ch As Char In line & vbCr
-            SendKeys.Send(If(ch = vbCr, "{ENTER}", ch.ToString()))
-            Idle()
-        Next
-    End Sub
-
     ' The lab manual as the main window's Lab Workout menu opens it.
     Private Shared Function OpenLabManual() As frmlabs
-        Dim main As New frmnetsimmain
-        CType(Member(main, "mnulabex"), ToolStripMenuItem).PerformClick()
-        Return OpenForm(Of frmlabs)()
+        Return OpenFromMenu(Of frmlabs)("mnulabex")
     End Function
 
     ' The program exits at once without an argument; with one it opens the database and keeps the
     ' main window up, whose Load has run its SQL (lab_reset cleared) against the shipped database.
     <Fact>
     Public Sub ProgramStartsOnlyWithAnArgument()
-        Sql("update Lab_Exercises set lab_reset=1")
+        Exec("update Lab_Exercises set lab_reset=1")
         con.Close()
         Dim exe As String = Path.Combine(App_path(), "Networkpluslabsim-demo.exe")
         Using p = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False})
@@ -134,7 +47,7 @@ Public Class LabsTests
             p.Kill()
         End Using
         procto_accdatabase()
-        Assert.Equal(0L, Sql("select count(*) from Lab_Exercises where lab_reset=1"))
+        Assert.Equal(0L, Scalar("select count(*) from Lab_Exercises where lab_reset=1"))
     End Sub
 
     ' Help > About and Register open their windows, Contents and Disclaimer call Help.ShowHelp,
@@ -143,27 +56,24 @@ Public Class LabsTests
     Public Sub MainWindowMenusOpenTheirWindowsAndShowHints()
         Dim main As New frmnetsimmain
         Dim seen As New List(Of String)
-        Using OnDialog("frmabout", Sub(d) seen.Add(d.Text & "|" & Member(d, "lblversion").Text))
-            CType(Member(main, "mnuabout"), ToolStripMenuItem).PerformClick()
+        Using OnDialog("frmabout", Sub(d) seen.Add(d.Text & "|" & CType(d, frmabout).lblversion.Text))
+            main.mnuabout.PerformClick()
         End Using
         Using OnDialog("frmhelpregister", Sub(d) seen.Add(d.Text))
-            CType(Member(main, "mnureg"), ToolStripMenuItem).PerformClick()
+            main.mnureg.PerformClick()
         End Using
-        CType(Member(main, "mnucont"), ToolStripMenuItem).PerformClick()
-        CType(Member(main, "mnudiscl"), ToolStripMenuItem).PerformClick()
+        main.mnucont.PerformClick()
+        main.mnudiscl.PerformClick()
         Assert.Equal({"About Networkpluslabsim-demo|Version 1.0.0.0", "Register"}, seen)
 
-        Dim item As ToolStripItem = Member(main, "mnulabex")
-        GetType(ToolStripItem).GetMethod("OnMouseHover", Flags).Invoke(item, {EventArgs.Empty})
+        Dim item As ToolStripItem = main.mnulabex
+        Run(item, "OnMouseHover", EventArgs.Empty)
         Assert.True(CType(Member(main, "statusBar1"), StatusBar).Visible)
         Assert.Equal("Opens Lab Manual. You will find several pre-defined labs for hands-on practice.", CType(Member(main, "panel1"), StatusBarPanel).Text)
         ' Exit refuses while the lab manual is open.
         mnulabmanual = True
         Run(main, "CreateHandle")
-        Using closer As New ModalCloser
-            CType(Member(main, "mnuexit"), ToolStripMenuItem).PerformClick()
-            Assert.Equal({"Please close all the opened windows before exiting the main window"}, closer.Messages)
-        End Using
+        Assert.Equal({"Please close all the opened windows before exiting the main window"}, ModalCloser.Shown(AddressOf main.mnuexit.PerformClick))
         Assert.False(main.IsDisposed)
         main.Dispose()
     End Sub
@@ -172,8 +82,8 @@ Public Class LabsTests
     ' manual in the viewer; clicking a lab and View Lab shows the lab's place in the manual.
     <Fact>
     Public Sub LabWorkoutShowsLabTreeWithStatusAndLabPlace()
-        Sql("update Lab_Exercises set last_attempted=1, lab_completed=1 where labind=1")
-        Sql("update Lab_Exercises set last_attempted=1 where labind=2")
+        Exec("update Lab_Exercises set last_attempted=1, lab_completed=1 where labind=1")
+        Exec("update Lab_Exercises set last_attempted=1 where labind=2")
         Dim labs = OpenLabManual()
         Dim tv = Tree(labs)
         Assert.True(mnulabmanual)
@@ -182,7 +92,7 @@ Public Class LabsTests
         Assert.Equal(Drawing.Color.Black, tv.Nodes(1).Nodes(0).ForeColor)
         Assert.EndsWith("Complab-Manual.pdf: first page", labs.adobereader.Text)
 
-        Using OnDialog("frmviewandloadlab", Sub(d) CType(Member(d, "butviewlab"), Button).PerformClick())
+        Using OnDialog("frmviewandloadlab", Sub(d) CType(d, frmviewandloadlab).butviewlab.PerformClick())
             ClickNode(labs, tv.Nodes(0).Nodes(1), MouseButtons.Left)
         End Using
         Assert.EndsWith("named destination lab2", labs.adobereader.Text)
@@ -195,11 +105,11 @@ Public Class LabsTests
     Public Sub BookmarksOnALabAndOnASection()
         Dim labs = OpenLabManual()
         Dim tv = Tree(labs)
-        Dim mnubookmark As ToolStripMenuItem = Member(labs, "mnubookmarklab")
+        Dim mnubookmark As ToolStripMenuItem = labs.mnubookmarklab
         ClickNode(labs, tv.Nodes(0).Nodes(0), MouseButtons.Right)
         Assert.Equal("Bookmark lab", mnubookmark.Text)
         mnubookmark.PerformClick()
-        Assert.True(CBool(Sql("select lab_bookmarked from Lab_Exercises where labind=1")))
+        Assert.True(CBool(Scalar("select lab_bookmarked from Lab_Exercises where labind=1")))
         Assert.True(tv.Nodes(0).Nodes(0).NodeFont.Bold)
 
         ClickNode(labs, tv.Nodes(0), MouseButtons.Right)
@@ -207,30 +117,30 @@ Public Class LabsTests
         ClickNode(labs, tv.Nodes(1), MouseButtons.Right)
         Assert.Equal("Bookmark all labs", mnubookmark.Text)
         mnubookmark.PerformClick()
-        Assert.True(CBool(Sql("select lab_bookmarked from Lab_Exercises where labind=3")))
-        Assert.False(CBool(Sql("select lab_bookmarked from Lab_Exercises where labind=2")))
+        Assert.True(CBool(Scalar("select lab_bookmarked from Lab_Exercises where labind=3")))
+        Assert.False(CBool(Scalar("select lab_bookmarked from Lab_Exercises where labind=2")))
     End Sub
 
     ' Reset of one lab from the tree, then of all labs from the File menu.
     <Fact>
     Public Sub ResetOneLabAndAllLabsFromTheTree()
-        Sql("update Lab_Exercises set last_attempted=1, lab_completed=1")
-        Sql("update LabConsole_Answers set userans=1")
+        Exec("update Lab_Exercises set last_attempted=1, lab_completed=1")
+        Exec("update LabConsole_Answers set userans=1")
         Dim labs = OpenLabManual()
         Dim tv = Tree(labs)
         Using closer As New ModalCloser With {.Answer = DialogResult.Yes}
             ClickNode(labs, tv.Nodes(0).Nodes(0), MouseButtons.Right)
-            CType(Member(labs, "mnuresetlabs"), ToolStripMenuItem).PerformClick()
+            labs.mnuresetlabs.PerformClick()
             Assert.Contains("Lab has been reset to default values", closer.Messages)
         End Using
         Assert.Equal(Drawing.Color.Black, tv.Nodes(0).Nodes(0).ForeColor)
         Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(1).ForeColor)
-        Assert.Equal(0L, Sql("select count(*) from LabConsole_Answers where labind=1 and userans=1"))
+        Assert.Equal(0L, Scalar("select count(*) from LabConsole_Answers where labind=1 and userans=1"))
 
         Run(labs, "mnufile_Click", Nothing, EventArgs.Empty)
-        CType(Member(labs, "mnuresetalllabs"), ToolStripMenuItem).PerformClick()
-        Assert.Equal(0L, Sql("select count(*) from Lab_Exercises where last_attempted=1 or lab_completed=1"))
-        Assert.Equal(0L, Sql("select count(*) from LabConsole_Answers where userans=1"))
+        labs.mnuresetalllabs.PerformClick()
+        Assert.Equal(0L, Scalar("select count(*) from Lab_Exercises where last_attempted=1 or lab_completed=1"))
+        Assert.Equal(0L, Scalar("select count(*) from LabConsole_Answers where userans=1"))
         Assert.All(tv.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)()), Sub(n) Assert.Equal(Drawing.Color.Black, n.ForeColor))
     End Sub
 
@@ -241,24 +151,24 @@ Public Class LabsTests
         Dim labs = OpenLabManual()
         Dim tv = Tree(labs)
         Using OnDialog("frmselectprofiles", Sub(d)
-                                                 CType(Member(d, "cboprofile"), ComboBox).SelectedItem = "Student"
-                                                 CType(Member(d, "butloadprof"), Button).PerformClick()
+                                                 CType(d, frmselectprofiles).cboprofile.SelectedItem = "Student"
+                                                 CType(d, frmselectprofiles).butloadprof.PerformClick()
                                              End Sub)
-            CType(Member(labs, "mnuselprofiles"), ToolStripMenuItem).PerformClick()
+            labs.mnuselprofiles.PerformClick()
         End Using
-        Assert.Equal("Student", Saveconf("gstrlabprofile"))
+        Assert.Equal("Student", Modsaveconf.gstrlabprofile)
         ' Lab 1 done under Student: all its answers right, then the progress is saved (with the
         ' variables table the simulator names at its start).
         gintlabind = 1 : expfilepath = "\labs\lab1.exp" : rvblestble = "routervariables"
-        Sql("update Lab_Answers set labsuccess=1 where labind=1")
-        GetType(frmlabs).Assembly.GetType("Networkpluslabsim.Modsaveconf").GetMethod("save_labcompleted").Invoke(Nothing, Nothing)
+        Exec("update Lab_Answers set labsuccess=1 where labind=1")
+        Modsaveconf.save_labcompleted()
         labs.proctochange_forecolorof_particularnode()
-        Assert.True(CBool(Sql("select lab_completed from lab_conf where profind=1 and labind=1")))
-        Assert.False(CBool(Sql("select lab_completed from Lab_Exercises where labind=1")))
+        Assert.True(CBool(Scalar("select lab_completed from lab_conf where profind=1 and labind=1")))
+        Assert.False(CBool(Scalar("select lab_completed from Lab_Exercises where labind=1")))
         Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(0).ForeColor)
         Assert.Equal(Drawing.Color.DarkGray, tv.Nodes(1).Nodes(0).ForeColor)
 
-        Saveconf("gstrlabprofile") = "DefaultProfile" : Saveconf("IsProfileLoading") = True : gintlabind = 0
+        Modsaveconf.gstrlabprofile = "DefaultProfile" : Modsaveconf.IsProfileLoading = True : gintlabind = 0
         labs.proctochange_forecolorof_particularnode()
         Assert.Equal(Drawing.Color.Black, tv.Nodes(0).Nodes(0).ForeColor)
         Assert.Equal(Drawing.Color.Black, tv.Nodes(1).Nodes(0).ForeColor)
@@ -270,40 +180,40 @@ Public Class LabsTests
     Public Sub AdminLoginAddsEditsAndDeletesProfiles()
         Dim adm As New frmadminlogin("a")
         adm.Show()
-        Dim login As Button = Member(adm, "butlogin")
+        Dim login As Button = adm.butlogin
         Using closer As New ModalCloser
             login.PerformClick()
-            Member(adm, "txtuname").Text = "admin" : Member(adm, "txtpass").Text = "wrong"
+            adm.txtuname.Text = "admin" : adm.txtpass.Text = "wrong"
             login.PerformClick()
             Assert.Equal({"User Name cannot be empty,Please enter user name", "Invalid user name or password"}, closer.Messages)
-            Assert.False(CBool(Saveconf("blnconfiglabopen")))
-            Member(adm, "txtpass").Text = "admin"
+            Assert.False(CBool(Modsaveconf.blnconfiglabopen))
+            adm.txtpass.Text = "admin"
             login.PerformClick()
-            Assert.True(CBool(Saveconf("blnconfiglabopen")))
-            Member(adm, "txtprofile").Text = "Tutor"
-            CType(Member(adm, "chklabs"), CheckedListBox).SetItemChecked(2, True)
-            CType(Member(adm, "butsave"), Button).PerformClick()
+            Assert.True(CBool(Modsaveconf.blnconfiglabopen))
+            adm.txtprofile.Text = "Tutor"
+            adm.chklabs.SetItemChecked(2, True)
+            adm.butsave.PerformClick()
         End Using
         adm.Close()
-        Assert.False(CBool(Saveconf("blnconfiglabopen")))
-        Dim tutor As Long = Sql("select profind from lab_profconfig where profname='Tutor' and userprof=1")
-        Assert.Equal(3L, Sql("select labind from lab_conf where profind=" & tutor))
+        Assert.False(CBool(Modsaveconf.blnconfiglabopen))
+        Dim tutor As Long = Scalar("select profind from lab_profconfig where profname='Tutor' and userprof=1")
+        Assert.Equal(3L, Scalar("select labind from lab_conf where profind=" & tutor))
 
         adm = New frmadminlogin("e")
         adm.Show()
-        Member(adm, "txtuname").Text = "admin" : Member(adm, "txtpass").Text = "admin"
+        adm.txtuname.Text = "admin" : adm.txtpass.Text = "admin"
         Using closer As New ModalCloser With {.Answer = DialogResult.Yes}
-            CType(Member(adm, "butlogin"), Button).PerformClick()
-            CType(Member(adm, "cboprofile"), ComboBox).SelectedItem = "Tutor"
-            Dim chk As CheckedListBox = Member(adm, "chklabs")
+            adm.butlogin.PerformClick()
+            adm.cboprofile.SelectedItem = "Tutor"
+            Dim chk As CheckedListBox = adm.chklabs
             Assert.Equal({2}, chk.CheckedIndices.Cast(Of Integer)())
             chk.SetItemChecked(0, True) : chk.SetItemChecked(2, False)
-            CType(Member(adm, "butsave"), Button).PerformClick()
-            Assert.Equal(1L, Sql("select labind from lab_conf where profind=" & tutor))
-            CType(Member(adm, "butdelete"), Button).PerformClick()
+            adm.butsave.PerformClick()
+            Assert.Equal(1L, Scalar("select labind from lab_conf where profind=" & tutor))
+            adm.butdelete.PerformClick()
         End Using
-        Assert.Equal(0L, Sql("select count(*) from lab_profconfig where profname='Tutor'"))
-        Assert.Equal(0L, Sql("select count(*) from lab_conf where profind=" & tutor))
+        Assert.Equal(0L, Scalar("select count(*) from lab_profconfig where profname='Tutor'"))
+        Assert.Equal(0L, Scalar("select count(*) from lab_conf where profind=" & tutor))
     End Sub
 
     ' The user login's Enter refuses an empty name: nothing is recorded and no main window opens.
@@ -313,12 +223,12 @@ Public Class LabsTests
         frm.Show()
         ' Its Load makes the product id from the database's code and the drive's serial number.
         Assert.Matches("^NETPLUSLABSIM-01[0-9]+$", Networkpluslabsim.modroutsim.StrPid)
-        Member(frm, "txtuname").Text = ""
+        frm.txtuname.Text = ""
         Using closer As New ModalCloser
             Run(frm, "butenter_Click", Nothing, EventArgs.Empty)
             Assert.Equal({"User Name cannot be empty,Please enter user name"}, closer.Messages)
         End Using
-        Assert.Equal(0L, Sql("select count(*) from Singuser_login"))
+        Assert.Equal(0L, Scalar("select count(*) from Singuser_login"))
         Assert.Empty(Application.OpenForms.OfType(Of frmnetsimmain)())
         frm.Dispose()
     End Sub
@@ -327,9 +237,7 @@ Public Class LabsTests
     ' to its place.
     <Fact>
     Public Sub NetworkingEssentialsGoesToTopics()
-        Dim main As New frmnetsimmain
-        CType(Member(main, "mnunetess"), ToolStripMenuItem).PerformClick()
-        Dim ess = OpenForm(Of frmnetworkess)()
+        Dim ess = OpenFromMenu(Of frmnetworkess)("mnunetess")
         Dim tv = Tree(ess)
         Dim viewer As Control = Member(ess, "adobreader")
         Assert.True(blnisfrunning)
@@ -351,30 +259,21 @@ Public Class LabsTests
         Dim backupdir As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/user_backup/se-netpluslabsim"
         If Directory.Exists(backupdir) Then Directory.Delete(backupdir, True)
         Dim main As New frmnetsimmain
-        Using closer As New ModalCloser
-            CType(Member(main, "mnurestorelabconf"), ToolStripMenuItem).PerformClick()
-            Assert.Equal({"Could not restore ,backup files not exists"}, closer.Messages)
-        End Using
+        Assert.Equal({"Could not restore ,backup files not exists"}, ModalCloser.Shown(AddressOf main.mnurestorelabconf.PerformClick))
         File.WriteAllText(Path.Combine(App_path(), "user_conf", "lab2_2-def.con"), "saved")
-        Sql("update Lab_Exercises set last_attempted=1, lab_conf_filename='lab2_2-def.con' where labind=2")
-        Using closer As New ModalCloser
-            CType(Member(main, "mnubackuplabconf"), ToolStripMenuItem).PerformClick()
-            Assert.StartsWith("Backedup successfuly", closer.Messages.Single())
-        End Using
+        Exec("update Lab_Exercises set last_attempted=1, lab_conf_filename='lab2_2-def.con' where labind=2")
+        Assert.StartsWith("Backedup successfuly", ModalCloser.Shown(AddressOf main.mnubackuplabconf.PerformClick).Single())
         Assert.True(File.Exists(backupdir & "/backup.xml"))
         Assert.Equal("saved", File.ReadAllText(backupdir & "/lab2_2-def.con"))
 
-        Sql("update Lab_Exercises set last_attempted=1, lab_completed=1, lab_bookmarked=1 where labind=1")
-        Sql("update Lab_Exercises set last_attempted=0, lab_conf_filename='NA' where labind=2")
-        Sql("update lab_conf set last_attempted=1 where profind=1")
+        Exec("update Lab_Exercises set last_attempted=1, lab_completed=1, lab_bookmarked=1 where labind=1")
+        Exec("update Lab_Exercises set last_attempted=0, lab_conf_filename='NA' where labind=2")
+        Exec("update lab_conf set last_attempted=1 where profind=1")
         File.Delete(Path.Combine(App_path(), "user_conf", "lab2_2-def.con"))
-        Using closer As New ModalCloser
-            CType(Member(main, "mnurestorelabconf"), ToolStripMenuItem).PerformClick()
-            Assert.Equal({"Lab configuration restored successfuly"}, closer.Messages)
-        End Using
-        Assert.Equal(0L, Sql("select count(*) from Lab_Exercises where labind=1 and (lab_completed=1 or lab_bookmarked=1)"))
-        Assert.Equal("lab2_2-def.con", Sql("select lab_conf_filename from Lab_Exercises where labind=2"))
-        Assert.Equal(0L, Sql("select count(*) from lab_conf where last_attempted=1"))
+        Assert.Equal({"Lab configuration restored successfuly"}, ModalCloser.Shown(AddressOf main.mnurestorelabconf.PerformClick))
+        Assert.Equal(0L, Scalar("select count(*) from Lab_Exercises where labind=1 and (lab_completed=1 or lab_bookmarked=1)"))
+        Assert.Equal("lab2_2-def.con", Scalar("select lab_conf_filename from Lab_Exercises where labind=2"))
+        Assert.Equal(0L, Scalar("select count(*) from lab_conf where last_attempted=1"))
         Assert.True(File.Exists(Path.Combine(App_path(), "user_conf", "lab2_2-def.con")))
         Dim tv = Tree(OpenLabManual())
         Assert.Equal({Drawing.Color.Black, Drawing.Color.Orange}, tv.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.ForeColor))
@@ -382,11 +281,8 @@ Public Class LabsTests
     End Sub
     ' Left-clicks a lab in the manual's tree and presses Load Lab in its dialog; returns the messages.
     Private Shared Function LoadLab(ByVal labs As frmlabs, ByVal node As TreeNode) As List(Of String)
-        Using closer As New ModalCloser
-            Using OnDialog("frmviewandloadlab", Sub(d) CType(Member(d, "butloadlab"), Button).PerformClick())
-                ClickNode(labs, node, MouseButtons.Left)
-            End Using
-            Return closer.Messages
+        Using OnDialog("frmviewandloadlab", Sub(d) CType(d, frmviewandloadlab).butloadlab.PerformClick())
+            Return ModalCloser.Shown(Sub() ClickNode(labs, node, MouseButtons.Left))
         End Using
     End Function
 
@@ -404,13 +300,11 @@ Public Class LabsTests
         Dim steps() As Label = Member(sim, "txtlabsteps")
         Assert.Equal("0/2", steps(0).Text)
         ' Enter starts the console on the lab's first device, R1.
-        TypeLine("")
-        TypeLine("enable")
-        TypeLine("conf t")
+        TypeLine("", "enable", "conf t")
         Assert.Equal("1/2", steps(0).Text)
         TypeLine("hostname Router1")
         Assert.Equal("2/2", steps(0).Text)
-        Assert.True(CBool(Sql("select lab_completed from Lab_Exercises where labind=1")))
+        Assert.True(CBool(Scalar("select lab_completed from Lab_Exercises where labind=1")))
         labs.proctochange_forecolorof_particularnode()
         Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(0).ForeColor)
     End Sub
@@ -423,27 +317,17 @@ Public Class LabsTests
         Dim sim = OpenForm(Of frmroutsim)()
         Activate(sim)
         Dim steps() As Label = Member(sim, "txtlabsteps")
-        TypeLine("")
-        TypeLine("enable")
-        TypeLine("conf t")
+        TypeLine("", "enable", "conf t")
         Assert.Equal("1/2", steps(0).Text)
-        Using closer As New ModalCloser With {.Answer = DialogResult.Yes}
-            CType(Member(sim, "butreset"), Button).PerformClick()
-            Assert.Equal({"Do you want to reset the current lab?", "Lab has been reset to default values"}, closer.Messages)
-        End Using
+        Assert.Equal({"Do you want to reset the current lab?", "Lab has been reset to default values"}, ModalCloser.Shown(AddressOf sim.butreset.PerformClick, DialogResult.Yes))
         Assert.Equal("0/2", steps(0).Text)
         Activate(sim)
-        TypeLine("")
-        TypeLine("enable")
-        TypeLine("conf t")
+        TypeLine("", "enable", "conf t")
         Assert.Equal("1/2", steps(0).Text)
 
-        Using closer As New ModalCloser
-            CType(Member(sim, "butnext"), Button).PerformClick()
-            Assert.Equal({"Lab Exercise has been Successfully loaded into the Simulator"}, closer.Messages)
-        End Using
+        Assert.Equal({"Lab Exercise has been Successfully loaded into the Simulator"}, ModalCloser.Shown(AddressOf sim.butnext.PerformClick))
         Assert.Equal(2, gintlabind)
-        Assert.True(CBool(Sql("select last_attempted from Lab_Exercises where labind=1")))
+        Assert.True(CBool(Scalar("select last_attempted from Lab_Exercises where labind=1")))
         Dim labs2 = Application.OpenForms.OfType(Of frmlabs)().Single(Function(f) f.Visible)
         Assert.EndsWith("named destination lab2", labs2.adobereader.Text)
 

@@ -1,41 +1,18 @@
 ' Save Config and Load Config of the simulator: the file in user_conf and the tables it restores.
 Public Class SaveTests
-    ' The program's OleDb stand-in (System.Data has classes of the same names): runs a statement
-    ' with ? parameters and returns the rows it gives.
-    Private Shared Function Sql(ByVal strsql As String, ParamArray values() As Object) As DataTable
-        Dim asm As Reflection.Assembly = con.GetType().Assembly
-        Dim cmd As Object = Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbCommand"), strsql, con)
-        For Each value As Object In values
-            cmd.Parameters.AddWithValue("?", value)
-        Next
-        Dim dt As New DataTable
-        Activator.CreateInstance(asm.GetType("System.Data.OleDb.OleDbDataAdapter"), cmd).Fill(dt)
-        Return dt
-    End Function
-
     ' Clicks a button of the window while answering its file dialog with strfile, as a user
     ' types the name, and its message boxes; returns the messages shown.
     Private Shared Function ClickWithFile(ByVal frm As Form, ByVal strbutton As String, ByVal strfile As String) As List(Of String)
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 For Each dlg As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                     If dlg.Modal AndAlso dlg.GetType().Name = "DialogForm" Then
-                                         tmr.Stop()
+        Using OnDialog("DialogForm", Sub(dlg)
                                          dlg.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strfile
                                          dlg.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
-                                     End If
-                                 Next
-                             End Sub
-        Using closer As New ModalCloser
-            tmr.Start()
-            CType(frm.Controls.Find(strbutton, True)(0), Button).PerformClick()
-            tmr.Dispose()
-            Return closer.Messages
+                                     End Sub)
+            Return ModalCloser.Shown(AddressOf CType(Member(frm, strbutton), Button).PerformClick)
         End Using
     End Function
 
     Private Shared Function Row(ByVal strsql As String) As String
-        Return String.Join(",", Sql(strsql).Rows(0).ItemArray)
+        Return String.Join(",", Query(strsql)(0))
     End Function
 
     <Fact>
@@ -46,11 +23,11 @@ Public Class SaveTests
             Dim strfile As String = Path.Combine(App_path(), "user_conf", "savetest.con")
             File.Delete(strfile)
             ' R1's hostname and address, as the console sets them, and the device windows' tables.
-            Sql("update routervariables_def set R1 = ? where Config_Variable = 'HostName'", "Core1")
-            Sql("update route_ip_def set ip = ?, mask = ?, int_status = 1 where ref = 1", "10.0.0.1", "255.0.0.0")
-            Sql("insert into pcipv4prop (hostname, ipadd, macaddr, ipautomatic, subnetmask, def_gateway, dnsautomatic, dns1, dns2) values (?,?,?,?,?,?,?,?,?)", "WS1", "10.0.0.5", "00A0.c914.f5c5", False, "255.0.0.0", "10.0.0.1", True, "", "")
-            Sql("insert into accpoint_setup_staticip values (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", "200.1.1.2", "255.255.255.0", "200.1.1.1", "200.1.1.100", 50, 0, "", "", "AP1", "Static IP", "", "", "office", "", "")
-            Sql("insert into dhcpserver_tbl values (?,?,?,?,?,?,?,?,?,?)", "Server1", "10.0.0.2", "255.0.0.0", "10.0.0.1", "10.0.0.10", "10.0.0.50", "255.0.0.0", "10.0.0.1", "", "")
+            Exec("update routervariables_def set R1 = ? where Config_Variable = 'HostName'", "Core1")
+            Exec("update route_ip_def set ip = ?, mask = ?, int_status = 1 where ref = 1", "10.0.0.1", "255.0.0.0")
+            Exec("insert into pcipv4prop (hostname, ipadd, macaddr, ipautomatic, subnetmask, def_gateway, dnsautomatic, dns1, dns2) values (?,?,?,?,?,?,?,?,?)", "WS1", "10.0.0.5", "00A0.c914.f5c5", False, "255.0.0.0", "10.0.0.1", True, "", "")
+            Exec("insert into accpoint_setup_staticip values (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", "200.1.1.2", "255.255.255.0", "200.1.1.1", "200.1.1.100", 50, 0, "", "", "AP1", "Static IP", "", "", "office", "", "")
+            Exec("insert into dhcpserver_tbl values (?,?,?,?,?,?,?,?,?,?)", "Server1", "10.0.0.2", "255.0.0.0", "10.0.0.1", "10.0.0.10", "10.0.0.50", "255.0.0.0", "10.0.0.1", "", "")
             Dim before() As String = {Row("select * from pcipv4prop"), Row("select * from accpoint_setup_staticip"), Row("select * from dhcpserver_tbl")}
 
             Assert.Equal({"Configuration saved"}, ClickWithFile(frm, "cmdsaveconf", strfile))
@@ -58,9 +35,9 @@ Public Class SaveTests
             Assert.Contains("[R1]" & Environment.NewLine & "HostName:Core1", strtext)
             Assert.Contains("<routing information>" & Environment.NewLine & "<1>" & Environment.NewLine & "<R1>" & Environment.NewLine & "d" & Environment.NewLine & "UA" & Environment.NewLine & "fastethernet0/0" & Environment.NewLine & "10.0.0.1" & Environment.NewLine & "255.0.0.0", strtext)
 
-            Sql("update routervariables_def set R1 = ? where Config_Variable = 'HostName'", "Other")
-            Sql("delete from pcipv4prop")
-            Sql("update dhcpserver_tbl set start_ipadd = ?", "10.0.0.99")
+            Exec("update routervariables_def set R1 = ? where Config_Variable = 'HostName'", "Other")
+            Exec("delete from pcipv4prop")
+            Exec("update dhcpserver_tbl set start_ipadd = ?", "10.0.0.99")
             Assert.Empty(ClickWithFile(frm, "cmdloadconfig", strfile))
 
             Assert.Equal("routervariables", rvblestble)
@@ -68,16 +45,15 @@ Public Class SaveTests
             Assert.Equal("10.0.0.1,255.0.0.0,True", Row("select ip, mask, int_status from route_ip where ref = 1"))
             Assert.Equal(before, {Row("select * from pcipv4prop"), Row("select * from accpoint_setup_staticip"), Row("select * from dhcpserver_tbl")})
             ' R1's box in the diagram puts the console on it, under the loaded name.
-            Dim pic As Control = frm.Controls.Find("NetworkDiagramPicture", True)(0)
-            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pic, {New MouseEventArgs(MouseButtons.Left, 1, 60, 45, 0)})
-            Assert.EndsWith(vbCrLf & "Core1>", frm.Controls.Find("txtconsole", True)(0).Text)
+            ClickDiagram(frm, 60, 45)
+            Assert.EndsWith(vbCrLf & "Core1>", frm.txtconsole.Text)
 
             ' The same network as a lab's file: a .exp in labs\ ends the BGP rows with the switch
             ' MAC section, and its diagram is the picture of the same name.
             Directory.CreateDirectory(Path.Combine(App_path(), "labs"))
             File.WriteAllText(Path.Combine(App_path(), "labs", "savetest.exp"), strtext.Replace("BGPneg-Information", "<switchmacaddress>" & Environment.NewLine & "BGPneg-Information"))
             File.Copy(Path.Combine(App_path(), "certsim.jpg"), Path.Combine(App_path(), "labs", "savetest.jpg"), True)
-            Sql("delete from pcipv4prop")
+            Exec("delete from pcipv4prop")
             Using closer As New ModalCloser
                 frm.proctoload_lastattemptedlab("\labs\savetest.exp", "")
                 frm.proctoload_lastattemptedlab("\labs\nosuch.exp", "")
@@ -102,7 +78,7 @@ Public Class SaveTests
                                          "<description>", "cut#Cut", "pcipv4prop", "WS1", "10.0.0.5", "00A0.c914.f5c5", "False", "255.0.0.0", "10.0.0.1", "True", "", "", "EOR", "WS2", "10.0.0.6"})
             Assert.Empty(ClickWithFile(frm, "cmdloadconfig", strfile))
             Assert.Equal("Cut1", Row("select R1 from routervariables where Config_Variable = 'HostName'"))
-            Assert.Equal(0, Sql("select * from route_ip").Rows.Count)
+            Assert.Equal(0, Query("select * from route_ip").Count)
             Assert.Equal("WS1", Row("select group_concat(hostname) from pcipv4prop"))
             Assert.Equal("cut#Cut", net_des)
         End Using

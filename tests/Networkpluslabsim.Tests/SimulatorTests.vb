@@ -6,23 +6,19 @@ Public Class SimulatorTests
     <Fact>
     Public Sub LabSimulatorOpensOnDefaultNetworkAndPicksDevices()
         TestDb.Fresh()
-        Dim main As New frmnetsimmain
-        CType(CType(main.Controls.Find("MenuStrip1", True)(0), MenuStrip).Items("mnusim"), ToolStripMenuItem).DropDownItems("mnunetsim").PerformClick()
-        Dim sim As frmroutsim = Application.OpenForms.OfType(Of frmroutsim)().Single()
-        Dim cbo = CType(sim.Controls.Find("cboDevicelist", True)(0), ComboBox)
-        Dim txt = CType(sim.Controls.Find("txtconsole", True)(0), TextBox)
-        Dim pic = sim.Controls.Find("NetworkDiagramPicture", True)(0)
+        Dim sim = OpenFromMenu(Of frmroutsim)("mnunetsim")
+        Dim cbo = sim.cboDevicelist
+        Dim txt = sim.txtconsole
 
         Assert.Equal({"R1", "SW1", "WS1", "AP1", "Server1"}, cbo.Items.Cast(Of String)())
         Assert.Contains("Press ""Enter"" to start", txt.Text)
         cbo.SelectedIndex = 1
         Assert.EndsWith(vbCrLf & "SW1>", txt.Text)
         ' R1's box in certsim.exp: left 20, top 20, 80 x 50.
-        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pic, {New MouseEventArgs(MouseButtons.Left, 1, 60, 45, 0)})
+        ClickDiagram(sim, 60, 45)
         Assert.EndsWith(vbCrLf & "R1>", txt.Text)
         Assert.Equal("R1", modroutsim.deviceused)
         Assert.Equal("Router", modroutsim.device_cat)
         sim.Dispose()
-        main.Dispose()
     End Sub
 End Class

@@ -4,9 +4,8 @@ Public Class UpdateTests
 
     ' Clicks Help > Check for Updates on the main window and returns the messages it showed.
     Private Shared Function check_updates(ByVal answer As DialogResult) As List(Of String)
-        Using closer As New ModalCloser With {.Answer = answer}, frm As New Networkpluslabsim.frmnetsimmain
-            frm.mnucheckforupdates.PerformClick()
-            Return closer.Messages
+        Using frm As New Networkpluslabsim.frmnetsimmain
+            Return ModalCloser.Shown(AddressOf frm.mnucheckforupdates.PerformClick, answer)
         End Using
     End Function
 
