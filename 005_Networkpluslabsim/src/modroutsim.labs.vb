@@ -1,4 +1,3 @@
-Imports System.IO
 ' Lab procedures shared by the lab manual (frmlabs), its load dialog (frmviewandloadlab), the
 ' profile dialog (frmselectprofiles) and the simulator (frmroutsim).
 Partial Public Module modroutsim
