@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports System.IO
 ''' <summary>
 ''' Administrator login of the lab manual's Lab Configuration menu. After a valid login it shows
 ''' the lab configuration: mode "a" adds a user lab profile, mode "e" edits or deletes one. A

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 Public Class frmipv4properties
     ' The five addresses of the window, four octet boxes each: IP address, subnet mask, default
     ' gateway, preferred and alternate DNS server.
