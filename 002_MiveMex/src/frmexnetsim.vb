@@ -15,7 +15,7 @@ Public Class frmexnetsim
     Private Sub butnext_Click(sender As Object, e As EventArgs) Handles butnext.Click
         If rdonetsim.Checked Then
             Dim newproc As New Process
-            Dim startInfo As New ProcessStartInfo(My.Application.Info.DirectoryPath & "\Networkpluslabsim-demo.exe", "labsimdemo")
+            Dim startInfo As New ProcessStartInfo(My.Application.Info.DirectoryPath & "/Networkpluslabsim-demo.exe", "labsimdemo")
             Me.Hide()
             newproc.StartInfo = startInfo
             newproc.Start()

@@ -15,17 +15,20 @@ Public Class LauncherTests
     End Sub
 
     ' Behind the licence: the single-user screen's Next opens the chooser; with "Lab Simulator"
-    ' its Next starts the simulator beside the launcher with "labsimdemo" and waits for it.
+    ' its Next starts the simulator beside the launcher with "labsimdemo" and waits for it. A
+    ' simulator that can't load (say, its DLLs not found) ends within a second; this one must run.
     <Fact>
     Public Sub LabSimulatorStartsTheSimulator()
         Dim chooser As frmexnetsim = OpenChooser()
         chooser.rdonetsim.Checked = True
         Dim strcmdline As String = ""
-        Dim watcher As New Threading.Thread(Sub() strcmdline = KillSimulator())
+        Dim blnrunning As Boolean = False
+        Dim watcher As New Threading.Thread(Sub() strcmdline = KillSimulator(blnrunning))
         watcher.Start()
         chooser.butnext.PerformClick()
         watcher.Join()
         Assert.Contains("Networkpluslabsim-demo.exe" & vbNullChar & "labsimdemo", strcmdline)
+        Assert.True(blnrunning, "the simulator ended on its own")
         Assert.True(chooser.Visible)
         chooser.Dispose()
     End Sub
@@ -64,9 +67,10 @@ Public Class LauncherTests
         Return Application.OpenForms.OfType(Of frmexnetsim)().Single()
     End Function
 
-    ' Waits for the simulator's process (a child of this test's process), kills it and gives its
-    ' command line (arguments split by NUL), or "" if it did not start within 30 seconds.
-    Private Shared Function KillSimulator() As String
+    ' Waits for the simulator's process (a child of this test's process), sees whether it still
+    ' runs 5 seconds later, kills it and gives its command line (arguments split by NUL), or "" if
+    ' it did not start within 30 seconds.
+    Private Shared Function KillSimulator(ByRef blnrunning As Boolean) As String
         Dim strparent As String = "PPid:" & vbTab & Process.GetCurrentProcess().Id & vbLf
         Dim dtend As Date = Now.AddSeconds(30)
         Do While Now < dtend
@@ -81,7 +85,9 @@ Public Class LauncherTests
                     Continue For
                 End Try
                 If strcmd.Contains("Networkpluslabsim-demo.exe") Then
-                    Process.GetProcessById(intpid).Kill()
+                    Dim proc As Process = Process.GetProcessById(intpid)
+                    blnrunning = Not proc.WaitForExit(5000)
+                    If blnrunning Then proc.Kill()
                     Return strcmd
                 End If
             Next
