@@ -262,8 +262,8 @@ Public Class frmEmail
         Dim doc As HtmlDocument = WebBrowser1.Document
 
         ' The fields below are read by id from the request form, so Print To File is refused while
-        ' the browser shows the submit page. This is an exact match on the URL text.
-        If Trim(doc.Url.ToString()) = Trim("https://www.keyservice.example/submit3.php") Then
+        ' the browser shows no page or the submit page. This is an exact match on the URL text.
+        If doc Is Nothing OrElse Trim(doc.Url.ToString()) = Trim("https://www.keyservice.example/submit3.php") Then
             MsgBox("Please go to Online activation form and then use this option", MsgBoxStyle.Exclamation, "Fill the Form")
             Exit Sub
         End If
@@ -384,6 +384,7 @@ Public Class frmEmail
     End Sub
 
     Private Sub frmEmail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        WebBrowser1.Navigate("https://www.keyservice.example/")
     End Sub
 
     ''' <summary>

@@ -26,6 +26,17 @@ Public Class RegistrationTests
         email.Close()
     End Sub
 
+    ' Print To File with no request form loaded (Mono's WebBrowser shows none): the code's own
+    ' refusal, and the window stays open.
+    <Fact>
+    Public Sub PrintToFileWithoutTheFormIsRefused()
+        Dim email As frmEmail = OpenActivation()
+        Dim messages As List(Of String) = ModalCloser.Shown(Sub() email.cmdPrintToFile.PerformClick())
+        Assert.Equal({"Please go to Online activation form and then use this option"}, messages)
+        Assert.True(email.Visible)
+        email.Close()
+    End Sub
+
     ' Close returns to the registration window.
     <Fact>
     Public Sub CloseReturnsToRegistration()
@@ -60,11 +71,12 @@ Public Class RegistrationTests
         email.Dispose()
     End Sub
 
-    ' Print To File writes the details over any earlier file, ending with a line break.
+    ' Print To File writes the details into the shipped User folder, over any earlier file,
+    ' ending with a line break.
     <Fact>
     Public Sub WritefileOverwrites()
         Dim email As New frmEmail
-        Dim strfile As String = Path.GetTempFileName()
+        Dim strfile As String = email.App_Path() + "User\ProductCode.txt"
         email.writefile(strfile, "first request, longer")
         email.writefile(strfile, "E-mail ID:a@b.example")
         Assert.Equal("E-mail ID:a@b.example" & vbCrLf, File.ReadAllText(strfile))
