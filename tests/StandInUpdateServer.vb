@@ -18,7 +18,9 @@ Public Class StandInUpdateServer
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        proc.Kill()
+        ' The server ends by itself after 60 s.
+        If Not proc.HasExited Then proc.Kill()
         proc.WaitForExit()
+        proc.Dispose()
     End Sub
 End Class

@@ -32,8 +32,8 @@ Partial Class frmReg
         Me.lblinfo.Name = "lblinfo"
         Me.lblinfo.Size = New System.Drawing.Size(432, 40)
         Me.lblinfo.TabIndex = 0
-        Me.lblinfo.Text = "To activate the full version, request an activation key for this Product ID and " & _
-            "enter it in the activation window."
+        Me.lblinfo.Text = "To activate the full version, request an activation key for this Product ID in " & _
+            "the activation window."
         '
         'lblprodid
         '
