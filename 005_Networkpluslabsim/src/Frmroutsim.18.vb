@@ -296,7 +296,7 @@ Partial Public Class frmroutsim
         Call updateintstatefor_pc()
         Call populate_arptable()
         Call rempcswitchfrom_inttbl()
-        Call fetchdatafrom_ethiplisttable()
+        Call procto_loadethiplist_table()
         Call add_sw_riplist()
         outputdisp = False
         buffer1 = ""
@@ -495,7 +495,7 @@ Partial Public Class frmroutsim
                 Call updateintstatefor_pc()
                 Call populate_arptable()
                 Call rempcswitchfrom_inttbl()
-                Call fetchdatafrom_ethiplisttable()
+                Call procto_loadethiplist_table()
                 Call add_sw_riplist()
                 cmd = New OleDb.OleDbCommand("update Lab_Exercises set last_attempted=No", con)
                 cmd.ExecuteNonQuery()
@@ -571,7 +571,7 @@ Partial Public Class frmroutsim
                     Call updateintstatefor_pc()
                     Call populate_arptable()
                     Call rempcswitchfrom_inttbl()
-                    Call fetchdatafrom_ethiplisttable()
+                    Call procto_loadethiplist_table()
                     Call add_sw_riplist()
                     Call setdefvaluesforroutsim1(labboomarkname)
                     Me.Cursor = Cursors.Default

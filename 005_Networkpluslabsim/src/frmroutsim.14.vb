@@ -444,7 +444,7 @@ Partial Public Class frmroutsim
                 progress_val = progress_val + 10
                 Me.ProgressBar1.Value = progress_val
 
-                fetchdatafrom_ethiplisttable()
+                procto_loadethiplist_table()
                 progress_val = progress_val + 10
                 Me.ProgressBar1.Value = progress_val
 

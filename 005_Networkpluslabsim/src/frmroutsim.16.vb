@@ -871,7 +871,7 @@ Partial Public Class frmroutsim
                 dhcpserverparametersfromfile(strfilename)
                 dhcpserveruserloginfromfile(strfilename)
                 accpointmacfilterfromfile(strfilename)
-                fetchdatafrom_ethiplisttable()
+                procto_loadethiplist_table()
                 add_sw_riplist()
                 ' Runs last, after every section and the RIP list have been reloaded. The flag is
                 ' cleared again so it does not stay set into the next load.

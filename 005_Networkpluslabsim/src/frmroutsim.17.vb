@@ -143,7 +143,7 @@ Partial Public Class frmroutsim
                 dhcpserverparametersfromfile(strconfigfilename)
                 dhcpserveruserloginfromfile(strconfigfilename)
                 accpointmacfilterfromfile(strconfigfilename)
-                fetchdatafrom_ethiplisttable()
+                procto_loadethiplist_table()
                 add_sw_riplist()
             End If
             proctoloadnetdgm()
@@ -299,7 +299,7 @@ Partial Public Class frmroutsim
                 ProgressBar1.Value = nprogress
                 rempcswitchfrom_inttbl()
                 'add_sw_riplist Table
-                fetchdatafrom_ethiplisttable()
+                procto_loadethiplist_table()
                 add_sw_riplist()
                 setdefvaluesforroutsim_afterreset()
                 nprogress = nprogress + 10
@@ -379,7 +379,7 @@ Partial Public Class frmroutsim
                 ProgressBar1.Value = nprogress
                 rempcswitchfrom_inttbl()
                 'add_sw_riplist Table
-                fetchdatafrom_ethiplisttable()
+                procto_loadethiplist_table()
                 add_sw_riplist()
                 setdefvaluesforroutsim()
                 nprogress = nprogress + 10

@@ -67,7 +67,7 @@ Partial Public Class frmroutsim
                 updateintstatefor_pc()
                 populate_arptable()
                 rempcswitchfrom_inttbl()
-                fetchdatafrom_ethiplisttable()
+                procto_loadethiplist_table()
                 add_sw_riplist()
                 ' Clears the console paging and response state so output from the previous lab is
                 ' not carried over.

@@ -144,7 +144,7 @@ Partial Public Class frmroutsim
         End If
         rstd1.Close()
     End Sub
-    Private Sub procto_loadethiplist_table()
+    Public Shared Sub procto_loadethiplist_table()
         Dim rstd1 As OleDbDataReader
         Dim rstd As OleDbDataReader
         Dim devname, intname, ipadd, maskadd As String
@@ -179,7 +179,7 @@ Partial Public Class frmroutsim
 
         proctoadd_interfaceinfo_toipv6andDHCPtable()
     End Sub
-    Private Sub proctoadd_interfaceinfo_toipv6andDHCPtable()
+    Private Shared Sub proctoadd_interfaceinfo_toipv6andDHCPtable()
         Dim rout_num As Integer
         Dim dbcmd, dbcmd1 As OleDbCommand
         Dim rstd, rstd1 As OleDbDataReader

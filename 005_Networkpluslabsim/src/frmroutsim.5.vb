@@ -665,7 +665,9 @@ Partial Public Class frmroutsim
         End If
     End Sub
 
-    Private Function functo_checkforendcommand() As String
+    ' With blnshow False (an abbreviation of end, run by proctoexec_command, whose output the Enter
+    ' handler builds after the command check) only the mode changes, and "" is returned.
+    Private Function functo_checkforendcommand(Optional ByVal blnshow As Boolean = True) As String
         Dim returnvalue As String
         Dim displ2 As String = ""
         If prompt <> ">" Then
@@ -677,7 +679,7 @@ Partial Public Class frmroutsim
             response = "nill"
             int_port = ""
             prot_used = ""
-            displ2 = functocheckfor_cmdfindtrue()
+            If blnshow Then displ2 = functocheckfor_cmdfindtrue()
         End If
         returnvalue = displ2
         Return returnvalue
@@ -715,7 +717,10 @@ Partial Public Class frmroutsim
         Return returnvalue
     End Function
 
-    Private Sub procto_checkexitcommand()
+    ' With blnshow False (an abbreviation of exit, run by proctoexec_command, whose output the Enter
+    ' handler builds after the command check) only the mode changes; from > the key handler then
+    ' shows the start message, as initmessage is set.
+    Private Sub procto_checkexitcommand(Optional ByVal blnshow As Boolean = True)
         Dim displ55 As String = ""
         ' InStr returns 0 when the text is absent, and Nothing compares as 0, so these tests mean
         ' the interface type contains the text. They run before interface_type is cleared below.
@@ -736,7 +741,7 @@ Partial Public Class frmroutsim
             incompcmd = False
             response = "nill"
             int_port = ""
-            displ55 = functocheckfor_cmdfindtrue()
+            If blnshow Then displ55 = functocheckfor_cmdfindtrue()
         ElseIf prompt = "(config)#" Or prompt = "(vlan)#" Then
             If prompt = "(config)#" Then
                 response = "%SYS-5-CONFIG_I: Configured from console by console"
@@ -747,7 +752,7 @@ Partial Public Class frmroutsim
             cmdfnd = True
             cmdstatus = True
             incompcmd = False
-            displ55 = functocheckfor_cmdfindtrue()
+            If blnshow Then displ55 = functocheckfor_cmdfindtrue()
         Else
             If prompt = "#" Then
                 prompt = ">"
@@ -755,7 +760,7 @@ Partial Public Class frmroutsim
                 cmdstatus = True
                 incompcmd = False
                 response = "nill"
-                displ55 = functocheckfor_cmdfindtrue()
+                If blnshow Then displ55 = functocheckfor_cmdfindtrue()
             Else
                 If prompt = ">" Then
                     prompt = ">"
@@ -764,11 +769,11 @@ Partial Public Class frmroutsim
                     cmdstatus = True
                     incompcmd = False
                     response = "nill"
-                    Call condforinitmes()
+                    If blnshow Then Call condforinitmes()
                 End If
             End If
         End If
-        Call disprescontintextbox(displ55)
+        If blnshow Then Call disprescontintextbox(displ55)
 
     End Sub
 

@@ -37,67 +37,37 @@ Partial Public Class frmroutsim
 
     ''' <summary>
     ''' Completion for Space/Tab: classifies the last typed word under the words before it. cmd_left
-    ''' gets the full keyword, "Ambigiuos Command", "Command not found", "identifier" (a value for a
-    ''' &lt;placeholder&gt;) or "". Nothing else is changed.
+    ''' gets the full keyword, "Ambigiuos Command", "Command not found" or "identifier" (a value for
+    ''' a &lt;placeholder&gt;).
     ''' </summary>
     Private Sub commandcomplete(ByVal cmdrem As String)
         Dim words() As String = Split(cmdrem, " ")
-        Dim dt As DataTable
-        Dim dr As DataRow
-        Dim intmatch As Integer
-        Dim parentind As Integer = 0
-        Dim blnsub As Boolean = True
-        Dim level As Integer
-        cmd_left = ""
-        If UBound(words) > 9 Then
-            cmd_left = "Command not found"
-            Exit Sub
-        End If
-        For level = 0 To UBound(words)
-            If Not blnsub Then
+        Dim blnstatus As Boolean
+        Dim level, intmatch As Integer
+        Select Case functowalk_cmdtree(words, prompt, blnstatus, level, intmatch)
+            Case "notfound"
                 cmd_left = "Command not found"
-                Exit Sub
-            End If
-            dt = functofetch_cmdlevelrows(level, parentind, prompt)
-            dr = functomatch_cmdword(dt, level, words(level), intmatch)
-            If intmatch > 1 Then
+            Case "ambiguous"
                 cmd_left = If(level = UBound(words), "Ambigiuos Command", "Command not found")
-                Exit Sub
-            ElseIf dr Is Nothing Then
-                cmd_left = "Command not found"
-                Exit Sub
-            End If
-            parentind = dr(0)
-            blnsub = If(level = 0, dr(13), If(level < 9, dr(7), False))
-            If intmatch = -1 Then
-                cmd_left = "identifier"
-            Else
-                cmd_left = dr(If(level = 0, 3, 1))
-            End If
-        Next
+            Case Else
+                cmd_left = If(intmatch = -1, "identifier", scmds(UBound(words)))
+        End Select
     End Sub
 
     ''' <summary>
-    ''' Lists the keywords the last word may stand for under the path of the words before it, in
-    ''' the layout of proctolist_availablecmds, for Space/Tab on an ambiguous word.
+    ''' Lists the keywords the last word may stand for under the path of the words before it, padded
+    ''' to 40 as the help lists subcommands, for Space/Tab on an ambiguous word.
     ''' </summary>
     Private Sub proctolist_availablecmds1(ByVal cmdrem As String)
         Dim words() As String = Split(cmdrem, " ")
-        Dim dt As DataTable
-        Dim dr As DataRow
-        Dim intmatch As Integer
-        Dim parentind As Integer = 0
-        Dim level As Integer
+        Dim blnstatus As Boolean
+        Dim level, intmatch As Integer
         Dim buff1 As String = "Possible completions"
-        For level = 0 To UBound(words) - 1
-            dr = functomatch_cmdword(functofetch_cmdlevelrows(level, parentind, prompt), level, words(level), intmatch)
-            If dr Is Nothing Then Exit Sub
-            parentind = dr(0)
-        Next
-        dt = functofetch_cmdlevelrows(level, parentind, prompt)
-        For Each dr In dt.Rows
-            If StrComp(Microsoft.VisualBasic.Left(dr(1), Len(words(level))), words(level), CompareMethod.Text) = 0 Then
-                buff1 = buff1 & vbCrLf & dr(1) & Space(20 - Len(dr(1))) & dr(9)
+        Call functowalk_cmdtree(words, prompt, blnstatus, level, intmatch)
+        If level < UBound(words) Then Exit Sub
+        For Each dr As DataRow In functofetch_cmdlevelrows(UBound(words), If(UBound(words) = 0, 0, tblind(UBound(words) - 1)), prompt).Rows
+            If StrComp(Microsoft.VisualBasic.Left(dr(1), Len(words(UBound(words)))), words(UBound(words)), CompareMethod.Text) = 0 Then
+                buff1 = buff1 & vbCrLf & dr(1) & Space(40 - Len(dr(1))) & dr(9)
             End If
         Next
         cmd_help = buff1
@@ -154,13 +124,14 @@ Partial Public Class frmroutsim
     End Function
 
     ' Walks the tree for the typed words and returns "found", "incomplete", "ambiguous" or
-    ' "notfound". tblind and scmds get each matched level (a placeholder keeps the typed value).
-    Private Function functowalk_cmdtree(ByVal words() As String, ByVal strprompt As String, ByRef blnstatus As Boolean) As String
+    ' "notfound". tblind and scmds get each matched level (a placeholder keeps the typed value);
+    ' level is the level it stopped at (past the last word when all matched), intmatch that level's
+    ' match (-1 for a placeholder).
+    Private Function functowalk_cmdtree(ByVal words() As String, ByVal strprompt As String, ByRef blnstatus As Boolean, Optional ByRef level As Integer = 0, Optional ByRef intmatch As Integer = 0) As String
         Dim dt As DataTable
         Dim dr As DataRow
-        Dim intmatch As Integer
         Dim blnsub As Boolean = True
-        Dim level As Integer
+        level = 0
         If UBound(words) > 9 Then Return "notfound"
         For level = 0 To UBound(words)
             If Not blnsub Then Return "notfound"
@@ -211,7 +182,14 @@ Partial Public Class frmroutsim
                 prompt = "(config-if)#"
             Case "ip"
                 If LCase(scmds(1)) = "address" Then
-                    Call proctoupdate_interface("ip = ?, mask = ?, nwnum = ?", "ip_add = ?, mask_add = ?", scmds(2), scmds(3), functoget_nwnum(scmds(2), scmds(3)))
+                    Call proctoupdate_interface("ip = ?, mask = ?", "ip_add = ?, mask_add = ?", scmds(2), scmds(3))
+                    Call proctoupdate_interface("nwnum = ?", "", functoget_nwnum(scmds(2), scmds(3)))
+                    Dim cmd As New OleDbCommand("UPDATE int_det SET ip_add = ?, mask_add = ? where int_name = ? and ref in (select int_index from int_device where dev_name = ?)", con)
+                    cmd.Parameters.AddWithValue("?", scmds(2))
+                    cmd.Parameters.AddWithValue("?", scmds(3))
+                    cmd.Parameters.AddWithValue("?", interface_type)
+                    cmd.Parameters.AddWithValue("?", deviceused)
+                    cmd.ExecuteNonQuery()
                 End If
             Case "shutdown"
                 Call proctoupdate_interface("int_status = ?", "int_status = ?", False)
@@ -224,26 +202,10 @@ Partial Public Class frmroutsim
             Case "ipconfig"
                 If scmds(1) = "" Then response = functodisp_ipconfig(False)
             Case "exit"
-                Call proctoexit_mode()
+                Call procto_checkexitcommand(False)
             Case "end"
-                If prompt <> ">" Then
-                    prompt = "#" : ifacetype = "nill" : interface_type = "" : int_port = "" : prot_used = ""
-                End If
+                Call functo_checkforendcommand(False)
         End Select
-    End Sub
-
-    ' The mode changes of the exit command (5:713-765) for an abbreviation of it, without printing.
-    Private Sub proctoexit_mode()
-        If prompt = "(config)#" Then
-            response = "%SYS-5-CONFIG_I: Configured from console by console"
-            prompt = "#"
-        ElseIf prompt = "#" Then
-            prompt = ">"
-        ElseIf prompt = ">" Then
-            initmessage = True
-        ElseIf InStr(prompt, "(config-") = 1 Then
-            prompt = "(config)#" : ifacetype = "nill" : interface_type = "" : int_port = ""
-        End If
     End Sub
 
     ' Writes a value of this device into its column of the variables table.
@@ -254,28 +216,21 @@ Partial Public Class frmroutsim
         cmd.ExecuteNonQuery()
     End Sub
 
-    ' Sets columns of the interface being configured in the route tables of this device (bgp
-    ' names its address columns ip_add and mask_add), and its address in int_det.
+    ' Sets columns of the interface being configured, in order from values, in the route tables of
+    ' this device: strset in each, strbgpset in bgp's, which names its address columns ip_add and
+    ' mask_add and keeps no network number ("" leaves bgp's out).
     Private Sub proctoupdate_interface(ByVal strset As String, ByVal strbgpset As String, ByVal ParamArray values() As Object)
         Dim cmd As OleDbCommand
-        Dim i As Integer
         For Each strtbl As String() In {New String() {riptbl, rdevtble, strset}, New String() {osiptbl, osdevtble, strset}, New String() {eiiptbl, eidevtble, strset}, New String() {bgpiptbl, bgpdevtbl, strbgpset}}
+            If strtbl(2) = "" Then Continue For
             cmd = New OleDbCommand("UPDATE " & strtbl(0) & " SET " & strtbl(2) & " where int_name = ? and ref in (select dev_no from " & strtbl(1) & " where dev_name = ?)", con)
-            For i = 0 To UBound(Split(strtbl(2), "?")) - 1
-                cmd.Parameters.AddWithValue("?", values(i))
+            For Each value As Object In values
+                cmd.Parameters.AddWithValue("?", value)
             Next
             cmd.Parameters.AddWithValue("?", interface_type)
             cmd.Parameters.AddWithValue("?", deviceused)
             cmd.ExecuteNonQuery()
         Next
-        If UBound(values) = 2 Then
-            cmd = New OleDbCommand("UPDATE int_det SET ip_add = ?, mask_add = ? where int_name = ? and ref in (select int_index from int_device where dev_name = ?)", con)
-            cmd.Parameters.AddWithValue("?", values(0))
-            cmd.Parameters.AddWithValue("?", values(1))
-            cmd.Parameters.AddWithValue("?", interface_type)
-            cmd.Parameters.AddWithValue("?", deviceused)
-            cmd.ExecuteNonQuery()
-        End If
     End Sub
 
     ' show running-config: the configuration of this device as its tables hold it, paged by

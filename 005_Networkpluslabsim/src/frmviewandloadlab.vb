@@ -465,7 +465,7 @@ Public Class frmviewandloadlab
         devcoordinates_fromconfigfile(lab_path)
         exppathfromfile(lab_path)
         natpool_fromfile(lab_path)
-        fetchdatafrom_ethiplisttable()
+        frmroutsim.procto_loadethiplist_table()
         add_sw_riplist()
         fetch_netdgmpathfromlabpath(lab_path)
         outputdisp = False
@@ -927,7 +927,7 @@ Public Class frmviewandloadlab
                     ProgressBar1.Value = intcount
                     intcount = intcount + 10
 
-                    fetchdatafrom_ethiplisttable()
+                    frmroutsim.procto_loadethiplist_table()
                     ProgressBar1.Value = intcount
                     intcount = intcount + 10
 

@@ -160,11 +160,25 @@ Partial Public Module modroutsim
         If dr Is Nothing OrElse Not CBool(dr("ipautomatic")) Then
             Return "The operation failed as no adapter is in the state permissible for this operation."
         End If
-        Dim cmd As New OleDbCommand("update pcipv4prop set ipadd = 'UA', subnetmask = 'UA', def_gateway = 'UA' where hostname = ?", con)
-        cmd.Parameters.AddWithValue("?", deviceused)
-        cmd.ExecuteNonQuery()
+        Call proctoset_pcaddress("UA", "UA", "UA")
         Return functodisp_ipconfig(False)
     End Function
+
+    ' Sets the workstation's address, mask and gateway in its IPv4 properties, and its address and
+    ' mask in the route table, as its properties window does on OK.
+    Private Sub proctoset_pcaddress(ByVal ipadd As Object, ByVal maskadd As Object, ByVal defgateway As Object)
+        Dim cmd As New OleDbCommand("update pcipv4prop set ipadd = ?, subnetmask = ?, def_gateway = ? where hostname = ?", con)
+        cmd.Parameters.AddWithValue("?", ipadd)
+        cmd.Parameters.AddWithValue("?", maskadd)
+        cmd.Parameters.AddWithValue("?", defgateway)
+        cmd.Parameters.AddWithValue("?", deviceused)
+        cmd.ExecuteNonQuery()
+        cmd = New OleDbCommand("update " & riptbl & " set ip = ?, mask = ? where ref in (select dev_no from " & rdevtble & " where dev_name = ?)", con)
+        cmd.Parameters.AddWithValue("?", ipadd)
+        cmd.Parameters.AddWithValue("?", maskadd)
+        cmd.Parameters.AddWithValue("?", deviceused)
+        cmd.ExecuteNonQuery()
+    End Sub
 
     ''' <summary>
     ''' ipconfig /renew: a workstation that takes its address automatically gets the first address
@@ -201,14 +215,9 @@ Partial Public Module modroutsim
         If strip = "" Then
             Return "An error occurred while renewing interface Local Area Connection : unable to contact your DHCP server. Request has timed out."
         End If
-        Dim cmd As New OleDbCommand("update pcipv4prop set ipadd = ?, subnetmask = ?, def_gateway = ? where hostname = ?", con)
-        cmd.Parameters.AddWithValue("?", strip)
-        cmd.Parameters.AddWithValue("?", dtserv.Rows(0)("subnetmask"))
-        cmd.Parameters.AddWithValue("?", dtserv.Rows(0)("def_gateway"))
-        cmd.Parameters.AddWithValue("?", deviceused)
-        cmd.ExecuteNonQuery()
+        Call proctoset_pcaddress(strip, dtserv.Rows(0)("subnetmask"), dtserv.Rows(0)("def_gateway"))
         If CBool(dr("dnsautomatic")) Then
-            cmd = New OleDbCommand("update pcipv4prop set dns1 = ?, dns2 = ? where hostname = ?", con)
+            Dim cmd As New OleDbCommand("update pcipv4prop set dns1 = ?, dns2 = ? where hostname = ?", con)
             cmd.Parameters.AddWithValue("?", dtserv.Rows(0)("dns1"))
             cmd.Parameters.AddWithValue("?", dtserv.Rows(0)("dns2"))
             cmd.Parameters.AddWithValue("?", deviceused)
@@ -272,22 +281,6 @@ Partial Public Module modroutsim
         cmd.Parameters.AddWithValue("?", ipadd)
         cmd.Parameters.AddWithValue("?", maskadd)
         cmd.ExecuteNonQuery()
-        If ipaddarr(UBound(ipaddarr)) <> "" Then ReDim Preserve ipaddarr(UBound(ipaddarr) + 1)
-        ipaddarr(UBound(ipaddarr)) = ipadd
-    End Sub
-
-    ''' <summary>
-    ''' After a load: records the address of each router Ethernet interface that has one, as the
-    ''' simulator's start does (procto_loadethiplist_table).
-    ''' </summary>
-    Public Sub fetchdatafrom_ethiplisttable()
-        Dim dt As New DataTable
-        Dim da As New OleDbDataAdapter("SELECT [" & riptbl & "].[ip], [" & riptbl & "].[mask] FROM (" & rdevtble & " INNER JOIN " & riptbl & " ON [" & rdevtble & "].[dev_no] = [" & riptbl & "].[ref]) INNER JOIN device ON device.Device_Name = [" & rdevtble & "].[dev_name] " &
-            "where device.dev_index = 1 and [" & riptbl & "].[int_name] like '%ethernet%' and [" & riptbl & "].[ip] <> 'UA' and [" & riptbl & "].[ip] <> 'NA'", con)
-        da.Fill(dt)
-        For Each dr As DataRow In dt.Rows
-            ip_router_populate_new(dr(0), dr(1))
-        Next
     End Sub
 
     ''' <summary>

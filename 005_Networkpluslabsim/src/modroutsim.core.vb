@@ -7,8 +7,6 @@ Partial Public Module modroutsim
         Dim dbcmd As OleDbCommand
         Dim rstd, rstd1 As OleDbDataReader
         Dim ipadd, maskadd, nwnum As String
-        Dim iparr(), maskarr() As String
-        Dim i As Integer
 
         dbcmd = New OleDbCommand("delete * from sw_riplist", con)
         dbcmd.ExecuteNonQuery()
@@ -16,12 +14,7 @@ Partial Public Module modroutsim
         rstd = dbcmd.ExecuteReader
         Do While rstd.Read()
             ipadd = rstd(0) : maskadd = rstd(1)
-            iparr = Split(ipadd, ".") : maskarr = Split(maskadd, ".")
-            nwnum = ""
-            For i = 0 To 3
-                nwnum = nwnum & (CInt(iparr(i)) And CInt(maskarr(i))) & "."
-            Next
-            nwnum = Left(nwnum, Len(nwnum) - 1)
+            nwnum = functoget_nwnum(ipadd, maskadd)
             dbcmd = New OleDbCommand("select * from sw_riplist where nwnum = ? and mask_add = ?", con)
             dbcmd.Parameters.AddWithValue("?", nwnum)
             dbcmd.Parameters.AddWithValue("?", maskadd)

@@ -112,8 +112,7 @@ Public Class CliTests
         Assert.Equal("R1#", Enter("cisco"))
     End Sub
 
-    ' Router commands through the console; the workstation's address as its properties window
-    ' saves it.
+    ' Router commands through the console.
     Private Sub SetUp(ByVal ParamArray lines() As String)
         Pick("R1")
         For Each line As String In {"enable", "conf t", "int fa 0/0"}.Concat(lines).Concat({"end"})
