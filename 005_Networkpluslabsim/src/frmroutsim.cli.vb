@@ -182,14 +182,7 @@ Partial Public Class frmroutsim
                 prompt = "(config-if)#"
             Case "ip"
                 If LCase(scmds(1)) = "address" Then
-                    Call proctoupdate_interface("ip = ?, mask = ?", "ip_add = ?, mask_add = ?", scmds(2), scmds(3))
-                    Call proctoupdate_interface("nwnum = ?", "", functoget_nwnum(scmds(2), scmds(3)))
-                    Dim cmd As New OleDbCommand("UPDATE int_det SET ip_add = ?, mask_add = ? where int_name = ? and ref in (select int_index from int_device where dev_name = ?)", con)
-                    cmd.Parameters.AddWithValue("?", scmds(2))
-                    cmd.Parameters.AddWithValue("?", scmds(3))
-                    cmd.Parameters.AddWithValue("?", interface_type)
-                    cmd.Parameters.AddWithValue("?", deviceused)
-                    cmd.ExecuteNonQuery()
+                    Call proctoupdate_interface("ip = ?, mask = ?, nwnum = ?", "ip_add = ?, mask_add = ?", scmds(2), scmds(3), functoget_nwnum(scmds(2), scmds(3)))
                 End If
             Case "shutdown"
                 Call proctoupdate_interface("int_status = ?", "int_status = ?", False)
@@ -216,21 +209,28 @@ Partial Public Class frmroutsim
         cmd.ExecuteNonQuery()
     End Sub
 
-    ' Sets columns of the interface being configured, in order from values, in the route tables of
-    ' this device: strset in each, strbgpset in bgp's, which names its address columns ip_add and
-    ' mask_add and keeps no network number ("" leaves bgp's out).
+    ' Sets columns of the interface being configured in the route tables of this device (bgp
+    ' names its address columns ip_add and mask_add), and its address in int_det.
     Private Sub proctoupdate_interface(ByVal strset As String, ByVal strbgpset As String, ByVal ParamArray values() As Object)
         Dim cmd As OleDbCommand
+        Dim i As Integer
         For Each strtbl As String() In {New String() {riptbl, rdevtble, strset}, New String() {osiptbl, osdevtble, strset}, New String() {eiiptbl, eidevtble, strset}, New String() {bgpiptbl, bgpdevtbl, strbgpset}}
-            If strtbl(2) = "" Then Continue For
             cmd = New OleDbCommand("UPDATE " & strtbl(0) & " SET " & strtbl(2) & " where int_name = ? and ref in (select dev_no from " & strtbl(1) & " where dev_name = ?)", con)
-            For Each value As Object In values
-                cmd.Parameters.AddWithValue("?", value)
+            For i = 0 To UBound(Split(strtbl(2), "?")) - 1
+                cmd.Parameters.AddWithValue("?", values(i))
             Next
             cmd.Parameters.AddWithValue("?", interface_type)
             cmd.Parameters.AddWithValue("?", deviceused)
             cmd.ExecuteNonQuery()
         Next
+        If UBound(values) = 2 Then
+            cmd = New OleDbCommand("UPDATE int_det SET ip_add = ?, mask_add = ? where int_name = ? and ref in (select int_index from int_device where dev_name = ?)", con)
+            cmd.Parameters.AddWithValue("?", values(0))
+            cmd.Parameters.AddWithValue("?", values(1))
+            cmd.Parameters.AddWithValue("?", interface_type)
+            cmd.Parameters.AddWithValue("?", deviceused)
+            cmd.ExecuteNonQuery()
+        End If
     End Sub
 
     ' show running-config: the configuration of this device as its tables hold it, paged by
