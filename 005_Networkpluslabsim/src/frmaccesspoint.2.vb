@@ -401,16 +401,16 @@ Partial Public Class frmaccesspoint
         End If
         If dr.Read() Then
             If blnstatic = True Then
-                Call disp_ipaddinboxes(dr("localip_add"), txtsetuplocalip1, txtsetuplocalip2, txtsetuplocalip3, txtsetuplocalip4)
-                Call disp_ipaddinboxes(dr("local_subnetmask"), txtsetupsubmask1, txtsetupsubmask2, txtsetupsubmask3, txtsetupsubmask4)
-                Call disp_ipaddinboxes(dr("def_gateway"), txtsetupgateway1, txtsetupgateway2, txtsetupgateway3, txtsetupgateway4)
-                Call disp_ipaddinboxes(dr("staticdns1"), txtsetupstatic1dns1, txtsetupstatic2dns1, txtsetupstatic3dns1, txtsetupstatic4dns1)
-                Call disp_ipaddinboxes(dr("staticdns2"), txtstatic1dns2, txtstatic2dns2, txtstatic3dns2, txtstatic4dns2)
+                Call disp_ipaddinboxes(dr("localip_add"), {txtsetuplocalip1, txtsetuplocalip2, txtsetuplocalip3, txtsetuplocalip4})
+                Call disp_ipaddinboxes(dr("local_subnetmask"), {txtsetupsubmask1, txtsetupsubmask2, txtsetupsubmask3, txtsetupsubmask4})
+                Call disp_ipaddinboxes(dr("def_gateway"), {txtsetupgateway1, txtsetupgateway2, txtsetupgateway3, txtsetupgateway4})
+                Call disp_ipaddinboxes(dr("staticdns1"), {txtsetupstatic1dns1, txtsetupstatic2dns1, txtsetupstatic3dns1, txtsetupstatic4dns1})
+                Call disp_ipaddinboxes(dr("staticdns2"), {txtstatic1dns2, txtstatic2dns2, txtstatic3dns2, txtstatic4dns2})
             Else
-                Call disp_ipaddinboxes(dr("localip_add"), txtlocalip1, txtlocalip2, txtlocalip3, txtlocalip4)
+                Call disp_ipaddinboxes(dr("localip_add"), {txtlocalip1, txtlocalip2, txtlocalip3, txtlocalip4})
                 cmblocalsubmask.SelectedIndex = cmblocalsubmask.FindStringExact(dr("local_subnetmask"))
-                Call disp_ipaddinboxes(dr("staticdns1"), Dns1Octet1Box, Dns1Octet2Box, Dns1Octet3Box, Dns1Octet4Box)
-                Call disp_ipaddinboxes(dr("staticdns2"), Dns2Octet1Box, Dns2Octet2Box, Dns2Octet3Box, Dns2Octet4Box)
+                Call disp_ipaddinboxes(dr("staticdns1"), {Dns1Octet1Box, Dns1Octet2Box, Dns1Octet3Box, Dns1Octet4Box})
+                Call disp_ipaddinboxes(dr("staticdns2"), {Dns2Octet1Box, Dns2Octet2Box, Dns2Octet3Box, Dns2Octet4Box})
             End If
             ' The DHCP server was on when a start address or a user count was saved.
             rdodhcpenable.Checked = (dr("dhcp_startadd") <> "UA" Or dr("max_dhcpusers") <> 0)
@@ -432,18 +432,6 @@ Partial Public Class frmaccesspoint
         Call rdodhcpdisable_CheckedChanged(rdodhcpdisable, EventArgs.Empty)
     End Sub
     ''' <summary>
-    ''' Splits a saved dotted address into its four octet boxes; "UA" leaves them blank.
-    ''' </summary>
-    Private Sub disp_ipaddinboxes(ByVal strip As String, ByVal txt1 As TextBox, ByVal txt2 As TextBox, ByVal txt3 As TextBox, ByVal txt4 As TextBox)
-        Dim stroct() As String
-        If strip = "UA" Or strip = "" Then Exit Sub
-        stroct = Split(strip, ".")
-        txt1.Text = stroct(0)
-        txt2.Text = stroct(1)
-        txt3.Text = stroct(2)
-        txt4.Text = stroct(3)
-    End Sub
-    ''' <summary>
     ''' Saves the Wireless page of this access point to accpoint_wireless, "UA" for what is unset.
     ''' </summary>
     Private Sub save_accpointwirelessconf()
@@ -455,13 +443,7 @@ Partial Public Class frmaccesspoint
         secmode = IIf(cmbsecmode.Text = "", "UA", cmbsecmode.Text)
         ' A key is kept only for a security mode that uses one.
         seckey = IIf(cmbsecmode.SelectedIndex > 0 And txtweppassword.Text <> "", txtweppassword.Text, "UA")
-        If rdomacpermit.Checked = True Then
-            macmode = "p"
-        ElseIf rdomacprevent.Checked = True Then
-            macmode = "d"
-        Else
-            macmode = "UA"
-        End If
+        macmode = fetch_macfiltermode("UA")
         CreateCommand("delete from accpoint_wireless where hostname=?", deviceused).ExecuteNonQuery()
         CreateCommand("insert into accpoint_wireless(hostname,wireless_conf,netw_mode,ssid,channel,ssid_broadcast,sec_mode,sec_key,macfilter_enabled,macfilter_mode) values (?,?,?,?,?,?,?,?,?,?)",
                       deviceused, wireconf, txtwirenetwmode.Text, ssid, channel, rdossidenable.Checked, secmode, seckey, rdowiremacenable.Checked, macmode).ExecuteNonQuery()
@@ -530,17 +512,19 @@ Partial Public Class frmaccesspoint
         buteditmacfilter.Visible = blnshow
     End Sub
     ''' <summary>
+    ''' The MAC filter mode chosen: "p" permit, "d" prevent, strnone when neither is checked.
+    ''' </summary>
+    Private Function fetch_macfiltermode(ByVal strnone As String) As String
+        If rdomacpermit.Checked = True Then Return "p"
+        If rdomacprevent.Checked = True Then Return "d"
+        Return strnone
+    End Function
+    ''' <summary>
     ''' Opens the MAC filter list; its rows are saved with the mode chosen here (p permit only the
     ''' listed PCs, d prevent them).
     ''' </summary>
     Private Sub buteditmacfilter_Click(sender As Object, e As EventArgs) Handles buteditmacfilter.Click
-        If rdomacpermit.Checked = True Then
-            wmacpdeny = "p"
-        ElseIf rdomacprevent.Checked = True Then
-            wmacpdeny = "d"
-        Else
-            wmacpdeny = ""
-        End If
+        wmacpdeny = fetch_macfiltermode("")
         gblnnetdgmclose = True
         Dim objfrm As New frmmacaddfilterlist
         objfrm.Show()

@@ -155,8 +155,7 @@ Partial Public Class frmdhcpserver
     ''' </summary>
     Private Sub frmdhcpserver_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim dr As OleDb.OleDbDataReader
-        Dim i, j As Integer
-        Dim stroct() As String
+        Dim i As Integer
         txtipgroup = New TextBox()() {New TextBox() {txtservipadd1, txtservipadd2, txtservipadd3, txtservipadd4},
             New TextBox() {txtservsubmask1, txtservsubmask2, txtservsubmask3, txtservsubmask4},
             New TextBox() {txtserdefgate1, txtserdefgate2, txtserdefgate3, txtserdefgate4},
@@ -173,12 +172,7 @@ Partial Public Class frmdhcpserver
         If dr.Read() Then
             ' Column 0 is the host name; the addresses follow, "UA" for one never set.
             For i = 0 To 8
-                If dr(i + 1) <> "UA" Then
-                    stroct = Split(dr(i + 1), ".")
-                    For j = 0 To 3
-                        txtipgroup(i)(j).Text = stroct(j)
-                    Next
-                End If
+                Call disp_ipaddinboxes(dr(i + 1), txtipgroup(i))
             Next
         End If
         dr.Close()
@@ -233,7 +227,6 @@ Partial Public Class frmdhcpserver
                 cmd.Parameters.AddWithValue("@username", txtusername.Text)
                 cmd.Parameters.AddWithValue("@passwd", txtpassword.Text)
                 cmd.Parameters.AddWithValue("@hostname", deviceused & "")
-                blnadduser = True
             End If
             cmd.ExecuteNonQuery()
         End If

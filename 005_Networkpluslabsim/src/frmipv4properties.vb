@@ -13,7 +13,6 @@ Public Class frmipv4properties
     Private Sub frmipv4properties_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dr As OleDbDataReader
         Dim i, j As Integer
-        Dim stroct() As String
 
         txtipgroup = New TextBox()() {New TextBox() {txtipadd1, txtipadd2, txtipadd3, txtipadd4},
             New TextBox() {txtsubmask1, txtsubmask2, txtsubmask3, txtsubmask4},
@@ -42,12 +41,7 @@ Public Class frmipv4properties
         dr.Close()
         ' Only addresses typed in (not obtained) are shown in the boxes.
         For i = 0 To 4
-            If strprevadd(i) <> "UA" And Not IIf(i < 3, blnwasipauto, blnwasdnsauto) Then
-                stroct = Split(strprevadd(i), ".")
-                For j = 0 To 3
-                    txtipgroup(i)(j).Text = stroct(j)
-                Next
-            End If
+            If Not IIf(i < 3, blnwasipauto, blnwasdnsauto) Then Call disp_ipaddinboxes(strprevadd(i), txtipgroup(i))
         Next
         rdoipautomatic.Checked = blnwasipauto
         rdoipstatic.Checked = Not blnwasipauto

@@ -35,4 +35,17 @@ Partial Public Module modroutsim
         Next
         Return txtoct(0).Text & "." & txtoct(1).Text & "." & txtoct(2).Text & "." & txtoct(3).Text
     End Function
+
+    ''' <summary>
+    ''' Splits a saved dotted address into four octet boxes; "UA" or "" leaves them as they are.
+    ''' </summary>
+    Public Sub disp_ipaddinboxes(ByVal strip As String, ByVal txtoct() As TextBox)
+        Dim stroct() As String
+        Dim i As Integer
+        If strip = "UA" Or strip = "" Then Exit Sub
+        stroct = Split(strip, ".")
+        For i = 0 To 3
+            txtoct(i).Text = stroct(i)
+        Next
+    End Sub
 End Module
