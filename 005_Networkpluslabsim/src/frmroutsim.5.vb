@@ -112,7 +112,7 @@ Partial Public Class frmroutsim
     ''' type, a string column or a failed conversion all return the raw text, leaving any further
     ''' conversion to the provider.
     ''' </summary>
-    Private Function coordfieldparam(ByVal value As String, ByVal typename As String) As Object
+    Friend Shared Function coordfieldparam(ByVal value As String, ByVal typename As String) As Object
         Dim fieldtype As System.Type = System.Type.GetType(typename)
         If fieldtype Is Nothing OrElse fieldtype Is GetType(String) Then
             Return value

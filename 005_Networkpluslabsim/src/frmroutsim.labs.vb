@@ -19,6 +19,11 @@ Partial Public Class frmroutsim
     ''' typed in that attempt, which the completion check counts again.
     ''' </summary>
     Public Sub proctoload_lastattemptedconfig(ByVal strfile As String)
+        If blnisfrunning Then
+            ' lastattempted_configfile refuses with its own message; nothing else is reset or said.
+            lastattempted_configfile(strfile)
+            Exit Sub
+        End If
         Me.Cursor = Cursors.WaitCursor
         gintlabcomplete = 0
         gblnlabsuccess = False

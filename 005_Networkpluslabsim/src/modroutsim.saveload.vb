@@ -75,14 +75,10 @@ Partial Public Module modroutsim
                     If dr.HasRows = False Then
                         ' The device's index is the one device_def gives its category.
                         intindex = 0
-                        cmd = New OleDbCommand("select * from device_def", con)
+                        cmd = New OleDbCommand("select dev_index from device_def where Dev_cat = ?", con)
+                        cmd.Parameters.AddWithValue("?", strdevtype)
                         Dim drdef As OleDbDataReader = cmd.ExecuteReader()
-                        Do While drdef.Read()
-                            If drdef(1) = strdevtype Then
-                                intindex = drdef(0)
-                                Exit Do
-                            End If
-                        Loop
+                        If drdef.Read() Then intindex = drdef(0)
                         drdef.Close()
                         cmd = New OleDbCommand("INSERT INTO device (dev_index,Dev_cat,Device_Name) VALUES (?,?,?)", con)
                         cmd.Parameters.AddWithValue("?", intindex)
@@ -340,20 +336,6 @@ Partial Public Module modroutsim
         Return -1
     End Function
 
-    ' A value read from a file as a parameter for a column of the given .NET type; text that does
-    ' not convert is passed as it is.
-    Private Function functoret_fieldparam(ByVal value As String, ByVal typename As String) As Object
-        Dim fieldtype As System.Type = System.Type.GetType(typename)
-        If fieldtype Is Nothing OrElse fieldtype Is GetType(String) Then
-            Return value
-        End If
-        Try
-            Return Convert.ChangeType(value, fieldtype)
-        Catch ex As Exception
-            Return value
-        End Try
-    End Function
-
     ''' <summary>
     ''' Empties strtable and fills it from the file's section strheader: the values of a record one
     ''' per line in the table's column order, "EOR" after each. A record cut short by the next
@@ -392,7 +374,7 @@ Partial Public Module modroutsim
                         Call insertrowfromfile(strtable, strfields, values)
                         values.Clear()
                     ElseIf values.Count <= UBound(strfields) Then
-                        values.Add(functoret_fieldparam(strlines(intline), strtypes(values.Count)))
+                        values.Add(frmroutsim.coordfieldparam(strlines(intline), strtypes(values.Count)))
                     End If
                     intline = intline + 1
                 Loop
@@ -455,7 +437,7 @@ Partial Public Module modroutsim
                     If i < 2 Then
                         strvalue = Mid(Trim(strvalue), 2, Len(Trim(strvalue)) - 2)
                     End If
-                    values.Add(functoret_fieldparam(strvalue, strtypes(i)))
+                    values.Add(frmroutsim.coordfieldparam(strvalue, strtypes(i)))
                 Next
                 If blncut Then
                     Exit Do
