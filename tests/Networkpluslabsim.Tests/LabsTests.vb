@@ -15,10 +15,11 @@ Public Class LabsTests
         For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
             frm.Dispose()
         Next
+        Deactivate()
     End Sub
 
     Private Shared Function Tree(ByVal frm As Form) As TreeView
-        Return CType(frm.Controls.Find("trlabexercise", True)(0), TreeView)
+        Return Member(frm, "trlabexercise")
     End Function
 
     Private Shared Sub ClickNode(ByVal frm As Form, ByVal node As TreeNode, ByVal button As MouseButtons)
@@ -28,6 +29,13 @@ Public Class LabsTests
     ' The lab manual as the main window's Lab Workout menu opens it.
     Private Shared Function OpenLabManual() As frmlabs
         Return OpenFromMenu(Of frmlabs)("mnulabex")
+    End Function
+
+    ' Left-clicks a lab in the manual's tree and presses Load Lab in its dialog; returns the messages.
+    Private Shared Function LoadLab(ByVal labs As frmlabs, ByVal node As TreeNode) As List(Of String)
+        Using OnDialog("frmviewandloadlab", Sub(d) CType(d, frmviewandloadlab).butloadlab.PerformClick())
+            Return ModalCloser.Shown(Sub() ClickNode(labs, node, MouseButtons.Left))
+        End Using
     End Function
 
     ' The program exits at once without an argument; with one it opens the database and keeps the
@@ -42,15 +50,14 @@ Public Class LabsTests
             Assert.Equal(0, p.ExitCode)
         End Using
         Using p = Process.Start(New ProcessStartInfo("mono", """" & exe & """ labsimdemo") With {.UseShellExecute = False})
-            Threading.Thread.Sleep(8000)
-            Assert.False(p.HasExited)
+            Assert.False(p.WaitForExit(8000))
             p.Kill()
         End Using
         procto_accdatabase()
         Assert.Equal(0L, Scalar("select count(*) from Lab_Exercises where lab_reset=1"))
     End Sub
 
-    ' Help > About and Register open their windows, Contents and Disclaimer call Help.ShowHelp,
+    ' Help > About and Register open their windows, Contents and Disclaimer run without error,
     ' hovering a menu item shows its hint in the status bar, Exit refuses while a window is open.
     <Fact>
     Public Sub MainWindowMenusOpenTheirWindowsAndShowHints()
@@ -66,8 +73,7 @@ Public Class LabsTests
         main.mnudiscl.PerformClick()
         Assert.Equal({"About Networkpluslabsim-demo|Version 1.0.0.0", "Register"}, seen)
 
-        Dim item As ToolStripItem = main.mnulabex
-        Run(item, "OnMouseHover", EventArgs.Empty)
+        Run(main.mnulabex, "OnMouseHover", EventArgs.Empty)
         Assert.True(CType(Member(main, "statusBar1"), StatusBar).Visible)
         Assert.Equal("Opens Lab Manual. You will find several pre-defined labs for hands-on practice.", CType(Member(main, "panel1"), StatusBarPanel).Text)
         ' Exit refuses while the lab manual is open.
@@ -123,7 +129,7 @@ Public Class LabsTests
 
     ' Reset of one lab from the tree, then of all labs from the File menu.
     <Fact>
-    Public Sub ResetOneLabAndAllLabsFromTheTree()
+    Public Sub ResetOneLabAndAllLabs()
         Exec("update Lab_Exercises set last_attempted=1, lab_completed=1")
         Exec("update LabConsole_Answers set userans=1")
         Dim labs = OpenLabManual()
@@ -137,7 +143,7 @@ Public Class LabsTests
         Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(1).ForeColor)
         Assert.Equal(0L, Scalar("select count(*) from LabConsole_Answers where labind=1 and userans=1"))
 
-        Run(labs, "mnufile_Click", Nothing, EventArgs.Empty)
+        labs.mnufile.PerformClick()
         labs.mnuresetalllabs.PerformClick()
         Assert.Equal(0L, Scalar("select count(*) from Lab_Exercises where last_attempted=1 or lab_completed=1"))
         Assert.Equal(0L, Scalar("select count(*) from LabConsole_Answers where userans=1"))
@@ -186,16 +192,16 @@ Public Class LabsTests
             adm.txtuname.Text = "admin" : adm.txtpass.Text = "wrong"
             login.PerformClick()
             Assert.Equal({"User Name cannot be empty,Please enter user name", "Invalid user name or password"}, closer.Messages)
-            Assert.False(CBool(Modsaveconf.blnconfiglabopen))
+            Assert.False(Modsaveconf.blnconfiglabopen)
             adm.txtpass.Text = "admin"
             login.PerformClick()
-            Assert.True(CBool(Modsaveconf.blnconfiglabopen))
+            Assert.True(Modsaveconf.blnconfiglabopen)
             adm.txtprofile.Text = "Tutor"
             adm.chklabs.SetItemChecked(2, True)
             adm.butsave.PerformClick()
         End Using
         adm.Close()
-        Assert.False(CBool(Modsaveconf.blnconfiglabopen))
+        Assert.False(Modsaveconf.blnconfiglabopen)
         Dim tutor As Long = Scalar("select profind from lab_profconfig where profname='Tutor' and userprof=1")
         Assert.Equal(3L, Scalar("select labind from lab_conf where profind=" & tutor))
 
@@ -222,10 +228,10 @@ Public Class LabsTests
         Dim frm As New frmuserlogin
         frm.Show()
         ' Its Load makes the product id from the database's code and the drive's serial number.
-        Assert.Matches("^NETPLUSLABSIM-01[0-9]+$", Networkpluslabsim.modroutsim.StrPid)
+        Assert.Matches("^NETPLUSLABSIM-01[0-9]+$", StrPid)
         frm.txtuname.Text = ""
         Using closer As New ModalCloser
-            Run(frm, "butenter_Click", Nothing, EventArgs.Empty)
+            frm.butenter.PerformClick()
             Assert.Equal({"User Name cannot be empty,Please enter user name"}, closer.Messages)
         End Using
         Assert.Equal(0L, Scalar("select count(*) from Singuser_login"))
@@ -243,9 +249,9 @@ Public Class LabsTests
         Assert.True(blnisfrunning)
         Assert.Equal({"Introduction", "Numbering Systems and Conversion"}, tv.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
         Assert.EndsWith("Basic-Networking-Lab-Manual.pdf: first page", viewer.Text)
-        Run(ess, "trlabexercise_NodeMouseClick", tv, New TreeNodeMouseClickEventArgs(tv.Nodes(0).Nodes(1), MouseButtons.Left, 1, 0, 0))
+        ClickNode(ess, tv.Nodes(0).Nodes(1), MouseButtons.Left)
         Assert.EndsWith("named destination osimodel", viewer.Text)
-        Run(ess, "trlabexercise_NodeMouseClick", tv, New TreeNodeMouseClickEventArgs(tv.Nodes(1), MouseButtons.Left, 1, 0, 0))
+        ClickNode(ess, tv.Nodes(1), MouseButtons.Left)
         Assert.EndsWith("named destination NumberingSystemsandConversion", viewer.Text)
         ess.Close()
         Assert.False(blnisfrunning)
@@ -279,12 +285,6 @@ Public Class LabsTests
         Assert.Equal({Drawing.Color.Black, Drawing.Color.Orange}, tv.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.ForeColor))
         File.Delete(Path.Combine(App_path(), "user_conf", "lab2_2-def.con"))
     End Sub
-    ' Left-clicks a lab in the manual's tree and presses Load Lab in its dialog; returns the messages.
-    Private Shared Function LoadLab(ByVal labs As frmlabs, ByVal node As TreeNode) As List(Of String)
-        Using OnDialog("frmviewandloadlab", Sub(d) CType(d, frmviewandloadlab).butloadlab.PerformClick())
-            Return ModalCloser.Shown(Sub() ClickNode(labs, node, MouseButtons.Left))
-        End Using
-    End Function
 
     ' Loading lab 1 from the tree (its dialog's Load Lab) opens the simulator on the lab's network
     ' with its steps; typing the lab's console answers on R1 advances them and completes the lab,
@@ -308,6 +308,7 @@ Public Class LabsTests
         labs.proctochange_forecolorof_particularnode()
         Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(0).ForeColor)
     End Sub
+
     ' In the simulator: Reset lab starts the lab's steps again, Next lab loads lab 2 (with its
     ' manual), and loading lab 1 again resumes its last attempt with the steps done in it.
     <Fact>

@@ -17,8 +17,8 @@ Public Class SimulatorTests
         ' R1's box in certsim.exp: left 20, top 20, 80 x 50.
         ClickDiagram(sim, 60, 45)
         Assert.EndsWith(vbCrLf & "R1>", txt.Text)
-        Assert.Equal("R1", modroutsim.deviceused)
-        Assert.Equal("Router", modroutsim.device_cat)
+        Assert.Equal("R1", deviceused)
+        Assert.Equal("Router", device_cat)
         sim.Dispose()
     End Sub
 End Class

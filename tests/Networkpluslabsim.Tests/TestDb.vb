@@ -7,13 +7,13 @@ Public Module TestDb
     ' Closes the program's connection, removes the database file and opens it again, so the
     ' stand-in makes it anew from netsim.sql, as on a clean checkout.
     Public Sub Fresh()
-        If Networkpluslabsim.modroutsim.con IsNot Nothing Then Networkpluslabsim.modroutsim.con.Close()
-        File.Delete(Path.Combine(Networkpluslabsim.modroutsim.App_path(), "netsim.mdb"))
-        Networkpluslabsim.modroutsim.procto_accdatabase()
+        If con IsNot Nothing Then con.Close()
+        File.Delete(Path.Combine(App_path(), "netsim.mdb"))
+        procto_accdatabase()
     End Sub
 
     Private Function Command(ByVal sql As String, ByVal values() As Object) As Object
-        Dim con As Object = Networkpluslabsim.modroutsim.con
+        Dim con As Object = modroutsim.con
         Dim cmd As Object = Activator.CreateInstance(con.GetType().Assembly.GetType("System.Data.OleDb.OleDbCommand"), sql, con)
         For Each value As Object In values
             cmd.Parameters.AddWithValue("?", value)

@@ -3,8 +3,8 @@ Public Class UpdateTests
     Private Const strlink As String = "https://updates.example/CE-Updates/SE/NetplusLabSim-setup.exe"
 
     ' Clicks Help > Check for Updates on the main window and returns the messages it showed.
-    Private Shared Function check_updates(ByVal answer As DialogResult) As List(Of String)
-        Using frm As New Networkpluslabsim.frmnetsimmain
+    Private Shared Function CheckForUpdates(ByVal answer As DialogResult) As List(Of String)
+        Using frm As New frmnetsimmain
             Return ModalCloser.Shown(AddressOf frm.mnucheckforupdates.PerformClick, answer)
         End Using
     End Function
@@ -12,15 +12,15 @@ Public Class UpdateTests
     <Fact>
     Public Sub NewerVersionIsOffered()
         Using New StandInUpdateServer("newer")
-            Assert.Equal({"New version of Network+ Labsimulator is available.Do you want to update now?"}, check_updates(DialogResult.No))
+            Assert.Equal({"New version of Network+ Labsimulator is available.Do you want to update now?"}, CheckForUpdates(DialogResult.No))
         End Using
-        Assert.Equal(strlink, Networkpluslabsim.Modsaveconf.DwLink)
+        Assert.Equal(strlink, DwLink)
     End Sub
 
     <Fact>
     Public Sub SameVersionIsLatest()
         Using New StandInUpdateServer("same")
-            Assert.Equal({"You have latest Network+ Labsimulator"}, check_updates(DialogResult.OK))
+            Assert.Equal({"You have latest Network+ Labsimulator"}, CheckForUpdates(DialogResult.OK))
         End Using
     End Sub
 
@@ -28,7 +28,7 @@ Public Class UpdateTests
     <Fact>
     Public Sub NoServerShowsErrorThenLatest()
         Using New StandInUpdateServer("none")
-            Dim msgs = check_updates(DialogResult.OK)
+            Dim msgs = CheckForUpdates(DialogResult.OK)
             Assert.Equal(2, msgs.Count)
             Assert.Equal("You have latest Network+ Labsimulator", msgs(1))
         End Using
@@ -37,28 +37,29 @@ Public Class UpdateTests
     <Fact>
     Public Sub DownloadWritesFileIntoAppFolder()
         Using New StandInUpdateServer("newer")
-            Dim frm As New Networkpluslabsim.frmdownload With {.url = strlink}
+            Dim frm As New frmdownload With {.url = strlink}
             frm.ShowDialog()
             Assert.False(frm.DwCancel)
         End Using
-        Assert.Equal(Path.Combine(Networkpluslabsim.modroutsim.App_path(), "NetplusLabSim-setup.exe"), Networkpluslabsim.Modsaveconf.DownloadedFileLink)
-        Assert.Equal(File.ReadAllBytes(StandInUpdateServer.DownloadFile()), File.ReadAllBytes(Networkpluslabsim.Modsaveconf.DownloadedFileLink))
+        Assert.Equal(Path.Combine(App_path(), "NetplusLabSim-setup.exe"), DownloadedFileLink)
+        Assert.Equal(File.ReadAllBytes(StandInUpdateServer.DownloadFile()), File.ReadAllBytes(DownloadedFileLink))
     End Sub
 
     <Fact>
     Public Sub CancelStopsDownloadAndRemovesFile()
-        Networkpluslabsim.Modsaveconf.DownloadedFileLink = ""
-        Using server As New StandInUpdateServer("newer"), clicker As New Timer With {.Interval = 1000}
-            Dim frm As New Networkpluslabsim.frmdownload With {.url = strlink}
-            AddHandler clicker.Tick, Sub()
-                                         clicker.Stop()
-                                         frm.butcancel.PerformClick()
-                                     End Sub
-            clicker.Start()
-            frm.ShowDialog()
+        DownloadedFileLink = ""
+        Using New StandInUpdateServer("newer")
+            Dim frm As New frmdownload With {.url = strlink}
+            ' Cancel a second into the download, when part of the file is written.
+            Using OnDialog("frmdownload", Sub(d)
+                                              Threading.Thread.Sleep(1000)
+                                              frm.butcancel.PerformClick()
+                                          End Sub)
+                frm.ShowDialog()
+            End Using
             Assert.True(frm.DwCancel)
         End Using
-        Assert.Equal("", Networkpluslabsim.Modsaveconf.DownloadedFileLink)
-        Assert.False(File.Exists(Path.Combine(Networkpluslabsim.modroutsim.App_path(), "NetplusLabSim-setup.exe")))
+        Assert.Equal("", DownloadedFileLink)
+        Assert.False(File.Exists(Path.Combine(App_path(), "NetplusLabSim-setup.exe")))
     End Sub
 End Class
