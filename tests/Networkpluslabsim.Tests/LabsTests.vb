@@ -63,7 +63,7 @@ Public Class LabsTests
     Public Sub MainWindowMenusOpenTheirWindowsAndShowHints()
         Dim main As New frmnetsimmain
         Dim seen As New List(Of String)
-        Using OnDialog("frmabout", Sub(d) seen.Add(d.Text & "|" & CType(d, frmabout).lblversion.Text))
+        Using OnDialog("frmabout", Sub(d) seen.Add(d.Text & "|" & CType(d, frmabout).lblversion.Text & "|" & CType(d, frmabout).lblcopyright.Text))
             main.mnuabout.PerformClick()
         End Using
         Using OnDialog("frmhelpregister", Sub(d) seen.Add(d.Text))
@@ -71,7 +71,7 @@ Public Class LabsTests
         End Using
         main.mnucont.PerformClick()
         main.mnudiscl.PerformClick()
-        Assert.Equal({"About Networkpluslabsim-demo|Version 1.0.0.0", "Register"}, seen)
+        Assert.Equal({"About Network+ Labsimulator|Version 3.9.0.0|Copyright © 2023 QuadeRen.com. All rights reserved", "Register"}, seen)
 
         Run(main.mnulabex, "OnMouseHover", EventArgs.Empty)
         Assert.True(CType(Member(main, "statusBar1"), StatusBar).Visible)
