@@ -184,8 +184,8 @@ Public Class frmviewandloadlab
             srstream.Close()
         End If
 
-        ' The dialog is disposed whether or not the lab was found.
-        Me.Dispose()
+        ' The dialog is closed whether or not the lab was found.
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Forms are matched by Name through late binding. Each form closed here clears blnisfrunning,
@@ -294,7 +294,7 @@ Public Class frmviewandloadlab
             lastattempted_configfile1(lab_status)
             Me.Cursor = Cursors.Default
             ProgressBar1.Visible = False
-            Me.Dispose()
+            Me.Close()
             Exit Sub
         Else
 
@@ -311,7 +311,7 @@ Public Class frmviewandloadlab
                     loadlab_click1()
                     Me.Cursor = Cursors.Default
                     ProgressBar1.Visible = False
-                    Me.Dispose()
+                    Me.Close()
                 End If
                 Exit Sub
             End If
@@ -329,7 +329,7 @@ Public Class frmviewandloadlab
                     frmnew.Show()
                     Me.Cursor = Cursors.Default
                     ProgressBar1.Visible = False
-                    Me.Dispose()
+                    Me.Close()
                 Case "CP"
                     procto_closeroutsimform()
                     procto_closedragndropform()
@@ -341,7 +341,7 @@ Public Class frmviewandloadlab
                     frmnewio.Show()
                     Me.Cursor = Cursors.Default
                     ProgressBar1.Visible = False
-                    Me.Dispose()
+                    Me.Close()
             End Select
         End If
     End Sub

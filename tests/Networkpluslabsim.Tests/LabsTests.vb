@@ -85,7 +85,8 @@ Public Class LabsTests
     End Sub
 
     ' Lab Workout opens the manual: sections and labs of labs-sim.txt coloured by status, the
-    ' manual in the viewer; clicking a lab and View Lab shows the lab's place in the manual.
+    ' manual in the viewer; clicking a lab and View Lab shows the lab's place in the manual and
+    ' gives the window back.
     <Fact>
     Public Sub LabWorkoutShowsLabTreeWithStatusAndLabPlace()
         Exec("update Lab_Exercises set last_attempted=1, lab_completed=1 where labind=1")
@@ -102,6 +103,7 @@ Public Class LabsTests
             ClickNode(labs, tv.Nodes(0).Nodes(1), MouseButtons.Left)
         End Using
         Assert.EndsWith("named destination lab2", labs.adobereader.Text)
+        Assert.True(labs.Enabled)
         ClickNode(labs, tv.Nodes(1), MouseButtons.Left)
         Assert.EndsWith("named destination switchconflabs", labs.adobereader.Text)
     End Sub
