@@ -94,6 +94,9 @@ Module Modsaveconf
                         Dim cmd20 As OleDbCommand = New OleDbCommand("update lab_conf set last_attempted=yes ,lab_completed = yes where labind=" & gintlabind & " and profind=" & ind, con)
                         cmd20.ExecuteNonQuery()
                     End If
+                    For Each frm As frmlabs In Application.OpenForms.OfType(Of frmlabs)()
+                        frm.proctochange_forecolorof_particularnode()
+                    Next
                 Else
                     If gstrlabprofile = "" Then
                         Dim cmd20 As OleDbCommand = New OleDbCommand("update Lab_Exercises set last_attempted=yes , lab_completed = no where labind=" & gintlabind, con)

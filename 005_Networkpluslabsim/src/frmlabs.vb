@@ -2507,6 +2507,7 @@ Public Class frmlabs
         closeopenedforms()
         Dim obj As New frmselectprofiles()
         obj.ShowDialog()
+        proctochange_forecolorof_particularnode()
 
 
     End Sub

@@ -165,6 +165,7 @@ Public Class LabsTests
             labs.mnuselprofiles.PerformClick()
         End Using
         Assert.Equal("Student", Modsaveconf.gstrlabprofile)
+        Assert.Equal(Drawing.Color.DarkGray, tv.Nodes(1).Nodes(0).ForeColor)
         ' Lab 1 done under Student: all its answers right, then the progress is saved (with the
         ' variables table the simulator names at its start).
         gintlabind = 1 : expfilepath = "\labs\lab1.exp" : rvblestble = "routervariables"
@@ -307,7 +308,6 @@ Public Class LabsTests
         TypeLine("hostname Router1")
         Assert.Equal("2/2", steps(0).Text)
         Assert.True(CBool(Scalar("select lab_completed from Lab_Exercises where labind=1")))
-        labs.proctochange_forecolorof_particularnode()
         Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(0).ForeColor)
     End Sub
 
