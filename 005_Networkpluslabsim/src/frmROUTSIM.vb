@@ -167,7 +167,7 @@ Partial Public Class frmroutsim
         '
         'butnext
         '
-        Me.butnext.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.butnext.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
         Me.butnext.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.butnext.Location = New System.Drawing.Point(622, 21)
         Me.butnext.Name = "butnext"
@@ -180,7 +180,7 @@ Partial Public Class frmroutsim
         '
         'butreset
         '
-        Me.butreset.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.butreset.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right
         Me.butreset.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.butreset.Location = New System.Drawing.Point(497, 21)
         Me.butreset.Name = "butreset"

@@ -621,6 +621,7 @@ Partial Public Class frmroutsim
             txtincsteps(ctr).Font = New Font("Arial", 10, FontStyle.Regular)
             txtlabsteps(ctr).AutoSize = True
             txtlabsteps(ctr).BorderStyle = BorderStyle.FixedSingle
+            txtlabsteps(ctr).UseCompatibleTextRendering = True
 
 
             If ctr = 0 Then
