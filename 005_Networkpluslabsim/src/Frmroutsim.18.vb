@@ -600,6 +600,7 @@ Partial Public Class frmroutsim
         txtconsole.Focus()
         txtconsole.ReadOnly = False
         strconsoleres1 = ""
+        proctocheckfor_labcompletion()
         ' TopMost is cleared before the lab manual opens so this form does not stay above it.
         If TopMost = True Then
             TopMost = False

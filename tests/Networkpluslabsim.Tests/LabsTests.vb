@@ -330,6 +330,7 @@ Public Class LabsTests
 
         Assert.Equal({"Lab Exercise has been Successfully loaded into the Simulator"}, ModalCloser.Shown(AddressOf sim.butnext.PerformClick))
         Assert.Equal(2, gintlabind)
+        Assert.Equal("0/1", steps(0).Text)
         Assert.True(CBool(Scalar("select last_attempted from Lab_Exercises where labind=1")))
         Dim labs2 = Application.OpenForms.OfType(Of frmlabs)().Single(Function(f) f.Visible)
         Assert.EndsWith("named destination lab2", labs2.adobereader.Text)
