@@ -85,7 +85,8 @@ Public Class LabsTests
     End Sub
 
     ' Lab Workout opens the manual: sections and labs of labs-sim.txt coloured by status, the
-    ' manual in the viewer; clicking a lab and View Lab shows the lab's place in the manual.
+    ' manual in the viewer; clicking a lab and View Lab shows the lab's place in the manual and
+    ' gives the window back.
     <Fact>
     Public Sub LabWorkoutShowsLabTreeWithStatusAndLabPlace()
         Exec("update Lab_Exercises set last_attempted=1, lab_completed=1 where labind=1")
@@ -102,6 +103,7 @@ Public Class LabsTests
             ClickNode(labs, tv.Nodes(0).Nodes(1), MouseButtons.Left)
         End Using
         Assert.EndsWith("named destination lab2", labs.adobereader.Text)
+        Assert.True(labs.Enabled)
         ClickNode(labs, tv.Nodes(1), MouseButtons.Left)
         Assert.EndsWith("named destination switchconflabs", labs.adobereader.Text)
     End Sub
@@ -163,6 +165,7 @@ Public Class LabsTests
             labs.mnuselprofiles.PerformClick()
         End Using
         Assert.Equal("Student", Modsaveconf.gstrlabprofile)
+        Assert.Equal(Drawing.Color.DarkGray, tv.Nodes(1).Nodes(0).ForeColor)
         ' Lab 1 done under Student: all its answers right, then the progress is saved (with the
         ' variables table the simulator names at its start).
         gintlabind = 1 : expfilepath = "\labs\lab1.exp" : rvblestble = "routervariables"
@@ -305,7 +308,6 @@ Public Class LabsTests
         TypeLine("hostname Router1")
         Assert.Equal("2/2", steps(0).Text)
         Assert.True(CBool(Scalar("select lab_completed from Lab_Exercises where labind=1")))
-        labs.proctochange_forecolorof_particularnode()
         Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(0).ForeColor)
     End Sub
 
@@ -328,6 +330,7 @@ Public Class LabsTests
 
         Assert.Equal({"Lab Exercise has been Successfully loaded into the Simulator"}, ModalCloser.Shown(AddressOf sim.butnext.PerformClick))
         Assert.Equal(2, gintlabind)
+        Assert.Equal("0/1", steps(0).Text)
         Assert.True(CBool(Scalar("select last_attempted from Lab_Exercises where labind=1")))
         Dim labs2 = Application.OpenForms.OfType(Of frmlabs)().Single(Function(f) f.Visible)
         Assert.EndsWith("named destination lab2", labs2.adobereader.Text)
