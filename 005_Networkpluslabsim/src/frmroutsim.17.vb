@@ -161,8 +161,11 @@ Partial Public Class frmroutsim
         OpenFileDialog.Filter = "conf files (*.con)|*.con"
         OpenFileDialog.DefaultExt = ".con"
         OpenFileDialog.InitialDirectory = App_path() & "\user_conf\"
+        ' A name that is not there loads nothing. The dialog's own message for it is left out:
+        ' under Mono that box throws at an "i" key and ends the program.
+        OpenFileDialog.CheckFileExists = False
 
-        If OpenFileDialog.ShowDialog = DialogResult.OK Then
+        If OpenFileDialog.ShowDialog = DialogResult.OK AndAlso File.Exists(OpenFileDialog.FileName) Then
             configfilestr_name = OpenFileDialog.FileName
 
         End If

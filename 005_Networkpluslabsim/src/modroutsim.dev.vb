@@ -2,12 +2,16 @@
 Partial Public Module modroutsim
     ''' <summary>
     ''' Gives the simulator's console back when a device window closes: the access point's click
-    ''' left it read-only.
+    ''' left it read-only. The keyboard goes to the console once the closing window is gone, the
+    ''' simulator window made the active one first.
     ''' </summary>
     Public Sub proctoenable_simconsole()
         For Each frmsim As frmroutsim In Application.OpenForms.OfType(Of frmroutsim)().ToList()
             frmsim.txtconsole.ReadOnly = False
-            frmsim.txtconsole.Focus()
+            frmsim.BeginInvoke(New MethodInvoker(Sub()
+                                                     frmsim.Activate()
+                                                     frmsim.txtconsole.Focus()
+                                                 End Sub))
         Next
     End Sub
 
