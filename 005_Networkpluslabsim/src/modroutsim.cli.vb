@@ -290,7 +290,8 @@ Partial Public Module modroutsim
     Public Sub fetchthedevusedandind()
         Dim cmd As New OleDbCommand("select * from " & rvblestble & " where Config_Variable = 'HostName'", con)
         Dim rdr As OleDbDataReader = cmd.ExecuteReader
-        If rdr.Read Then
+        ' A loaded network without devices has no device column.
+        If rdr.Read AndAlso rdr.FieldCount > 1 Then
             device = rdr(1)
             deviceused = rdr.GetName(1)
             prevdev = device : prevdevused = deviceused

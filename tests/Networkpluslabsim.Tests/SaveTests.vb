@@ -91,6 +91,18 @@ Public Class SaveTests
         Assert.Equal("cut#Cut", net_des)
     End Sub
 
+    ' A text file that is no configuration loads as a network without devices; a name that is
+    ' not there loads nothing, without the file dialog's own message (Mono's box ends the program
+    ' at an "i" key).
+    <Fact>
+    Public Sub NoConfigurationLoadsNoDevicesAndNoFileNothing()
+        Dim strfile As String = Path.Combine(App_path(), "user_conf", "notes.con")
+        File.WriteAllLines(strfile, {"notes", "more notes"})
+        Assert.Empty(ClickWithFile(frm.cmdloadconfig, strfile))
+        Assert.Empty(Query("select * from route_ip"))
+        Assert.Empty(ClickWithFile(frm.cmdloadconfig, "nosuch"))
+    End Sub
+
     ' Save and Load Config are refused while a device window is open.
     <Fact>
     Public Sub SaveAndLoadWaitForOpenWindows()
