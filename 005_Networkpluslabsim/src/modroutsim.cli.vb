@@ -97,14 +97,22 @@ Partial Public Module modroutsim
         Return strresult
     End Function
 
-    ' The IPv4 properties row of the console's workstation, or Nothing.
+    ' The IPv4 properties row of the console's workstation. A workstation never set gets the row
+    ' its properties window opens with: addresses obtained automatically, none yet.
     Private Function functofetch_pcipv4prop() As DataRow
         Dim dt As New DataTable
         Dim cmd As New OleDbCommand("select * from pcipv4prop where hostname = ?", con)
         cmd.Parameters.AddWithValue("?", deviceused)
         Dim da As New OleDbDataAdapter(cmd)
         da.Fill(dt)
-        If dt.Rows.Count = 0 Then Return Nothing
+        If dt.Rows.Count = 0 Then
+            cmd = New OleDbCommand("insert into pcipv4prop(hostname,ipadd,macaddr,ipautomatic,subnetmask,def_gateway,dnsautomatic,dns1,dns2) values (?,?,?,?,?,?,?,?,?)", con)
+            For Each value As Object In New Object() {deviceused, "UA", "UA", True, "UA", "UA", True, "UA", "UA"}
+                cmd.Parameters.AddWithValue("?", value)
+            Next
+            cmd.ExecuteNonQuery()
+            Return functofetch_pcipv4prop()
+        End If
         Return dt.Rows(0)
     End Function
 
@@ -129,20 +137,16 @@ Partial Public Module modroutsim
             Dim rdr As OleDbDataReader = cmd.ExecuteReader
             If rdr.Read Then strmac = rdr(0)
             rdr.Close()
-            If dr IsNot Nothing AndAlso Not IsDBNull(dr("macaddr")) AndAlso dr("macaddr") <> "UA" AndAlso dr("macaddr") <> "" Then strmac = dr("macaddr")
+            If Not IsDBNull(dr("macaddr")) AndAlso dr("macaddr") <> "UA" AndAlso dr("macaddr") <> "" Then strmac = dr("macaddr")
             strresult = strresult & "        Physical Address. . . . . . . . . : " & strmac & vbCrLf &
-                "        DHCP Enabled. . . . . . . . . . . : " & If(dr IsNot Nothing AndAlso CBool(dr("ipautomatic")), "Yes", "No") & vbCrLf
+                "        DHCP Enabled. . . . . . . . . . . : " & If(CBool(dr("ipautomatic")), "Yes", "No") & vbCrLf
         End If
-        If dr Is Nothing Then
-            strresult = strresult & "        IP Address. . . . . . . . . . . . : 0.0.0.0" & vbCrLf & "        Subnet Mask . . . . . . . . . . . : 0.0.0.0" & vbCrLf & "        Default Gateway . . . . . . . . . : "
-        Else
-            strresult = strresult & "        IP Address. . . . . . . . . . . . : " & functoshow_add(dr("ipadd")) & vbCrLf &
-                "        Subnet Mask . . . . . . . . . . . : " & functoshow_add(dr("subnetmask")) & vbCrLf &
-                "        Default Gateway . . . . . . . . . : " & If(dr("def_gateway") = "UA", "", dr("def_gateway"))
-            If blnall Then
-                strresult = strresult & vbCrLf & "        DNS Servers . . . . . . . . . . . : " & If(dr("dns1") = "UA", "", dr("dns1"))
-                If dr("dns2") <> "UA" Then strresult = strresult & vbCrLf & "                                            " & dr("dns2")
-            End If
+        strresult = strresult & "        IP Address. . . . . . . . . . . . : " & functoshow_add(dr("ipadd")) & vbCrLf &
+            "        Subnet Mask . . . . . . . . . . . : " & functoshow_add(dr("subnetmask")) & vbCrLf &
+            "        Default Gateway . . . . . . . . . : " & If(dr("def_gateway") = "UA", "", dr("def_gateway"))
+        If blnall Then
+            strresult = strresult & vbCrLf & "        DNS Servers . . . . . . . . . . . : " & If(dr("dns1") = "UA", "", dr("dns1"))
+            If dr("dns2") <> "UA" Then strresult = strresult & vbCrLf & "                                            " & dr("dns2")
         End If
         Return strresult
     End Function
@@ -157,7 +161,7 @@ Partial Public Module modroutsim
     ''' </summary>
     Public Function proctodisp_ipconfigrelease() As String
         Dim dr As DataRow = functofetch_pcipv4prop()
-        If dr Is Nothing OrElse Not CBool(dr("ipautomatic")) Then
+        If Not CBool(dr("ipautomatic")) Then
             Return "The operation failed as no adapter is in the state permissible for this operation."
         End If
         Call proctoset_pcaddress("UA", "UA", "UA")
@@ -192,7 +196,7 @@ Partial Public Module modroutsim
         Dim ipparts() As String
         Dim strip As String = ""
         Dim lngip, lngend As Long
-        If dr Is Nothing OrElse Not CBool(dr("ipautomatic")) Then
+        If Not CBool(dr("ipautomatic")) Then
             Return "The operation failed as no adapter is in the state permissible for this operation."
         End If
         Dim da As New OleDbDataAdapter("select * from dhcpserver_tbl where start_ipadd <> 'UA' and end_ipadd <> 'UA'", con)

@@ -238,11 +238,14 @@ Public Class DevicesTests
     End Sub
 
     ' ipconfig on the workstation (the console's proctodisp_ipconfigall) shows what its IPv4
-    ' properties window saved; with the address obtained automatically, ipconfig /renew takes the
-    ' first address of the range the DHCP server window saved.
+    ' properties window saved, and for a workstation never set what the window opens with (the
+    ' address obtained automatically); with the address obtained automatically, ipconfig /renew
+    ' takes the first address of the range the DHCP server window saved.
     <Fact>
     Public Sub IpconfigShowsTheSavedPropertiesAndRenewTakesTheServersRange()
         TestDb.Fresh()
+        Open(Of frmipv4properties)("WS1").Close()
+        Assert.Contains("DHCP Enabled. . . . . . . . . . . : Yes", proctodisp_ipconfigall())
         Dim frm = Open(Of frmipv4properties)("WS1")
         frm.rdoipstatic.Checked = True
         TypeIp("192.168.1.10", frm.txtipadd1, frm.txtipadd2, frm.txtipadd3, frm.txtipadd4)
