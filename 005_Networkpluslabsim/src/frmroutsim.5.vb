@@ -161,7 +161,7 @@ Partial Public Class frmroutsim
 
     Private Sub txtconsole_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtconsole.Click
 
-        txtconsole.SelectionStart = txtconsole.TextLength - 1
+        txtconsole.SelectionStart = txtconsole.Text.TrimEnd(vbCr, vbLf).Length
         SendKeys.Send("{END}")
 
     End Sub
