@@ -86,6 +86,18 @@ Public Class CliTests
         Assert.Equal("R2(config-if)#ip address 10.0.0.1 255.0.0.0", LastLine())
     End Sub
 
+    ' The switch, clicking into the console before each command as a user does.
+    <Fact>
+    Public Sub ConsoleConfiguresSwitch()
+        Pick("SW1")
+        Assert.Equal("SW1>", LastLine())
+        For Each line As String() In {({"enable", "SW1#"}), ({"conf t", "SW1(config)#"}), ({"hostname Switch1", "Switch1(config)#"}), ({"end", "Switch1#"}), ({"show running-config", "Switch1#"})}
+            Run(txt, "OnClick", EventArgs.Empty)
+            Assert.Equal(line(1), Enter(line(0)))
+        Next
+        Assert.Contains(vbCrLf & "hostname Switch1" & vbCrLf, txt.Text)
+    End Sub
+
     <Fact>
     Public Sub WrongInputGivesConsoleMessages()
         Enter("foo")

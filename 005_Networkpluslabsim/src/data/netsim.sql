@@ -240,8 +240,8 @@ CREATE TABLE HsIconCoord (Qid INTEGER NOT NULL, CtlIndex INTEGER NOT NULL, CtlLe
   CtlWidth REAL NOT NULL, CtlHeight REAL NOT NULL, CtlPath TEXT NOT NULL DEFAULT '', AnsCor BIT NOT NULL DEFAULT 0);
 
 -- The console's command tree. Level 0 (tblsublabcmds) holds the first word of each command, by
--- device type (ref = device.dev_index: 1 router, 3 workstation) and mode (commandprompt); each
--- level k below (tblsublabcmdsk) holds the words that may follow a row one level up
+-- device type (ref = device.dev_index: 1 router, 2 switch, 3 workstation) and mode (commandprompt);
+-- each level k below (tblsublabcmdsk) holds the words that may follow a row one level up
 -- (ref = its tbl_index). "<...>" rows stand for a typed value (syntaxtblecheck); an "end_cmd" row
 -- lets the command end at its parent. The code reads these tables by position: level 0 columns
 -- 0 tbl_index, 2 commandprompt, 3 command, 5 cmd_status, 13 has_sub, 15 commanddesc; levels
@@ -303,6 +303,14 @@ INSERT INTO tblsublabcmds2 (tbl_index, command, ref, has_sub, commanddesc) VALUE
  (204, '<A.B.C.D>', 109, 1, 'IP address');
 INSERT INTO tblsublabcmds3 (tbl_index, command, ref, has_sub, commanddesc) VALUES
  (301, '<A.B.C.D>', 204, 0, 'IP subnet mask');
+-- The switch (ref 2) has the router's commands but ip, each level's rows copied under its own
+-- parent rows.
+INSERT INTO tblsublabcmds (tbl_index, ref, commandprompt, command, cmd_status, has_sub, commanddesc)
+ SELECT tbl_index + 22, 2, commandprompt, command, cmd_status, has_sub, commanddesc FROM tblsublabcmds WHERE ref = 1 AND command <> 'ip';
+INSERT INTO tblsublabcmds1 (tbl_index, command, ref, has_sub, commanddesc)
+ SELECT tbl_index + 100, command, ref + 22, has_sub, commanddesc FROM tblsublabcmds1 WHERE ref IN (SELECT tbl_index - 22 FROM tblsublabcmds WHERE ref = 2);
+INSERT INTO tblsublabcmds2 (tbl_index, command, ref, has_sub, commanddesc)
+ SELECT tbl_index + 100, command, ref + 100, has_sub, commanddesc FROM tblsublabcmds2 WHERE ref IN (SELECT tbl_index - 100 FROM tblsublabcmds1 WHERE tbl_index > 200);
 
 -- The device windows' tables: workstation IPv4 properties, access point and DHCP server.
 -- One row per device, keyed by the device's column name in the variables table (deviceused).
