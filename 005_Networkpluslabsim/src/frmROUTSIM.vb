@@ -303,6 +303,7 @@ Partial Public Class frmroutsim
         '
         'txtconsole
         '
+        Me.txtconsole.AcceptsTab = True
         Me.txtconsole.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txtconsole.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtconsole.Location = New System.Drawing.Point(464, 3)

@@ -202,6 +202,11 @@ Partial Public Class frmroutsim
             Exit Sub
         ElseIf e.KeyCode = Keys.Up Then
             Call condfor_moredisp_inkeydown_forupkey()
+        ElseIf e.KeyCode = Keys.Tab Then
+            ' Mono's box puts the Tab in at KeyDown, before KeyPress completes the line; a Space
+            ' completes as Tab does, and goes in after it.
+            e.SuppressKeyPress = True
+            SendKeys.Send(" ")
         End If
     End Sub
 

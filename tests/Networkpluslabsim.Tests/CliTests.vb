@@ -76,7 +76,10 @@ Public Class CliTests
         Assert.Contains("Configure from the terminal", txt.Text)
         Assert.Equal("R2(config)#", Enter("t"))
         Assert.Equal("R2(config-if)#", Enter("int fa 0/0"))
-        For Each ch As Char In "ip address 10.0.0.1 "
+        Press("i", "p", " ", "a", "d")
+        PressInLoop("{TAB}")
+        Assert.Equal("R2(config-if)#ip address ", LastLine())
+        For Each ch As Char In "10.0.0.1 "
             Press(ch.ToString())
         Next
         Press("+/")

@@ -61,6 +61,21 @@ Public Module TestUi
         Next
     End Sub
 
+    ' Presses a key in a message loop as Application.Run runs it, which gives the window its dialog
+    ' keys first (Tab moves the focus unless the box takes Tab); Idle's DoEvents does not.
+    Public Sub PressInLoop(ByVal strkey As String)
+        Dim ctx As New ApplicationContext
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 tmr.Stop()
+                                 ctx.ExitThread()
+                             End Sub
+        SendKeys.Send(strkey)
+        tmr.Start()
+        Application.Run(ctx)
+        Idle()
+    End Sub
+
     ' Types lines, each key by key and Enter.
     Public Sub TypeLine(ByVal ParamArray lines() As String)
         For Each line As String In lines
