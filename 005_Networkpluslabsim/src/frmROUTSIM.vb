@@ -307,6 +307,7 @@ Partial Public Class frmroutsim
         Me.txtconsole.Dock = System.Windows.Forms.DockStyle.Fill
         Me.txtconsole.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtconsole.Location = New System.Drawing.Point(464, 3)
+        Me.txtconsole.MaxLength = 0
         Me.txtconsole.Multiline = True
         Me.txtconsole.Name = "txtconsole"
         Me.txtconsole.ScrollBars = System.Windows.Forms.ScrollBars.Both

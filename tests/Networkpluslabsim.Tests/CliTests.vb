@@ -117,6 +117,10 @@ Public Class CliTests
     <Fact>
     Public Sub EnableAsksForTheSecret()
         Enter("enable")
+        ' A console some pages long, as a session makes it.
+        For i As Integer = 1 To 4
+            Enter("show running-config")
+        Next
         Enter("conf t")
         Enter("enable secret cisco")
         Enter("exit")
@@ -125,6 +129,8 @@ Public Class CliTests
         Assert.Equal("password:", Enter("cisca"))
         Assert.Contains("wrong Password", txt.Text)
         Assert.Equal("R1#", Enter("cisco"))
+        ' Typed letters still show after it.
+        Assert.Equal("R1(config)#", Enter("conf t"))
     End Sub
 
     ' Router commands through the console.
