@@ -161,7 +161,7 @@ Partial Public Class frmroutsim
 
     Private Sub txtconsole_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtconsole.Click
 
-        txtconsole.SelectionStart = txtconsole.TextLength - 1
+        txtconsole.SelectionStart = txtconsole.Text.TrimEnd(vbCr, vbLf).Length
         SendKeys.Send("{END}")
 
     End Sub
@@ -202,6 +202,11 @@ Partial Public Class frmroutsim
             Exit Sub
         ElseIf e.KeyCode = Keys.Up Then
             Call condfor_moredisp_inkeydown_forupkey()
+        ElseIf e.KeyCode = Keys.Tab Then
+            ' Mono's box puts the Tab in at KeyDown, before KeyPress completes the line; a Space
+            ' completes as Tab does, and goes in after it.
+            e.SuppressKeyPress = True
+            SendKeys.Send(" ")
         End If
     End Sub
 

@@ -76,7 +76,10 @@ Public Class CliTests
         Assert.Contains("Configure from the terminal", txt.Text)
         Assert.Equal("R2(config)#", Enter("t"))
         Assert.Equal("R2(config-if)#", Enter("int fa 0/0"))
-        For Each ch As Char In "ip address 10.0.0.1 "
+        Press("i", "p", " ", "a", "d")
+        PressInLoop("{TAB}")
+        Assert.Equal("R2(config-if)#ip address ", LastLine())
+        For Each ch As Char In "10.0.0.1 "
             Press(ch.ToString())
         Next
         Press("+/")
@@ -84,6 +87,18 @@ Public Class CliTests
         Assert.Equal("R2(config-if)#", Enter("255.0.0.0"))
         Press("{UP}")
         Assert.Equal("R2(config-if)#ip address 10.0.0.1 255.0.0.0", LastLine())
+    End Sub
+
+    ' The switch, clicking into the console before each command as a user does.
+    <Fact>
+    Public Sub ConsoleConfiguresSwitch()
+        Pick("SW1")
+        Assert.Equal("SW1>", LastLine())
+        For Each line As String() In {({"enable", "SW1#"}), ({"conf t", "SW1(config)#"}), ({"hostname Switch1", "Switch1(config)#"}), ({"end", "Switch1#"}), ({"show running-config", "Switch1#"})}
+            Run(txt, "OnClick", EventArgs.Empty)
+            Assert.Equal(line(1), Enter(line(0)))
+        Next
+        Assert.Contains(vbCrLf & "hostname Switch1" & vbCrLf, txt.Text)
     End Sub
 
     <Fact>
@@ -102,6 +117,10 @@ Public Class CliTests
     <Fact>
     Public Sub EnableAsksForTheSecret()
         Enter("enable")
+        ' A console some pages long, as a session makes it.
+        For i As Integer = 1 To 4
+            Enter("show running-config")
+        Next
         Enter("conf t")
         Enter("enable secret cisco")
         Enter("exit")
@@ -110,6 +129,8 @@ Public Class CliTests
         Assert.Equal("password:", Enter("cisca"))
         Assert.Contains("wrong Password", txt.Text)
         Assert.Equal("R1#", Enter("cisco"))
+        ' Typed letters still show after it.
+        Assert.Equal("R1(config)#", Enter("conf t"))
     End Sub
 
     ' Router commands through the console.
