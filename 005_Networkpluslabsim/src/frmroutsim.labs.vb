@@ -34,5 +34,6 @@ Partial Public Class frmroutsim
         Me.Cursor = Cursors.Default
         MsgBox("Previous Lab Exercise has been Successfully loaded into the Simulator", , "Load Lab Success")
         setdefvaluesforroutsim_afterreset()
+        proctocheckfor_labcompletion()
     End Sub
 End Class

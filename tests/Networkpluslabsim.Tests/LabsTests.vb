@@ -336,7 +336,6 @@ Public Class LabsTests
         Assert.EndsWith("named destination lab2", labs2.adobereader.Text)
 
         Assert.Equal({"Previous Lab Exercise has been Successfully loaded into the Simulator"}, LoadLab(labs2, Tree(labs2).Nodes(0).Nodes(0)))
-        Activate(sim)
         Assert.Equal(1, gintlabind)
         Assert.Equal("1/2", steps(0).Text)
     End Sub
