@@ -312,7 +312,8 @@ Public Class LabsTests
     End Sub
 
     ' In the simulator: Reset lab starts the lab's steps again, Next lab loads lab 2 (with its
-    ' manual), and loading lab 1 again resumes its last attempt with the steps done in it.
+    ' manual), and loading lab 1 again resumes its last attempt with the steps done in it; the
+    ' counter follows each at once.
     <Fact>
     Public Sub SimulatorResetNextAndLastAttemptedLab()
         Dim labs = OpenLabManual()
@@ -338,5 +339,8 @@ Public Class LabsTests
         Assert.Equal({"Previous Lab Exercise has been Successfully loaded into the Simulator"}, LoadLab(labs2, Tree(labs2).Nodes(0).Nodes(0)))
         Assert.Equal(1, gintlabind)
         Assert.Equal("1/2", steps(0).Text)
+        ' Another lab loaded into the open simulator shows its own counter at once.
+        Assert.Equal({"Lab has been Successfully loaded into the Simulator"}, LoadLab(labs2, Tree(labs2).Nodes(1).Nodes(0)))
+        Assert.Equal("0/2", steps(0).Text)
     End Sub
 End Class
