@@ -1358,7 +1358,9 @@ Public Class frmlabs
 
                 End If
                 If gstrlabtype = "CG" Then
-                    frmroutsim.proctoreset_defvalues()
+                    ' The simulator on screen was made with New; the default instance stands in when none is open.
+                    Dim frmsim As frmroutsim = If(functoret_openroutsim(), frmroutsim)
+                    frmsim.proctoreset_defvalues()
 
                 Else
                     delete_labtype_entries(tmplabind)

@@ -314,6 +314,9 @@ Partial Public Class frmroutsim
         Else
             MsgBox("Not able to find the Lab Path", MsgBoxStyle.Critical, "Load Lab Failure")
         End If
+        ' The step counter follows the reset at once. The default instance, which the Labs tree
+        ' resets when no simulator is open, is never shown and has no step boxes.
+        If Visible Then proctocheckfor_labcompletion()
     End Sub
     Public Sub loadlab_click()
         Dim nprogress As Integer = 10

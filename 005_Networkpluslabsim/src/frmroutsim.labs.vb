@@ -12,7 +12,6 @@ Partial Public Class frmroutsim
         If expfilepath <> "" And File.Exists(App_path() & expfilepath) Then
             MsgBox("Lab has been Successfully loaded into the Simulator", vbOKOnly, "Load Lab Success")
         End If
-        proctocheckfor_labcompletion()
     End Sub
 
     ''' <summary>

@@ -80,7 +80,7 @@ Partial Public Module modroutsim
 
     ' The simulator window the lab manual opened (frmroutsim is made with New, so it is found
     ' among the open forms rather than through the default instance).
-    Private Function functoret_openroutsim() As frmroutsim
+    Friend Function functoret_openroutsim() As frmroutsim
         For Each frm As Form In Application.OpenForms
             If frm.Name = "frmroutsim" Then
                 Return frm

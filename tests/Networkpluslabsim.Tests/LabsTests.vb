@@ -129,9 +129,11 @@ Public Class LabsTests
         Assert.False(CBool(Scalar("select lab_bookmarked from Lab_Exercises where labind=2")))
     End Sub
 
-    ' Reset of one lab from the tree, then of all labs from the File menu.
+    ' Reset of one lab from the tree, the lab last loaded in a simulator that is closed now, then
+    ' of all labs from the File menu.
     <Fact>
     Public Sub ResetOneLabAndAllLabs()
+        gintlabind = 1 : gstrlabtype = "CG"
         Exec("update Lab_Exercises set last_attempted=1, lab_completed=1")
         Exec("update LabConsole_Answers set userans=1")
         Dim labs = OpenLabManual()
@@ -309,6 +311,13 @@ Public Class LabsTests
         Assert.Equal("2/2", steps(0).Text)
         Assert.True(CBool(Scalar("select lab_completed from Lab_Exercises where labind=1")))
         Assert.Equal(Drawing.Color.LightGreen, tv.Nodes(0).Nodes(0).ForeColor)
+        ' The tree's reset of the loaded lab resets the simulator on screen.
+        ModalCloser.Shown(Sub()
+                              ClickNode(labs, tv.Nodes(0).Nodes(0), MouseButtons.Right)
+                              labs.mnuresetlabs.PerformClick()
+                          End Sub, DialogResult.Yes)
+        Assert.Equal("0/2", steps(0).Text)
+        Assert.EndsWith("Press ""Enter"" to start", sim.txtconsole.Text)
     End Sub
 
     ' In the simulator: Reset lab starts the lab's steps again, Next lab loads lab 2 (with its
