@@ -23,6 +23,7 @@ namespace Networkpluslabsim
 				functionReturnValue = Conversions.ToString(objdsnewconf[2]);
 			}
 
+			objdsnewconf.Close();
 			return functionReturnValue;
 		}
 
@@ -58,7 +59,7 @@ namespace Networkpluslabsim
 					IntPrevQuestionId = modroutsim.gintlabind;
 					butnext.Enabled = true;
 					Interaction.MsgBox("You are at the first labexercise", MsgBoxStyle.Information);
-					modroutsim.gintlabind += 1;
+					break;
 				}
 			}
 
