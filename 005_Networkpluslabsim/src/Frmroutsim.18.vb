@@ -398,15 +398,13 @@ Partial Public Class frmroutsim
             dr.Read()
             bname = dr.Item(2)
         End If
+        dr.Close()
         Return bname
     End Function
     Private Sub butprevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim cmd As OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
         Dim lab_path As String
-        ' When no lower lab exists, gintlabind is raised by one and the query runs again. The
-        ' second pass finds the largest labind at or below the old index, so the current lab is
-        ' loaded again.
         Do
             cmd = New OleDb.OleDbCommand("SELECT * from Lab_Exercises where labind < " & gintlabind & " ORDER BY labind desc", con)
 
@@ -425,7 +423,7 @@ Partial Public Class frmroutsim
                 IntPrevQuestionId = gintlabind
                 butnext.Enabled = True
                 MsgBox("You are at the first labexercise", MsgBoxStyle.Information)
-                gintlabind = gintlabind + 1
+                Exit Do
             End If
 
         Loop
