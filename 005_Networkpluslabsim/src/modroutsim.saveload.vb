@@ -1,6 +1,7 @@
 ' Readers of the configuration files (.con, written by Save Config and by the lab auto-save) and of
-' the lab files (.exp): each one reads back the section its writer in Modsaveconf / frmroutsim.15-16
-' wrote, into the table that writer dumped, in the same column order.
+' the lab files (.exp): each one reads back the section its writer (in Modsaveconf,
+' frmroutsim.saveconf or frmroutsim.savedevicetables) wrote, into the table that writer dumped, in
+' the same column order.
 ' File layout: the device blocks ("<type>", "[device]", "Config_Variable:value" lines), the line
 ' "netpath:<diagram>", then one section per table. A section starts with its header line; a table
 ' section holds one value per line in the table's column order and "EOR" after each record; the
