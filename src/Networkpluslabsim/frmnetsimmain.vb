@@ -736,8 +736,7 @@ Partial Public Class frmnetsimmain
     Private Function CheckExamEngineUpdates() As Boolean
         Dim sLink As String
         Dim xmlfilename As String
-        Dim dwnldfilelink As String = ""
-        Dim sRemoteVersion As String
+        Dim sRemoteVersion As String = ""
         Dim sLocalVersion As String
 
         xmlfilename = modroutsim.App_path() & "\" & "netsims.xml"
@@ -759,7 +758,7 @@ Partial Public Class frmnetsimmain
                     xmnods = xmldoc.SelectNodes("product/productinfo")
                     For Each xmnod As XmlNode In xmnods
                         If xmnod.ChildNodes.Item(0).InnerText = "NetplusLabSim" Then
-                            dwnldfilelink = xmnod.ChildNodes.Item(1).InnerText
+                            sRemoteVersion = xmnod.ChildNodes.Item(1).InnerText
                             Dim dwnldlink = xmnod.ChildNodes.Item(3).InnerText
                             DwLink = xmnod.ChildNodes.Item(4).InnerText
                             Exit For
@@ -773,7 +772,7 @@ Partial Public Class frmnetsimmain
 
 
                 Dim strCurBuildNumber As String = ""
-                Dim dwversionarr() As String = Split(Trim(dwnldfilelink), ".")
+                Dim dwversionarr() As String = Split(Trim(sRemoteVersion), ".")
                 Dim curversionarr() As String = Split(Trim(sLocalVersion), ".")
                 Dim strcurbuild As String = Trim(dwversionarr(0)) + Trim(dwversionarr(1)) + Trim(dwversionarr(2))
                 strCurBuildNumber = Trim(curversionarr(0)) + Trim(curversionarr(1)) + Trim(curversionarr(2))
