@@ -21,13 +21,13 @@ Partial Public Class frmaccesspoint
         End If
     End Sub
     ''' <summary>
-    ''' Backspace (Chr(8)) and "." are let through. Val reads only up to the second dot, so "1.2.3"
+    ''' Backspace and "." are let through. Val reads only up to the second dot, so "1.2.3"
     ''' counts as 1.2.
     ''' </summary>
     Private Sub txtmaxdhcpusers_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtmaxdhcpusers.KeyPress
         Dim validtextbox As String
         'restricts the text input as non-negative number
-        validtextbox = "0123456789" & Chr(8) & "."
+        validtextbox = "0123456789" & ChrW(Keys.Back) & "."
         If Not validtextbox.Contains(e.KeyChar) Then
             e.Handled = True
         End If
@@ -45,7 +45,7 @@ Partial Public Class frmaccesspoint
     Private Sub txtclientlease_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtclientlease.KeyPress
         Dim validtextbox As String
         'restricts the text input as non-negative number
-        validtextbox = "0123456789" & Chr(8) & "."
+        validtextbox = "0123456789" & ChrW(Keys.Back) & "."
         If Not validtextbox.Contains(e.KeyChar) Then
             e.Handled = True
         End If

@@ -83,8 +83,8 @@ Public Class frmmacaddfilterlist
         Me.TopMost = True
     End Sub
     Private Sub txtmac_KeyPress(sender As Object, e As KeyPressEventArgs)
-        ' Chr(8) is Backspace, so deleting still works while other keys are dropped.
-        Dim vValid As String = "abcdefABCDEF0123456789" & ":" & Chr(8) & "."
+        ' Backspace is let through, so deleting still works while other keys are dropped.
+        Dim vValid As String = "abcdefABCDEF0123456789" & ":" & ChrW(Keys.Back) & "."
         If Not vValid.Contains(e.KeyChar) Then e.Handled = True
     End Sub
 

@@ -12,7 +12,7 @@ Partial Public Class frmroutsim
         Dim strprompt As String = prompt
         Dim blnstatus As Boolean = True
         Dim i As Integer
-        For i = 0 To 10
+        For i = 0 To UBound(scmds)
             scmds(i) = ""
             tblind(i) = 0
         Next
