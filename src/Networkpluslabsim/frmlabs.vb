@@ -385,7 +385,7 @@ Public Class frmlabs
     Private Sub trlabexercise_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles trlabexercise.NodeMouseClick
         'view lab or load the lab using popup menu. Selected node has to be marked selected
         Dim strbookmarkname As String = ""
-        Dim strconfigfname As String = ""
+        Dim strnamedest As String = ""
 
         ' The node is selected before the popup opens so that menu handlers act on the clicked
         ' node. The same step is repeated after the popup closes.
@@ -509,8 +509,8 @@ Public Class frmlabs
                 ' named destination.
                 If e.Node.Tag = "" Then
                     'bookmark only if not disabled..if disabled no bookmarking is allowed
-                    strconfigfname = functoretbookmarkname(strbookmarkname)
-                    adobereader.setNamedDest(strconfigfname)
+                    strnamedest = functoretbookmarkname(strbookmarkname)
+                    adobereader.setNamedDest(strnamedest)
                 End If
 
             End If

@@ -7,7 +7,7 @@ Partial Public Class frmroutsim
     Private Sub content_help2(ByVal Command As String)
         Dim i As Integer
         Dim tstring As String = ""
-        Dim tpmdef As String = ""
+        Dim docmdprompt As String = ""
         Dim tarr() As String
         Dim len1 As Integer
         Dim commands() As String
@@ -19,17 +19,17 @@ Partial Public Class frmroutsim
             scmds(i) = ""
         Next
         i = 0
-        Dim spateindex As Integer
+        Dim spaceindex As Integer
 
         Dim curinstr As Integer
-        spateindex = InStrRev(Command, " ")
+        spaceindex = InStrRev(Command, " ")
         len1 = Len(Command)
         _commandFound = False
         tarr = Split(Command, " ")
         ' A trailing space means the last word is complete, so help lists the keywords that may
         ' follow it. Without one, the last word is a partial keyword to complete. An empty command
         ' also takes this branch, because InStrRev and Len both return 0.
-        If spateindex = len1 Then
+        If spaceindex = len1 Then
             spacedisp = True
 
             cmds = Split(Command, " ")
@@ -41,11 +41,11 @@ Partial Public Class frmroutsim
             ' 1.
             cmdlevel = UBound(cmds) - 1
             If (cmdlevel = 0 And tarr(0) = "do" And prompt <> "#" And prompt <> ">") Then
-                tpmdef = "#"
-                helpdisplay2(tpmdef)
+                docmdprompt = "#"
+                helpdisplay2(docmdprompt)
                 Exit Sub
             ElseIf (cmdlevel > 0 And tarr(0) = "do" And prompt <> "#" And prompt <> ">") Then
-                tpmdef = "#"
+                docmdprompt = "#"
                 For curinstr = 1 To UBound(cmds)
                     tstring = tstring & cmds(curinstr) & " "
                 Next curinstr
@@ -62,7 +62,7 @@ Partial Public Class frmroutsim
                 tmpcmdtyp = commands(0)
                 ' tarr(0) still holds "do" here, and that is what switches the lookup to the #
                 ' prompt.
-                checkthe_commandforhelp_infirstlevel(tmpcmdtyp, tpmdef, tarr(0))
+                checkthe_commandforhelp_infirstlevel(tmpcmdtyp, docmdprompt, tarr(0))
             End If
         Else
             cmds = Split(Command, " ")

@@ -46,12 +46,12 @@ Partial Public Class frmroutsim
             Else
                 _supportCommands = strar(1)
             End If
-            For lpqv As Integer = 2 To UBound(strar)
-                str = strar(lpqv)
+            For i As Integer = 2 To UBound(strar)
+                str = strar(i)
                 If str = "end_cmd" Then
                     str = "<carriage return>"
                 Else
-                    str = strar(lpqv)
+                    str = strar(i)
                 End If
                 _supportCommands = _supportCommands & vbCrLf & str
             Next

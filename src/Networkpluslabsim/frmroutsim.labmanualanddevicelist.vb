@@ -6,7 +6,7 @@ Partial Public Class frmroutsim
     ''' Opens a new lab manual window without waiting for it to close. Only top-level tree nodes are
     ''' compared with strparentnode, and the first match is selected.
     ''' </summary>
-    Private Sub view_labmanual1(ByVal labboomarkname As String)
+    Private Sub view_labmanual1(ByVal labbookmarkname As String)
         Dim objfrm As New frmlabs
         objfrm.Show()
         Dim node As New TreeNode
@@ -16,11 +16,11 @@ Partial Public Class frmroutsim
                 Exit For
             End If
         Next
-        objfrm.adobereader.setNamedDest(labboomarkname)
+        objfrm.adobereader.setNamedDest(labbookmarkname)
         objfrm.proctochange_forecolorof_particularnode1()
         mnulabmanual = True
     End Sub
-    Sub proctoload_lastattemptedlab(ByVal lab_path As String, ByVal labboomarkname As String)
+    Sub proctoload_lastattemptedlab(ByVal lab_path As String, ByVal labbookmarkname As String)
         ' An empty path is rejected before App_path() is added, so the bare application folder is
         ' never tried as a lab file.
         If lab_path <> "" Then

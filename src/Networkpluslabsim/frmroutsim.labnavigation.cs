@@ -33,7 +33,7 @@ namespace Networkpluslabsim
 			//Command object.
 			System.Data.OleDb.OleDbCommand objdnewconfcmd;
 			string exp_path;
-			string blabboomarkname;
+			string strbookmarkname;
 
 			while (true)
 			{
@@ -45,13 +45,13 @@ namespace Networkpluslabsim
 				{
 					objdsnewconf.Read();
 					modroutsim.gintlabind = Conversions.ToInteger(objdsnewconf[0]);
-					blabboomarkname = Conversions.ToString(objdsnewconf[2]);
+					strbookmarkname = Conversions.ToString(objdsnewconf[2]);
 					exp_path = Conversions.ToString(objdsnewconf[3]);
 					if (!string.IsNullOrEmpty(exp_path))
 					{
 						exp_path = "\\labs\\" + exp_path;
 					}
-					proctoload_nextorprevlab(exp_path, blabboomarkname);
+					proctoload_nextorprevlab(exp_path, strbookmarkname);
 					break;
 				} 
 				else
@@ -72,7 +72,7 @@ namespace Networkpluslabsim
 			//Command object.
 			System.Data.OleDb.OleDbCommand objdnewconfcmd;
 			string exp_path = "";
-			string blabboomarkname = "";
+			string strbookmarkname = "";
 
 			objdnewconfcmd = new System.Data.OleDb.OleDbCommand("SELECT * from Lab_DemoExercises where labind > ? ORDER BY labind", modroutsim.con);
 			objdnewconfcmd.Parameters.AddWithValue("@labind", modroutsim.gintlabind);
@@ -82,7 +82,7 @@ namespace Networkpluslabsim
 			{
 				objdsnewconf.Read();
 				modroutsim.gintlabind = Conversions.ToInteger(objdsnewconf[0]);
-				blabboomarkname = Conversions.ToString(objdsnewconf[2]);
+				strbookmarkname = Conversions.ToString(objdsnewconf[2]);
 				exp_path = Conversions.ToString(objdsnewconf[3]);
 				if (!string.IsNullOrEmpty(exp_path))
 				{
@@ -173,7 +173,7 @@ namespace Networkpluslabsim
 
 					modroutsim.prev_expfilepath = modroutsim.expfilepath;
 					proctoloadnetdgm();
-					view_labmanual1(blabboomarkname);
+					view_labmanual1(strbookmarkname);
 
 					this.Cursor = Cursors.Default;
 					return;
@@ -192,7 +192,7 @@ namespace Networkpluslabsim
 			}
 		}
 
-		private void proctoload_nextorprevlab(string lab_path, string labboomarkname)
+		private void proctoload_nextorprevlab(string lab_path, string labbookmarkname)
 		{
 			//Checking for the Last attempted Record point.
 			modroutsim.expfilepath = "";
@@ -210,7 +210,7 @@ namespace Networkpluslabsim
 				{
 					this.Cursor = Cursors.WaitCursor;
 					lastattempted_configfile(C_spath);
-					setdefvaluesforroutsim1(labboomarkname);
+					setdefvaluesforroutsim1(labbookmarkname);
 					this.Cursor = Cursors.Default;
 				}
 				else
@@ -281,7 +281,7 @@ namespace Networkpluslabsim
 						modroutsim.fetchdatafrom_ethiplisttable();
 						modroutsim.add_sw_riplist();
 
-						setdefvaluesforroutsim1(labboomarkname);
+						setdefvaluesforroutsim1(labbookmarkname);
 						this.Cursor = Cursors.Default;
 						return;
 
@@ -300,7 +300,7 @@ namespace Networkpluslabsim
 			}
 		}
 
-		private void setdefvaluesforroutsim1(string labboomarkname)
+		private void setdefvaluesforroutsim1(string labbookmarkname)
 		{
 			//Previous Valid expfilepath, Is fetched and saved here. Because while loading next
 			// needs to be used to check new path is filled.
@@ -329,10 +329,10 @@ namespace Networkpluslabsim
 			{
 				TopMost = false;
 			}
-			view_labmanual1(labboomarkname);
+			view_labmanual1(labbookmarkname);
 		}
 
-		private void view_labmanual1(string labboomarkname)
+		private void view_labmanual1(string labbookmarkname)
 		{
 			frmlabs objfrmlabs = new frmlabs();
 			objfrmlabs.Show();
@@ -347,13 +347,13 @@ namespace Networkpluslabsim
 				}
 			}
 
-			objfrmlabs.adobereader.setNamedDest(labboomarkname);
+			objfrmlabs.adobereader.setNamedDest(labbookmarkname);
 
 			objfrmlabs.proctochange_forecolorof_particularnode1();
 			modroutsim.mnulabmanual = true;
 		}
 
-		public void proctoload_lastattemptedlab(string lab_path, string labboomarkname)
+		public void proctoload_lastattemptedlab(string lab_path, string labbookmarkname)
 		{
 			if (!string.IsNullOrEmpty(lab_path))
 			{

@@ -56,7 +56,7 @@ Partial Public Class frmroutsim
         Dim strlabmanualfile As String = "labs-sim.txt"
         Dim strres() As String
         Dim blnlabname As Boolean = False
-        Dim struncstrlabsimfilepath As String = ""
+        Dim strbookmarkname As String = ""
         strlabmanualpath = App_path() & "\" & strlabmanualfile
         If File.Exists(strlabmanualpath) Then
             Dim fs As New FileStream(strlabmanualpath, FileMode.Open, FileAccess.Read)
@@ -74,8 +74,8 @@ Partial Public Class frmroutsim
                 ElseIf strres(0) = "labpath" Then
                     If blnlabname Then
                         strres = Split(Trim(strres(1)), " ")
-                        struncstrlabsimfilepath = Trim(strres(1))
-                        struncstrlabsimfilepath = Mid(struncstrlabsimfilepath, 2)
+                        strbookmarkname = Trim(strres(1))
+                        strbookmarkname = Mid(strbookmarkname, 2)
                         Exit Do
                     End If
                 End If
@@ -102,11 +102,11 @@ Partial Public Class frmroutsim
                 Exit For
             End If
         Next
-        frmlab.adobereader.setNamedDest(struncstrlabsimfilepath)
+        frmlab.adobereader.setNamedDest(strbookmarkname)
     End Sub
     Private Sub checkserverusernameandpass()
         Dim dr As OleDb.OleDbDataReader
-        Dim suame As String
+        Dim strusername As String
         Dim strpass As String
         Dim blncheckvaliduserpass As Boolean = False
         ' fetchserverpass must run first so spass holds the password just typed; suname is set by
@@ -116,9 +116,9 @@ Partial Public Class frmroutsim
         Dim cmdsel As New OleDb.OleDbCommand("select username,passwd from  dhcp_userlogin", con)
         dr = cmdsel.ExecuteReader
         Do While dr.Read()
-            suame = dr.Item(0)
+            strusername = dr.Item(0)
             strpass = dr.Item(1)
-            If suame = suname And strpass = spass Then
+            If strusername = suname And strpass = spass Then
                 blncheckvaliduserpass = True
                 Exit Do
             End If
@@ -314,7 +314,7 @@ Partial Public Class frmroutsim
     End Sub
     Private Sub butnext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butnext.Click
         Dim lab_path As String
-        Dim strlabname As String
+        Dim strbookmarkname As String
         Dim cmd As OleDb.OleDbCommand
         ' The current lab is saved before the network designer check, so it is saved even when the
         ' move is refused.
@@ -346,7 +346,7 @@ Partial Public Class frmroutsim
             dr.Read()
             gintlabind = dr.Item(0)
             lab_name = dr.Item(1)
-            strlabname = dr.Item(2)
+            strbookmarkname = dr.Item(2)
             lab_path = dr.Item(3)
             ' An empty path is passed on as "", which proctoload_nextorprevlab reports as a load
             ' failure.
@@ -354,7 +354,7 @@ Partial Public Class frmroutsim
                 lab_path = "\labs\" & lab_path
             End If
             strconsoleres1 = ""
-            Call proctoload_nextorprevlab(lab_path, strlabname)
+            Call proctoload_nextorprevlab(lab_path, strbookmarkname)
 
         Else
             ' gintlabind ends unchanged; only the Next button is disabled.
@@ -412,12 +412,12 @@ Partial Public Class frmroutsim
             If dr.HasRows Then
                 dr.Read()
                 gintlabind = dr.Item(0)
-                Dim strlabname As String = dr.Item(2)
+                Dim strbookmarkname As String = dr.Item(2)
                 lab_path = dr.Item(3)
                 If lab_path <> "" Then
                     lab_path = "\labs\" & lab_path
                 End If
-                proctoload_nextorprevlab(lab_path, strlabname)
+                proctoload_nextorprevlab(lab_path, strbookmarkname)
                 Exit Do
             Else
                 IntPrevQuestionId = gintlabind
@@ -438,13 +438,13 @@ Partial Public Class frmroutsim
         Dim cmd As OleDb.OleDbCommand
         Dim dr As OleDb.OleDbDataReader
         Dim lab_path As String = ""
-        Dim strlabname As String = ""
+        Dim strbookmarkname As String = ""
         cmd = New OleDb.OleDbCommand("SELECT * from Lab_Exercises where labind > " & gintlabind & " ORDER BY labind", con)
         dr = cmd.ExecuteReader()
         If dr.HasRows Then
             dr.Read()
             gintlabind = dr.Item(0)
-            strlabname = dr.Item(2)
+            strbookmarkname = dr.Item(2)
             lab_path = dr.Item(3)
             If lab_path <> "" Then
                 lab_path = "\labs\" & lab_path
@@ -503,7 +503,7 @@ Partial Public Class frmroutsim
                 moredisp = False
                 prev_expfilepath = expfilepath
                 Call proctoloadnetdgm()
-                Call view_labmanual1(strlabname)
+                Call view_labmanual1(strbookmarkname)
                 Me.Cursor = Cursors.Default
             Else
                 Me.Cursor = Cursors.Default
@@ -519,7 +519,7 @@ Partial Public Class frmroutsim
     ''' failure. When functocheck_labattempted names an earlier saved configuration, that file is
     ''' loaded instead of the default one.
     ''' </summary>
-    Private Sub proctoload_nextorprevlab(ByVal lab_path As String, ByVal labboomarkname As String)
+    Private Sub proctoload_nextorprevlab(ByVal lab_path As String, ByVal labbookmarkname As String)
         expfilepath = ""
         If lab_path <> "" Then
             If gblnopenexp Then
@@ -529,7 +529,7 @@ Partial Public Class frmroutsim
             If strlabattemptfilename <> "" Then
                 Me.Cursor = Cursors.WaitCursor
                 Call lastattempted_configfile(strlabattemptfilename)
-                Call setdefvaluesforroutsim1(labboomarkname)
+                Call setdefvaluesforroutsim1(labbookmarkname)
                 Me.Cursor = Cursors.Default
             Else
                 expfilepath = lab_path
@@ -571,7 +571,7 @@ Partial Public Class frmroutsim
                     Call rempcswitchfrom_inttbl()
                     Call procto_loadethiplist_table()
                     Call add_sw_riplist()
-                    Call setdefvaluesforroutsim1(labboomarkname)
+                    Call setdefvaluesforroutsim1(labbookmarkname)
                     Me.Cursor = Cursors.Default
                 Else
                     Me.Cursor = Cursors.Default
@@ -583,7 +583,7 @@ Partial Public Class frmroutsim
             MsgBox("Not able to find the Lab Path", MsgBoxStyle.Critical, "Load Lab Failure")
         End If
     End Sub
-    Private Sub setdefvaluesforroutsim1(ByVal labboomarkname As String)
+    Private Sub setdefvaluesforroutsim1(ByVal labbookmarkname As String)
         outputdisp = False
         buffer1 = ""
         response = "nill"
@@ -603,6 +603,6 @@ Partial Public Class frmroutsim
         If TopMost = True Then
             TopMost = False
         End If
-        Call view_labmanual1(labboomarkname)
+        Call view_labmanual1(labbookmarkname)
     End Sub
 End Class

@@ -659,14 +659,14 @@ Partial Public Class frmroutsim
 
     Private Sub filldevin_combobox()
         Dim resq As OleDbDataReader
-        Dim strcgmd As OleDbCommand
+        Dim cmd As OleDbCommand
         Dim start As Integer = 0
         Dim incr As Integer = 0
         Dim fieldcon As Integer
 
         cboDevicelist.Items.Clear()
-        strcgmd = New OleDbCommand("select * from " & rvblestble & " where Config_Variable = 'HostName'", con)
-        resq = strcgmd.ExecuteReader
+        cmd = New OleDbCommand("select * from " & rvblestble & " where Config_Variable = 'HostName'", con)
+        resq = cmd.ExecuteReader
         resq.Read()
         fieldcon = resq.FieldCount
         ' Uses the same two column layouts as functo_rethostname, so both stay in step with the

@@ -178,20 +178,20 @@ Partial Public Class frmroutsim
 
 
         rsipv6 = cmdipv6.ExecuteReader()
-        Dim opshort_inttbllargerequal = 0
+        Dim inttbllargerequal = 0
         While rsipv6.Read()
             Dim intnumdevipv6 As Integer
             intnumdevipv6 = rsipv6.FieldCount
-            opshort_inttbllargerequal = 0
+            inttbllargerequal = 0
 
-            While opshort_inttbllargerequal <= (intnumdevipv6 - 1)
+            While inttbllargerequal <= (intnumdevipv6 - 1)
 
                 tempval2 = ""
-                If (CStr(rsipv6.Item(opshort_inttbllargerequal)) <> "") Then
-                    tempval2 = rsipv6.Item(opshort_inttbllargerequal)
+                If (CStr(rsipv6.Item(inttbllargerequal)) <> "") Then
+                    tempval2 = rsipv6.Item(inttbllargerequal)
                 End If
                 sw.WriteLine(tempval2)
-                opshort_inttbllargerequal = opshort_inttbllargerequal + 1
+                inttbllargerequal = inttbllargerequal + 1
             End While
             sw.WriteLine("EOR")
         End While
