@@ -13,7 +13,7 @@ Public Class StandInUpdateServer
     End Sub
 
     ' The file the stand-in serves as the download.
-    Public Shared Function DownloadFile() As String
+    Public Shared Function DownloadPath() As String
         Return Path.Combine(strrepo, "stubs/UpdateServer/bin/UpdateServer.exe")
     End Function
 

@@ -37,8 +37,7 @@ Module UpdateServer
             stopper = New Timer(Sub(s) Environment.Exit(0), Nothing, CInt(Val(args(3)) * 1000), Timeout.Infinite)
         End If
         Do
-            Dim client As TcpClient = listener.AcceptTcpClient()
-            ThreadPool.QueueUserWorkItem(AddressOf serve_client, client)
+            ThreadPool.QueueUserWorkItem(AddressOf serve_client, listener.AcceptTcpClient())
         Loop
     End Sub
 
@@ -65,9 +64,9 @@ Module UpdateServer
                 Dim head() As Byte = Encoding.ASCII.GetBytes("HTTP/1.1 " & strstatus & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
                 ssl.Write(head, 0, head.Length)
                 If strpath.EndsWith(".exe") Then
-                    Dim intpart As Integer = body.Length \ 20 + 1
-                    For ind As Integer = 0 To body.Length - 1 Step intpart
-                        ssl.Write(body, ind, Math.Min(intpart, body.Length - ind))
+                    Dim intpartsize As Integer = body.Length \ 20 + 1
+                    For ind As Integer = 0 To body.Length - 1 Step intpartsize
+                        ssl.Write(body, ind, Math.Min(intpartsize, body.Length - ind))
                         ssl.Flush()
                         Thread.Sleep(200)
                     Next

@@ -134,7 +134,7 @@ Public Class CliTests
     End Sub
 
     ' Router commands through the console.
-    Private Sub SetUp(ByVal ParamArray lines() As String)
+    Private Sub ConfigureR1Interface(ByVal ParamArray lines() As String)
         Pick("R1")
         For Each line As String In {"enable", "conf t", "int fa 0/0"}.Concat(lines).Concat({"end"})
             Enter(line)
@@ -144,7 +144,7 @@ Public Class CliTests
     <Fact>
     Public Sub PingNeedsAnUpInterfaceInTheSameNetwork()
         Exec("insert into pcipv4prop values ('WS1', '10.0.0.2', 'UA', 0, '255.0.0.0', '10.0.0.1', 0, 'UA', 'UA')")
-        SetUp("ip address 10.0.0.1 255.0.0.0", "no shutdown")
+        ConfigureR1Interface("ip address 10.0.0.1 255.0.0.0", "no shutdown")
         Enter("ping 10.0.0.2")
         Assert.Contains("Success rate is 100 percent (5/5)", txt.Text)
         Pick("WS1")
@@ -152,12 +152,12 @@ Public Class CliTests
         Enter("ping 10.0.0.1")
         Assert.Contains("Reply from 10.0.0.1: bytes=32 time<1ms TTL=255", txt.Text)
 
-        SetUp("shutdown")
+        ConfigureR1Interface("shutdown")
         Pick("WS1")
         Dim before As Integer = txt.TextLength
         Enter("ping 10.0.0.1")
         Assert.Contains("Destination is unknown or destination unreachable", txt.Text.Substring(before))
-        SetUp("ip address 192.168.1.1 255.255.255.0", "no shutdown")
+        ConfigureR1Interface("ip address 192.168.1.1 255.255.255.0", "no shutdown")
         Enter("ping 10.0.0.2")
         Assert.Contains("Destination is unknown or destination unreachable", txt.Text.Substring(before))
         Assert.DoesNotContain("Success rate", txt.Text.Substring(before))

@@ -42,7 +42,7 @@ Public Class UpdateTests
             Assert.False(frm.DwCancel)
         End Using
         Assert.Equal(Path.Combine(App_path(), "NetplusLabSim-setup.exe"), DownloadedFileLink)
-        Assert.Equal(File.ReadAllBytes(StandInUpdateServer.DownloadFile()), File.ReadAllBytes(DownloadedFileLink))
+        Assert.Equal(File.ReadAllBytes(StandInUpdateServer.DownloadPath()), File.ReadAllBytes(DownloadedFileLink))
     End Sub
 
     <Fact>

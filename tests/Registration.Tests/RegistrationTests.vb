@@ -31,8 +31,8 @@ Public Class RegistrationTests
     <Fact>
     Public Sub PrintToFileWithoutTheFormIsRefused()
         Dim email As frmEmail = OpenActivation()
-        Dim messages As List(Of String) = ModalCloser.Shown(Sub() email.cmdPrintToFile.PerformClick())
-        Assert.Equal({"Please go to Online activation form and then use this option"}, messages)
+        Assert.Equal({"Please go to Online activation form and then use this option"},
+                     ModalCloser.Shown(Sub() email.cmdPrintToFile.PerformClick()))
         Assert.True(email.Visible)
         email.Close()
     End Sub
