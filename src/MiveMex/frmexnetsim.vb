@@ -102,15 +102,14 @@ Public Class frmexnetsim
                         System.IO.File.Delete(filename)
                     End If
 
+                Else
+                    Return False
                 End If
 
-                Dim netplusversion1 As String = ""
                 Dim netversion1() As String = Split(Trim(NetPlusVersion), ".")
                 Dim curversion1() As String = Split(Trim(curversion), ".")
-                Dim netversioncheck As String = Trim(netversion1(0)) & Trim(netversion1(1)) & Trim(netversion1(2))
 
-                netplusversion1 = Trim(curversion1(0)) & Trim(curversion1(1)) & Trim(curversion1(2))
-                If netversioncheck > netplusversion1 Then
+                If New Version(CInt(Trim(netversion1(0))), CInt(Trim(netversion1(1))), CInt(Trim(netversion1(2)))) > New Version(CInt(Trim(curversion1(0))), CInt(Trim(curversion1(1))), CInt(Trim(curversion1(2)))) Then
                     Return True
                 Else
                     Return False
@@ -131,9 +130,12 @@ Public Class frmexnetsim
     Private Function GetFile(ByVal filename As String, ByVal newFile As String) As Boolean
         System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12 Or System.Net.SecurityProtocolType.Tls11 Or System.Net.SecurityProtocolType.Tls Or System.Net.SecurityProtocolType.Ssl3
         Dim req As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create(filename)
+        Dim response As System.Net.HttpWebResponse = Nothing
+        Dim stream As System.IO.Stream = Nothing
+        Dim FS As System.IO.FileStream = Nothing
         Try
-            Dim response As System.Net.HttpWebResponse = req.GetResponse
-            Dim stream As System.IO.Stream = response.GetResponseStream
+            response = req.GetResponse
+            stream = response.GetResponseStream
             Dim newbyte(1000000) As Byte
             Dim bytesread As Integer
             Dim offset As Integer = newbyte.Length
@@ -151,14 +153,19 @@ Public Class frmexnetsim
 
             End While
 
-            Dim FS As New System.IO.FileStream(newFile, FileMode.OpenOrCreate, FileAccess.Write)
+            FS = New System.IO.FileStream(newFile, FileMode.OpenOrCreate, FileAccess.Write)
             FS.Write(newbyte, 0, position)
             stream.Close()
             FS.Close()
             Return True
 
         Catch ex As Exception
+            MsgBox(ex.Message)
             Return False
+        Finally
+            If FS IsNot Nothing Then FS.Close()
+            If stream IsNot Nothing Then stream.Close()
+            If response IsNot Nothing Then response.Close()
         End Try
 
 
