@@ -376,7 +376,7 @@ Module Modsaveconf
             Loop
         Else
             i = 2
-            Do While i <= fldcnt
+            Do While i <= fldcnt - 1
                 cmd1 = New OleDbCommand("select * from " & rvblestble & "", con)
                 rs2 = cmd1.ExecuteReader()
                 rs2.Read()
@@ -1609,8 +1609,8 @@ Module Modsaveconf
                     intind = intind + 1
                 End If
             Loop
-            labansrs.Close()
         End If
+        labansrs.Close()
     End Sub
     ''' <summary>
     ''' Only rows with AnsCor set are checked; each must have AnsSel equal to its own AnsSrno.
@@ -1884,7 +1884,7 @@ Module Modsaveconf
 
         ' Any exception stops the remaining checks and does not reach the caller.
         Try
-            For Each frmtemp In Application.OpenForms
+            For Each frmtemp In New System.Collections.ArrayList(Application.OpenForms)
                 If frmtemp.name = "frmipv4properties" Then
                     blnisfrunning = False
                     frmtemp.close()

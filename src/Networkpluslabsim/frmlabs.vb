@@ -2452,7 +2452,7 @@ Public Class frmlabs
 
         Dim fc As Object
         Try
-            For Each fc In Application.OpenForms
+            For Each fc In New System.Collections.ArrayList(Application.OpenForms)
                 If fc.Name = "frmipv4properties" Then
                     blnisfrunning = False
                     fc.close()
