@@ -254,7 +254,7 @@ namespace Networkpluslabsim
 		{
 			if (Strings.Len(this.txtstatic4dns3.Text) >= 3) {
 				if ((Conversion.Val(this.txtstatic4dns3.Text) >= 0 & Conversion.Val(this.txtstatic4dns3.Text) <= 255)) {
-					this.txtstatic3dns3.Focus();
+					this.SelectNextControl(this.txtstatic4dns3, true, true, true, true);
 				} else {
 					Interaction.MsgBox("Invalid ip address,please enter the value between 0-255", MsgBoxStyle.OkOnly);
 					this.txtstatic4dns3.Text = "";

@@ -372,7 +372,7 @@ Partial Public Class frmaccesspoint
 
         If Len(txtstatic4dns3.Text) >= 3 Then
             If Val(txtstatic4dns3.Text) >= 0 And Val(txtstatic4dns3.Text) <= 255 Then
-                txtstatic3dns3.Focus()
+                Me.SelectNextControl(txtstatic4dns3, True, True, True, True)
             Else
                 MsgBox("Invalid ip address,please enter the value between 0-255")
                 txtstatic4dns3.Text = ""
