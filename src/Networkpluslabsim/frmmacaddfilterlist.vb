@@ -21,12 +21,13 @@ Public Class frmmacaddfilterlist
         For i As Integer = 0 To UBound(txtmac) - 1
             ' A blank box is stored as NA, so every save inserts ten rows.
             strmacname = IIf(Me.txtmac(i).Text = "", "NA", Me.txtmac(i).Text)
-            Dim cmd As New OleDb.OleDbCommand("insert into accpoint_macfilter(devname,clientmacaddr,permit,deny) values(?,?,?,?)", con)
-            cmd.Parameters.AddWithValue("@devname", "" & deviceused)
-            cmd.Parameters.AddWithValue("@clientmacaddr", strmacname)
-            cmd.Parameters.AddWithValue("@permit", blnpermit)
-            cmd.Parameters.AddWithValue("@deny", blndeny)
-            cmd.ExecuteNonQuery()
+            Using cmd As New OleDb.OleDbCommand("insert into accpoint_macfilter(devname,clientmacaddr,permit,deny) values(?,?,?,?)", con)
+                cmd.Parameters.AddWithValue("@devname", "" & deviceused)
+                cmd.Parameters.AddWithValue("@clientmacaddr", strmacname)
+                cmd.Parameters.AddWithValue("@permit", blnpermit)
+                cmd.Parameters.AddWithValue("@deny", blndeny)
+                cmd.ExecuteNonQuery()
+            End Using
         Next
         Me.Close()
     End Sub
