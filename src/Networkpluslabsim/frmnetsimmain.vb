@@ -216,7 +216,8 @@ Partial Public Class frmnetsimmain
         Dim acrobat_installed As Boolean = False
 
 
-        regkey2 = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Adobe")
+        Dim swkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
+        regkey2 = swkey.OpenSubKey("Adobe")
         If Not regkey2 Is Nothing Then
             regkey1 = regkey2.OpenSubKey("Acrobat Reader")
             If Not regkey1 Is Nothing Then
@@ -229,13 +230,14 @@ Partial Public Class frmnetsimmain
                     End If
                 Next
                 regkey1.Close()
-                regkey2.Close()
             Else
                 acrobat_installed = False
             End If
+            regkey2.Close()
         Else
             acrobat_installed = False
         End If
+        swkey.Close()
 
         If acrobat_installed Then
             If strfname = "netess" Then
@@ -284,7 +286,8 @@ Partial Public Class frmnetsimmain
         Dim userdirectory As String
         Dim acrobat_installed As Boolean = False
         checkforadobereader = False
-        regkey2 = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Adobe")
+        Dim swkey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software")
+        regkey2 = swkey.OpenSubKey("Adobe")
         If Not regkey2 Is Nothing Then
             regkey1 = regkey2.OpenSubKey("Adobe Acrobat")
             If Not regkey1 Is Nothing Then
@@ -297,13 +300,14 @@ Partial Public Class frmnetsimmain
                     End If
                 Next
                 regkey1.Close()
-                regkey2.Close()
             Else
                 acrobat_installed = False
             End If
+            regkey2.Close()
         Else
             acrobat_installed = False
         End If
+        swkey.Close()
 
         If acrobat_installed Then
             checkforadobereader = True
@@ -768,15 +772,14 @@ Partial Public Class frmnetsimmain
                         File.Delete(xmlfilename)
                     End If
 
+                Else
+                    Return False
                 End If
 
 
-                Dim strCurBuildNumber As String = ""
                 Dim dwversionarr() As String = Split(Trim(sRemoteVersion), ".")
                 Dim curversionarr() As String = Split(Trim(sLocalVersion), ".")
-                Dim strcurbuild As String = Trim(dwversionarr(0)) + Trim(dwversionarr(1)) + Trim(dwversionarr(2))
-                strCurBuildNumber = Trim(curversionarr(0)) + Trim(curversionarr(1)) + Trim(curversionarr(2))
-                If strcurbuild > strCurBuildNumber Then
+                If New Version(CInt(dwversionarr(0)), CInt(dwversionarr(1)), CInt(dwversionarr(2))) > New Version(CInt(curversionarr(0)), CInt(curversionarr(1)), CInt(curversionarr(2))) Then
                     Return True
                 Else
                     Return False
@@ -795,9 +798,13 @@ Partial Public Class frmnetsimmain
     Private Function GetFile(ByVal filename As String, ByVal newFile As String) As Boolean
         System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls Or SecurityProtocolType.Tls11 Or SecurityProtocolType.Tls12
         Dim request As HttpWebRequest = HttpWebRequest.Create(filename)
+        Dim response As HttpWebResponse = Nothing
+        Dim str As Stream = Nothing
+        Dim sw As FileStream = Nothing
         Try
 
-            Dim str As Stream = DirectCast(request.GetResponse(), HttpWebResponse).GetResponseStream()
+            response = DirectCast(request.GetResponse(), HttpWebResponse)
+            str = response.GetResponseStream()
 
             Dim temp(1000000) As Byte
             Dim length As Integer = temp.Length
@@ -816,7 +823,7 @@ Partial Public Class frmnetsimmain
 
             Loop
 
-            Dim sw As New FileStream(newFile, FileMode.OpenOrCreate, FileAccess.Write)
+            sw = New FileStream(newFile, FileMode.OpenOrCreate, FileAccess.Write)
 
             sw.Write(temp, 0, offset)
 
@@ -828,8 +835,13 @@ Partial Public Class frmnetsimmain
 
         Catch ex As Exception
 
+            MsgBox(ex.Message)
             Return False
 
+        Finally
+            If sw IsNot Nothing Then sw.Close()
+            If str IsNot Nothing Then str.Close()
+            If response IsNot Nothing Then response.Close()
         End Try
 
     End Function
@@ -842,34 +854,37 @@ Partial Public Class frmnetsimmain
     End Sub
     Private Sub procto_backuplabconf()
         Cursor = Cursors.WaitCursor
-        proctoadd_dataset("Lab_Exercises")
-        proctoadd_dataset("Lab_Answers")
-        proctoadd_dataset("Lab_GUIAnswers")
-        proctoadd_dataset("LabConsole_Answers")
-        proctoadd_dataset("lab_conf")
-        proctoadd_dataset("lab_profconfig")
-        proctoadd_dataset("Lab_DemoAnswers")
-        proctoadd_dataset("Lab_DemoExercises")
-        proctoadd_dataset("Lab_DemoGUIAnswers")
-        proctoadd_dataset("LabConsole_DemoAnswers")
-        proctoadd_dataset("labcpex_answers")
+        Try
+            proctoadd_dataset("Lab_Exercises")
+            proctoadd_dataset("Lab_Answers")
+            proctoadd_dataset("Lab_GUIAnswers")
+            proctoadd_dataset("LabConsole_Answers")
+            proctoadd_dataset("lab_conf")
+            proctoadd_dataset("lab_profconfig")
+            proctoadd_dataset("Lab_DemoAnswers")
+            proctoadd_dataset("Lab_DemoExercises")
+            proctoadd_dataset("Lab_DemoGUIAnswers")
+            proctoadd_dataset("LabConsole_DemoAnswers")
+            proctoadd_dataset("labcpex_answers")
 
-        If Not Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\user_backup") Then
-            Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\user_backup")
+            If Not Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\user_backup") Then
+                Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\user_backup")
 
-        End If
-        If Not Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\user_backup\se-netpluslabsim") Then
-            Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\user_backup\se-netpluslabsim")
+            End If
+            If Not Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\user_backup\se-netpluslabsim") Then
+                Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\user_backup\se-netpluslabsim")
 
-        End If
+            End If
 
-        ds.WriteXml(app_progdatapath() & "\backup.xml")
-        ds.Tables.Clear()
-        ds.Clear()
-        ds.Dispose()
-        copy_thefilesfrom_labconf_toprogdatapath()
-        MsgBox("Backedup successfuly" & vbCrLf & "Backup files stored in the location: " & app_progdatapath())
-        Cursor = Cursors.Default
+            ds.WriteXml(app_progdatapath() & "\backup.xml")
+            ds.Tables.Clear()
+            ds.Clear()
+            ds.Dispose()
+            copy_thefilesfrom_labconf_toprogdatapath()
+            MsgBox("Backedup successfuly" & vbCrLf & "Backup files stored in the location: " & app_progdatapath())
+        Finally
+            Cursor = Cursors.Default
+        End Try
     End Sub
     Private Function app_progdatapath()
         app_progdatapath = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\user_backup\se-netpluslabsim"
@@ -914,47 +929,47 @@ Partial Public Class frmnetsimmain
         If File.Exists(app_progdatapath() & "\backup.xml") Then
             ds1.ReadXml(app_progdatapath() & "\backup.xml")
 
-            dtbl = ds1.Tables("Lab_Exercises")
+            dtbl = get_backuptable(ds1, "Lab_Exercises")
             proctoupdate_Lab_Exercisestable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("Lab_Answers")
+            dtbl = get_backuptable(ds1, "Lab_Answers")
             proctoupdate_Lab_Answerstable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("Lab_GUIAnswers")
+            dtbl = get_backuptable(ds1, "Lab_GUIAnswers")
             proctoupdate_Lab_GUIAnswerstable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("LabConsole_Answers")
+            dtbl = get_backuptable(ds1, "LabConsole_Answers")
             proctoupdate_LabConsole_Answerstable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("lab_conf")
+            dtbl = get_backuptable(ds1, "lab_conf")
             proctoupdate_lab_conftable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("lab_profconfig")
+            dtbl = get_backuptable(ds1, "lab_profconfig")
             proctoupdate_lab_profconfigtable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("Lab_DemoAnswers")
+            dtbl = get_backuptable(ds1, "Lab_DemoAnswers")
             proctoupdate_Lab_DemoAnswerstable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("Lab_DemoExercises")
+            dtbl = get_backuptable(ds1, "Lab_DemoExercises")
             proctoupdate_Lab_DemoExercisestable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("Lab_DemoGUIAnswers")
+            dtbl = get_backuptable(ds1, "Lab_DemoGUIAnswers")
             proctoupdate_Lab_DemoGUIAnswerstable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("LabConsole_DemoAnswers")
+            dtbl = get_backuptable(ds1, "LabConsole_DemoAnswers")
             proctoupdate_LabConsole_DemoAnswerstable(dtbl)
             dtbl.Rows.Clear()
 
-            dtbl = ds1.Tables("labcpex_answers")
+            dtbl = get_backuptable(ds1, "labcpex_answers")
             proctoupdate_labcpex_answerstable(dtbl)
             procto_restorefiles()
 
@@ -967,6 +982,12 @@ Partial Public Class frmnetsimmain
 
 
     End Sub
+    Private Function get_backuptable(ByVal dsbackup As DataSet, ByVal strtblname As String) As DataTable
+        If dsbackup.Tables.Contains(strtblname) Then
+            Return dsbackup.Tables(strtblname)
+        End If
+        Return New DataTable(strtblname)
+    End Function
     Private Sub proctoupdate_Lab_Exercisestable(ByVal dttable As DataTable)
 
         Dim labindx As Integer

@@ -3,7 +3,8 @@
 ' version "a.b.c", date, build, download link), and the download itself, over https on this machine.
 ' stubs/update-server.sh makes its certificate and points the host name at 127.0.0.1, then starts it:
 '   UpdateServer.exe newer|same <certificate.pfx> <programs folder> [seconds to run, 0 = until stopped]
-' "same" offers each program the version of its .exe in the programs folder, "newer" one build above.
+' "same" offers each program the version of its .exe in the programs folder, "newer" the next minor
+' version (3.9.0 gives 3.10.0).
 ' The download is this .exe itself: started without arguments (as the programs start a downloaded
 ' installer) it only says that it stands in for the installer, and ends.
 Module UpdateServer
@@ -23,7 +24,7 @@ Module UpdateServer
             Dim strexe As String = Path.Combine(args(2), products(i, 1))
             If File.Exists(strexe) Then
                 Dim ver As Version = AssemblyName.GetAssemblyName(strexe).Version
-                If args(0) = "newer" Then ver = New Version(ver.Major, ver.Minor, ver.Build + 1, 0)
+                If args(0) = "newer" Then ver = New Version(ver.Major, ver.Minor + 1, 0, 0)
                 strxml &= "  <productinfo><name>" & products(i, 0) & "</name><version>" & ver.ToString(3) & "</version><date>" & Format(Now, "yyyy-MM-dd") & "</date><build>" & ver.ToString() & "</build><link>https://updates.example/CE-Updates/SE/" & products(i, 0) & "-setup.exe</link></productinfo>" & vbLf
             End If
         Next

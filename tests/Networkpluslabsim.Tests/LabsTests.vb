@@ -264,7 +264,8 @@ Public Class LabsTests
 
     ' Backup writes the lab tables and the saved configurations; after a lab is completed and
     ' bookmarked and a profile's lab attempted, Restore brings them back and the tree shows it.
-    ' Restore without a backup says so.
+    ' Restore without a backup says so. A table left empty (no profile) is left out of the backup
+    ' file and restored as empty.
     <Fact>
     Public Sub BackupAndRestoreTheLabTables()
         Dim backupdir As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/user_backup/se-netpluslabsim"
@@ -273,6 +274,7 @@ Public Class LabsTests
         Assert.Equal({"Could not restore ,backup files not exists"}, ModalCloser.Shown(AddressOf main.mnurestorelabconf.PerformClick))
         File.WriteAllText(Path.Combine(App_path(), "user_conf", "lab2_2-def.con"), "saved")
         Exec("update Lab_Exercises set last_attempted=1, lab_conf_filename='lab2_2-def.con' where labind=2")
+        Exec("delete from lab_profconfig")
         Assert.StartsWith("Backedup successfuly", ModalCloser.Shown(AddressOf main.mnubackuplabconf.PerformClick).Single())
         Assert.True(File.Exists(backupdir & "/backup.xml"))
         Assert.Equal("saved", File.ReadAllText(backupdir & "/lab2_2-def.con"))

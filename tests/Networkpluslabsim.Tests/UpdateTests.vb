@@ -9,6 +9,7 @@ Public Class UpdateTests
         End Using
     End Function
 
+    ' The stand-in offers 3.10.0 against the program's 3.9.0: each part is compared as a number.
     <Fact>
     Public Sub NewerVersionIsOffered()
         Using New StandInUpdateServer("newer")
@@ -24,12 +25,13 @@ Public Class UpdateTests
         End Using
     End Sub
 
-    ' No server reachable: the code's own path, its catch shows the error, then "You have latest".
+    ' No server reachable: the failed download's own error shows, then "You have latest".
     <Fact>
     Public Sub NoServerShowsErrorThenLatest()
         Using New StandInUpdateServer("none")
             Dim msgs = CheckForUpdates(DialogResult.OK)
             Assert.Equal(2, msgs.Count)
+            Assert.Contains("Connection refused", msgs(0))
             Assert.Equal("You have latest Network+ Labsimulator", msgs(1))
         End Using
     End Sub
