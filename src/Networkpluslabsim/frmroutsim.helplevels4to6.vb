@@ -30,6 +30,7 @@ Partial Public Class frmroutsim
         While dr.Read
             cnt = cnt + 1
         End While
+        dr.Close()
 
         ' No command starts with the typed word, so the lookup falls back to placeholder rows
         ' whose command begins with "<".
@@ -97,6 +98,7 @@ Partial Public Class frmroutsim
                 Else
 
                 End If
+                dr.Close()
             End If
         End If
 
@@ -148,6 +150,7 @@ Partial Public Class frmroutsim
                             _supportCommands = _supportCommands & vbNewLine & scmd4 & Space(40 - Len(scmd4)) & cmd4desc
                         End If
                     End While
+                    dr4.Close()
 
                 Else
 
@@ -157,6 +160,7 @@ Partial Public Class frmroutsim
                 Exit While
             End If
         End While
+        drb.Close()
     End Sub
     ''' <summary>
     ''' Same lookup for the fifth word, cmds(4), under tblind(0) to tblind(3).
@@ -175,6 +179,7 @@ Partial Public Class frmroutsim
         While dr.Read
             cnt = cnt + 1
         End While
+        dr.Close()
 
         If cnt = 0 Then
             anglebrac_checkin_fifthlevel()
@@ -223,6 +228,7 @@ Partial Public Class frmroutsim
                 Else
 
                 End If
+                dr.Close()
             End If
         End If
     End Sub
@@ -271,6 +277,7 @@ Partial Public Class frmroutsim
                             _supportCommands = _supportCommands & vbNewLine & scmd5 & Space(40 - Len(scmd5)) & cmd5desc
                         End If
                     End While
+                    dr5.Close()
                 ElseIf drb.Item(7) = False And cmdlevel < 4 Then
                     Exit While
                 Else
@@ -279,6 +286,7 @@ Partial Public Class frmroutsim
                 Exit While
             End If
         End While
+        drb.Close()
     End Sub
     ''' <summary>
     ''' Same lookup for the sixth word, cmds(5), under tblind(0) to tblind(4).
@@ -412,12 +420,14 @@ Partial Public Class frmroutsim
                             _supportCommands = _supportCommands & vbNewLine & scmd6 & Space(40 - Len(scmd6)) & scmd6desc
                         End If
                     End While
+                    dr25bf.Close()
                 ElseIf dr25b.Item(7) = False And cmdlevel < 5 Then
                     Exit While
                 End If
                 Exit While
             End If
         End While
+        dr25b.Close()
 
     End Sub
 
