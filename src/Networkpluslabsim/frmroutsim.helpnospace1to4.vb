@@ -119,6 +119,7 @@ Partial Public Class frmroutsim
                         reader.Read()
                         _commandFound = True
                         tblind(0) = reader.Item(0)
+                        reader.Close()
                         checkthe_commandforhelp_inseclevel_withoutspace()
                     End If
                 End If
@@ -137,6 +138,7 @@ Partial Public Class frmroutsim
                     ' The flag is cleared before descending so the deeper level alone decides
                     ' whether a command was found.
                     _commandFound = False
+                    reader1.Close()
                     checkthe_commandforhelp_inseclevel_withoutspace()
                 ElseIf Not CBool(reader1.Item(13) = False And cmdlevel > 0) Then
                     If cmdlevel = 0 Then
@@ -145,6 +147,7 @@ Partial Public Class frmroutsim
                         reader1.Close()
                     End If
                 End If
+                reader1.Close()
             End If
         End If
     End Sub
@@ -176,7 +179,6 @@ Partial Public Class frmroutsim
                 Dim com As New OleDbCommand("SELECT * From tblsublabcmds1 WHERE tblsublabcmds1.command like ? and ref in(select tblsublabcmds.tbl_index from tblsublabcmds where tblsublabcmds.tbl_index like '" & tblind(0) & "' and tblsublabcmds.ref = " & dev_used_ind & " ) order by tblsublabcmds1.command ", con)
                 com.Parameters.AddWithValue("?", cmdsstr)
                 reader2 = com.ExecuteReader()
-                reader2.Read()
                 Do While reader2.Read
                     _supportCommands = _supportCommands & vbCrLf & reader2.Item(1) & Space(40 - Len(reader2.Item(1))) & reader2.Item(9)
                 Loop
@@ -193,6 +195,7 @@ Partial Public Class frmroutsim
             tblind(1) = reader2.Item(0)
             If CBool(reader2.Item(7) = True And cmdlevel > 1) Then
                 _commandFound = False
+                reader2.Close()
                 checkthe_commandforhelp_inthirdlevel_withoutspace()
             ElseIf Not CBool(reader2.Item(7) = False And cmdlevel > 1) Then
                 If cmdlevel = 1 Then
@@ -201,6 +204,7 @@ Partial Public Class frmroutsim
                     reader2.Close()
                 End If
             End If
+            reader2.Close()
         End If
     End Sub
     ''' <summary>
@@ -225,7 +229,9 @@ Partial Public Class frmroutsim
                 If CBool(reader3.Item(7) = True And cmdlevel > 1) Then
                     tblind(1) = reader3.Item(0)
                     _commandFound = False
+                    reader3.Close()
                     checkthe_commandforhelp_inthirdlevel_withoutspace()
+                    Exit Do
                 End If
                 If cmdlevel = 1 Then
                     _supportCommands = _supportCommands & vbCrLf & reader3.Item(1) & Space(40 - Len(reader3.Item(1))) & reader3.Item(9)
@@ -236,6 +242,7 @@ Partial Public Class frmroutsim
             Else
             End If
         Loop
+        reader3.Close()
     End Sub
     Private Sub checkthe_commandforhelp_inthirdlevel_withoutspace()
         Dim cmdsstr As String = cmds(2) & "%"
@@ -258,7 +265,6 @@ Partial Public Class frmroutsim
                 Dim com As New OleDbCommand(qry, con)
                 com.Parameters.AddWithValue("?", cmdsstr)
                 reader3 = com.ExecuteReader()
-                reader3.Read()
                 Do While reader3.Read()
                     _supportCommands = _supportCommands & vbCrLf & reader3.Item(1) & Space(40 - Len(reader3.Item(1))) & reader3.Item(9)
                 Loop
@@ -275,6 +281,7 @@ Partial Public Class frmroutsim
             tblind(2) = reader3.Item(0)
             If CBool(reader3.Item(7) = True And cmdlevel > 2) Then
                 _commandFound = False
+                reader3.Close()
                 checkthe_commandforhelp_infourthlevel_withoutspace()
             ElseIf Not CBool(reader3.Item(7) = False And cmdlevel > 2) Then
                 If cmdlevel = 2 Then
@@ -283,6 +290,7 @@ Partial Public Class frmroutsim
                     reader3.Close()
                 End If
             End If
+            reader3.Close()
         End If
     End Sub
     Private Sub anglebrac_checkin_thirdlevel_forwithoutspace()
@@ -300,7 +308,9 @@ Partial Public Class frmroutsim
                 If CBool(reader3.Item(7) = True And cmdlevel > 2) Then
                     tblind(2) = reader3.Item(0)
                     _commandFound = False
+                    reader3.Close()
                     checkthe_commandforhelp_infourthlevel_withoutspace()
+                    Exit Do
                 End If
                 If cmdlevel = 2 Then
                     _supportCommands = _supportCommands & vbCrLf & reader3.Item(1) & Space(40 - Len(reader3.Item(1))) & reader3.Item(9)
@@ -311,6 +321,7 @@ Partial Public Class frmroutsim
             Else
             End If
         Loop
+        reader3.Close()
     End Sub
     Private Sub checkthe_commandforhelp_infourthlevel_withoutspace()
         Dim cmdsstr As String = cmds(3) & "%"
@@ -333,7 +344,6 @@ Partial Public Class frmroutsim
                 Dim com As New OleDbCommand(qry, con)
                 com.Parameters.AddWithValue("?", cmdsstr)
                 reader3 = com.ExecuteReader()
-                reader3.Read()
                 Do While reader3.Read()
                     _supportCommands = _supportCommands & vbCrLf & reader3.Item(1) & Space(40 - Len(reader3.Item(1))) & reader3.Item(9)
                 Loop
@@ -350,6 +360,7 @@ Partial Public Class frmroutsim
             tblind(3) = reader3.Item(0)
             If CBool(reader3.Item(7) = True And cmdlevel > 3) Then
                 _commandFound = False
+                reader3.Close()
                 checkthe_commandforhelp_infifthlevel_withoutspace()
             ElseIf Not CBool(reader3.Item(7) = False And cmdlevel > 3) Then
                 If cmdlevel = 3 Then
@@ -358,6 +369,7 @@ Partial Public Class frmroutsim
                     reader3.Close()
                 End If
             End If
+            reader3.Close()
         End If
     End Sub
     Private Sub anglebrac_checkin_fourthlevel_forwithoutspace()
@@ -375,7 +387,9 @@ Partial Public Class frmroutsim
                 If CBool(reader3.Item(7) = True And cmdlevel > 3) Then
                     tblind(3) = reader3.Item(0)
                     _commandFound = False
+                    reader3.Close()
                     checkthe_commandforhelp_infifthlevel_withoutspace()
+                    Exit Do
                 End If
                 If cmdlevel = 3 Then
                     _supportCommands = _supportCommands & vbCrLf & reader3.Item(1) & Space(40 - Len(reader3.Item(1))) & reader3.Item(9)
@@ -386,5 +400,6 @@ Partial Public Class frmroutsim
             Else
             End If
         Loop
+        reader3.Close()
     End Sub
 End Class

@@ -163,6 +163,18 @@ Public Class CliTests
         Assert.DoesNotContain("Success rate", txt.Text.Substring(before))
     End Sub
 
+    ' Help on a partly typed word lists every command that it begins.
+    <Fact>
+    Public Sub HelpListsEveryCommandThePrefixBegins()
+        Pick("WS1")
+        For Each ch As Char In "ipconfig /r"
+            Press(ch.ToString())
+        Next
+        Press("+/")
+        Assert.Contains(vbCrLf & "/release ", txt.Text)
+        Assert.Contains(vbCrLf & "/renew ", txt.Text)
+    End Sub
+
     ' Selecting the server starts its console login, which takes a user its DHCP server window
     ' saved.
     <Fact>
