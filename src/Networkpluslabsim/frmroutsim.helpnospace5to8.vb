@@ -70,7 +70,6 @@ Partial Public Class frmroutsim
                 Dim cmd2 As New OleDbCommand(comtbl, con)
                 cmd2.Parameters.AddWithValue("?", str)
                 tblrd = cmd2.ExecuteReader()
-                tblrd.Read()
                 While tblrd.Read
                     ' The name is padded to 40 characters so descriptions line up. For example,
                     ' "shutdown" (8 characters) gets 32 spaces and the description starts at
@@ -102,6 +101,7 @@ Partial Public Class frmroutsim
             ' whether the command was found.
             If tblrd.Item(7) = True And cmdlevel > 4 Then
                 _commandFound = False
+                tblrd.Close()
                 checkthe_commandforhelp_insixthlevel_withoutspace()
             ElseIf tblrd.Item(7) = False And cmdlevel > 4 Then
 
@@ -113,6 +113,7 @@ Partial Public Class frmroutsim
                 _supportCommands = _supportCommands & vbCr & vbLf & tblrd.Item(1) & Space(40 - Len(tblrd.Item(1))) & tblrd.Item(9)
                 tblrd.Close()
             End If
+            tblrd.Close()
 
         End If
 
@@ -164,7 +165,9 @@ Partial Public Class frmroutsim
                     ' it.
                     tblind(4) = tblrd.Item(0)
                     _commandFound = False
+                    tblrd.Close()
                     checkthe_commandforhelp_insixthlevel_withoutspace()
+                    Exit Sub
                 End If
 
                 If cmdlevel = 4 Then
@@ -179,11 +182,13 @@ Partial Public Class frmroutsim
                 End If
 
                 ' Later "<" rows are ignored even if they would also accept the word.
+                tblrd.Close()
                 Exit Sub
 
             End If
 
         End While
+        tblrd.Close()
 
     End Sub
 
@@ -241,7 +246,6 @@ Partial Public Class frmroutsim
                 Dim cmd2 As New OleDbCommand(comtbl, con)
                 cmd2.Parameters.AddWithValue("?", str)
                 tblrd = cmd2.ExecuteReader()
-                tblrd.Read()
                 While tblrd.Read
                     _supportCommands = _supportCommands & vbCr & vbLf & tblrd.Item(1) & Space(40 - Len(tblrd.Item(1))) & tblrd.Item(9)
                 End While
@@ -263,6 +267,7 @@ Partial Public Class frmroutsim
             ' Clearing _commandFound lets the seventh level decide the result.
             If tblrd.Item(7) = True And cmdlevel > 5 Then
                 _commandFound = False
+                tblrd.Close()
                 checkthe_commandforhelp_inseventhlevel_withoutspace()
             ElseIf tblrd.Item(7) = False And cmdlevel > 5 Then
 
@@ -272,6 +277,7 @@ Partial Public Class frmroutsim
                 _supportCommands = _supportCommands & vbCr & vbLf & tblrd.Item(1) & Space(40 - Len(tblrd.Item(1))) & tblrd.Item(9)
                 tblrd.Close()
             End If
+            tblrd.Close()
 
         End If
 
@@ -322,7 +328,9 @@ Partial Public Class frmroutsim
                     ' tblind(5).
                     tblind(5) = tblrd.Item(0)
                     _commandFound = False
+                    tblrd.Close()
                     checkthe_commandforhelp_inseventhlevel_withoutspace()
+                    Exit Sub
                 End If
 
                 If cmdlevel = 5 Then
@@ -334,11 +342,13 @@ Partial Public Class frmroutsim
                 If tblrd.Item(7) = False And cmdlevel > 5 Then
                 End If
 
+                tblrd.Close()
                 Exit Sub
 
             End If
 
         End While
+        tblrd.Close()
 
     End Sub 'anglebrac_checkin_sixthlevel_forwithoutspace
     ''' <summary>
@@ -401,7 +411,6 @@ Partial Public Class frmroutsim
                 Dim cmd2 As New OleDbCommand(comtbl, con)
                 cmd2.Parameters.AddWithValue("?", str)
                 tblrd = cmd2.ExecuteReader()
-                tblrd.Read()
                 While tblrd.Read
                     _supportCommands = _supportCommands & vbCr & vbLf & tblrd.Item(1) & Space(40 - Len(tblrd.Item(1))) & tblrd.Item(9)
                 End While
@@ -421,6 +430,7 @@ Partial Public Class frmroutsim
 
             If tblrd.Item(7) = True And cmdlevel > 6 Then
                 _commandFound = False
+                tblrd.Close()
                 checkthe_commandforhelp_ineighthlevel_withoutspace()
             ElseIf tblrd.Item(7) = False And cmdlevel > 6 Then
 
@@ -430,6 +440,7 @@ Partial Public Class frmroutsim
                 _supportCommands = _supportCommands & vbCr & vbLf & tblrd.Item(1) & Space(40 - Len(tblrd.Item(1))) & tblrd.Item(9)
                 tblrd.Close()
             End If
+            tblrd.Close()
 
         End If
 
@@ -481,7 +492,9 @@ Partial Public Class frmroutsim
                     ' This index must be set before the eighth-level call uses it.
                     tblind(6) = tblrd.Item(0)
                     _commandFound = False
+                    tblrd.Close()
                     checkthe_commandforhelp_ineighthlevel_withoutspace()
+                    Exit Sub
                 End If
 
                 If cmdlevel = 6 Then
@@ -493,11 +506,13 @@ Partial Public Class frmroutsim
                 If tblrd.Item(7) = False And cmdlevel > 6 Then
                 End If
 
+                tblrd.Close()
                 Exit Sub
 
             End If
 
         End While
+        tblrd.Close()
 
     End Sub 'anglebrac_checkin_seventhlevel_forwithoutspace
 
@@ -562,7 +577,6 @@ Partial Public Class frmroutsim
                 Dim cmd2 As New OleDbCommand(comtbl, con)
                 cmd2.Parameters.AddWithValue("?", str)
                 tblrd = cmd2.ExecuteReader()
-                tblrd.Read()
                 While tblrd.Read
                     _supportCommands = _supportCommands & vbCr & vbLf & tblrd.Item(1) & Space(40 - Len(tblrd.Item(1))) & tblrd.Item(9)
                 End While
@@ -584,6 +598,7 @@ Partial Public Class frmroutsim
             ' here.
             If tblrd.Item(7) = True And cmdlevel > 7 Then
                 _commandFound = False
+                tblrd.Close()
                 checkthe_commandforhelp_inninethlevel_withoutspace()
             ElseIf tblrd.Item(7) = False And cmdlevel > 7 Then
 
@@ -593,6 +608,7 @@ Partial Public Class frmroutsim
                 _supportCommands = _supportCommands & vbCr & vbLf & tblrd.Item(1) & Space(40 - Len(tblrd.Item(1))) & tblrd.Item(9)
                 tblrd.Close()
             End If
+            tblrd.Close()
 
         End If
 
