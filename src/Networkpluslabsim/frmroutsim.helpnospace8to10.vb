@@ -43,6 +43,7 @@ Partial Public Class frmroutsim
                 If rea8.Item(7) = True And cmdlevel > 7 Then
                     tblind(7) = rea8.Item(0)
                     _commandFound = False
+                    rea8.Close()
                     checkthe_commandforhelp_inninethlevel_withoutspace()
                 End If
                 If cmdlevel = 7 Then
@@ -54,6 +55,7 @@ Partial Public Class frmroutsim
                 Exit While
             End If
         End While
+        rea8.Close()
 
 
     End Sub
@@ -106,7 +108,6 @@ Partial Public Class frmroutsim
                 coma8 = New OleDb.OleDbCommand(st6, con)
                 coma8.Parameters.AddWithValue("@command", anglebracafterspacecmd)
                 rea8 = coma8.ExecuteReader()
-                rea8.Read()
                 While rea8.Read()
                     _supportCommands = _supportCommands & vbCrLf & rea8.Item(1) & Space(40 - Len(rea8.Item(1))) & rea8.Item(9)
                 End While
@@ -127,12 +128,14 @@ Partial Public Class frmroutsim
             ' beyond level 8.
             If rea8.Item(7) = True And cmdlevel > 8 Then
                 _commandFound = False
+                rea8.Close()
                 checkthe_commandforhelp_intenthlevel_withoutspace()
             ElseIf cmdlevel = 8 Then
                 _commandFound = True
                 _supportCommands = _supportCommands & vbCrLf & rea8.Item(1) & Space(40 - Len(rea8.Item(1))) & rea8.Item(9)
                 rea8.Close()
             End If
+            rea8.Close()
 
         End If
 
@@ -172,6 +175,7 @@ Partial Public Class frmroutsim
                 If rea8.Item(7) = True And cmdlevel > 8 Then
                     tblind(8) = rea8.Item(0)
                     _commandFound = False
+                    rea8.Close()
                     checkthe_commandforhelp_intenthlevel_withoutspace()
                 End If
                 If cmdlevel = 8 Then
@@ -180,6 +184,7 @@ Partial Public Class frmroutsim
                 Exit While
             End If
         End While
+        rea8.Close()
 
     End Sub
     ''' <summary>
@@ -233,6 +238,7 @@ Partial Public Class frmroutsim
             End If
 
         ElseIf ct = 1 Then
+            _commandFound = True
             If cmdlevel = 9 Then
                 coma8 = New OleDb.OleDbCommand(st6, con)
                 coma8.Parameters.AddWithValue("@command", anglebracafterspacecmd)
