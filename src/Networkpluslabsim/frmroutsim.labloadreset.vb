@@ -188,7 +188,8 @@ Partial Public Class frmroutsim
     Private Sub checkforadobereader_toopenthemanual()
         Dim subkey, sk As RegistryKey
         Dim blnchk As Boolean = False
-        subkey = Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Adobe")
+        Dim swkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software")
+        subkey = swkey.OpenSubKey("Adobe")
         If subkey IsNot Nothing Then
             sk = subkey.OpenSubKey("Acrobat Reader")
             If sk IsNot Nothing Then
@@ -202,12 +203,15 @@ Partial Public Class frmroutsim
                     subkey.Close()
                     Exit For
                 Next
+                sk.Close()
             Else
                 blnchk = False
             End If
+            subkey.Close()
         Else
             blnchk = False
         End If
+        swkey.Close()
 
         If blnchk Then
             mnulabmanual = True
@@ -480,87 +484,90 @@ Partial Public Class frmroutsim
         If File.Exists(fname) Then
             Dim fs As New FileStream(fname, FileMode.Open, FileAccess.Read)
             Dim sr As New StreamReader(fs)
+            Try
 
-            Do While sr.Peek <> -1
-                var = sr.ReadLine()
-                var = Trim(var)
-                If var = "<bgp information>" Then
-                    Exit Do
-                End If
-            Loop
-
-            tempstr2 = ""
-            tempstr = ""
-
-            strsql = "select * from " & bgpiptbl
-            obj = New OleDb.OleDbCommand(strsql, con)
-            reader = obj.ExecuteReader
-
-            reader.Read()
-            Dim count As Integer = reader.FieldCount - 1
-            ReDim strconfig_infofromfile(count)
-            For inttblnum = 0 To count
-                tempstr = tempstr & reader.GetName(inttblnum) & ","
-                strconfig_infofromfile(inttblnum) = reader.GetFieldType(inttblnum).ToString
-            Next
-            reader.Close()
-
-            tempstr = Microsoft.VisualBasic.Left(tempstr, Len(tempstr) - 1)
-            tbldatacnt = 0 '06_11
-            Do While sr.Peek <> -1
-                var = sr.ReadLine()
-                var = Trim(var) 'triming the var
-                If var = "<switchmacaddress>" And Trim(fieldstr) <> "" Then
-                    fieldstr = Microsoft.VisualBasic.Left(fieldstr, Len(fieldstr) - 1)
-                    obj = New OleDb.OleDbCommand("insert into " & bgpiptbl & "(" & tempstr & ") values(" & fieldstr & ")", con)
-                    obj.ExecuteNonQuery()
-
-                    fieldstr = "" '06_11
-                    tbldatacnt = 0 '05_1
-                    Exit Do
-                ElseIf (InStr(var, "<R") Or InStr(var, "<PC") Or InStr(var, "<SW") Or InStr(var, "<WS") Or InStr(var, "<2950")) = 0 Then
-
-                    If InStr(var, "<") > 0 Then '02_11 '05_12
-                        If Trim(fieldstr) <> "" Then
-                            fieldstr = Microsoft.VisualBasic.Left(fieldstr, Len(fieldstr) - 1)
-                            obj = New OleDb.OleDbCommand("insert into " & bgpiptbl & "(" & tempstr & ") values(" & fieldstr & ")", con)
-                            obj.ExecuteNonQuery()
-
-                            tbldatacnt = 0
-                            devdatastring = Mid(var, 2, 1) & ","
-                            tempstr2 = devdatastring
-                            tempstr2 = Microsoft.VisualBasic.Left(tempstr2, Len(tempstr2) - 1)
-                            fieldstr = ""
-                        Else
-                            devdatastring = Mid(var, 2, 1) & ","
-                            tempstr2 = devdatastring
-                            tempstr2 = Microsoft.VisualBasic.Left(tempstr2, Len(tempstr2) - 1)
-                        End If
-                    Else
-                        userdeststr = configstr(var, strconfig_infofromfile(tbldatacnt))
-                        fieldstr = fieldstr & userdeststr & ","
-                        tbldatacnt = tbldatacnt + 1
-
+                Do While sr.Peek <> -1
+                    var = sr.ReadLine()
+                    var = Trim(var)
+                    If var = "<bgp information>" Then
+                        Exit Do
                     End If
+                Loop
 
-                Else
-                    obj = New OleDb.OleDbCommand("select * from " & bgpdevtbl & " where dev_no = " & tempstr2 & " ", con)
-                    reader = obj.ExecuteReader
-                    var = Microsoft.VisualBasic.Left(var, Len(var) - 1)
-                    var = Microsoft.VisualBasic.Right(var, Len(var) - 1)
-                    devdatastring = devdatastring & "?"
-                    If reader.HasRows = False Then
-                        obj = New OleDb.OleDbCommand("INSERT INTO " & bgpdevtbl & " (dev_no,dev_name) VALUES (" & devdatastring & ")", con)
-                        obj.Parameters.AddWithValue("?", var)
+                tempstr2 = ""
+                tempstr = ""
+
+                strsql = "select * from " & bgpiptbl
+                obj = New OleDb.OleDbCommand(strsql, con)
+                reader = obj.ExecuteReader
+
+                reader.Read()
+                Dim count As Integer = reader.FieldCount - 1
+                ReDim strconfig_infofromfile(count)
+                For inttblnum = 0 To count
+                    tempstr = tempstr & reader.GetName(inttblnum) & ","
+                    strconfig_infofromfile(inttblnum) = reader.GetFieldType(inttblnum).ToString
+                Next
+                reader.Close()
+
+                tempstr = Microsoft.VisualBasic.Left(tempstr, Len(tempstr) - 1)
+                tbldatacnt = 0 '06_11
+                Do While sr.Peek <> -1
+                    var = sr.ReadLine()
+                    var = Trim(var) 'triming the var
+                    If var = "<switchmacaddress>" And Trim(fieldstr) <> "" Then
+                        fieldstr = Microsoft.VisualBasic.Left(fieldstr, Len(fieldstr) - 1)
+                        obj = New OleDb.OleDbCommand("insert into " & bgpiptbl & "(" & tempstr & ") values(" & fieldstr & ")", con)
                         obj.ExecuteNonQuery()
 
-                        devdatastring = ""
-                    End If
-                    reader.Close()
-                End If
+                        fieldstr = "" '06_11
+                        tbldatacnt = 0 '05_1
+                        Exit Do
+                    ElseIf (InStr(var, "<R") Or InStr(var, "<PC") Or InStr(var, "<SW") Or InStr(var, "<WS") Or InStr(var, "<2950")) = 0 Then
 
-            Loop
-            sr.Close()
+                        If InStr(var, "<") > 0 Then '02_11 '05_12
+                            If Trim(fieldstr) <> "" Then
+                                fieldstr = Microsoft.VisualBasic.Left(fieldstr, Len(fieldstr) - 1)
+                                obj = New OleDb.OleDbCommand("insert into " & bgpiptbl & "(" & tempstr & ") values(" & fieldstr & ")", con)
+                                obj.ExecuteNonQuery()
+
+                                tbldatacnt = 0
+                                devdatastring = Split(Mid(var, 2), ">")(0) & ","
+                                tempstr2 = devdatastring
+                                tempstr2 = Microsoft.VisualBasic.Left(tempstr2, Len(tempstr2) - 1)
+                                fieldstr = ""
+                            Else
+                                devdatastring = Split(Mid(var, 2), ">")(0) & ","
+                                tempstr2 = devdatastring
+                                tempstr2 = Microsoft.VisualBasic.Left(tempstr2, Len(tempstr2) - 1)
+                            End If
+                        Else
+                            userdeststr = configstr(var, strconfig_infofromfile(tbldatacnt))
+                            fieldstr = fieldstr & userdeststr & ","
+                            tbldatacnt = tbldatacnt + 1
+
+                        End If
+
+                    Else
+                        obj = New OleDb.OleDbCommand("select * from " & bgpdevtbl & " where dev_no = " & tempstr2 & " ", con)
+                        reader = obj.ExecuteReader
+                        var = Microsoft.VisualBasic.Left(var, Len(var) - 1)
+                        var = Microsoft.VisualBasic.Right(var, Len(var) - 1)
+                        devdatastring = devdatastring & "?"
+                        If reader.HasRows = False Then
+                            obj = New OleDb.OleDbCommand("INSERT INTO " & bgpdevtbl & " (dev_no,dev_name) VALUES (" & devdatastring & ")", con)
+                            obj.Parameters.AddWithValue("?", var)
+                            obj.ExecuteNonQuery()
+
+                            devdatastring = ""
+                        End If
+                        reader.Close()
+                    End If
+
+                Loop
+            Finally
+                sr.Close()
+            End Try
         End If
         procto_addnexthopdet()
     End Sub
