@@ -463,7 +463,7 @@ Partial Public Class frmroutsim
                 End If
             Next
         Else
-            For intcount = 2 To intfieldcount Step 2
+            For intcount = 2 To intfieldcount - 1 Step 2
                 If resdb(intcount) = device Then
                     hostnm = resdb(intcount)
                     Exit For
@@ -676,7 +676,7 @@ Partial Public Class frmroutsim
                 cboDevicelist.Items.Add(resq(incr))
             Next
         Else
-            For incr = 2 To fieldcon Step 2
+            For incr = 2 To fieldcon - 1 Step 2
                 cboDevicelist.Items.Add(resq(incr))
             Next
         End If
