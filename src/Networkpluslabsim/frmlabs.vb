@@ -709,7 +709,6 @@ Public Class frmlabs
             SaveSetting("Networkpluslabsim", "frmlabs", "Top", Me.Top)
             SaveSetting("Networkpluslabsim", "frmlabs", "Width", Me.Width)
             SaveSetting("Networkpluslabsim", "frmlabs", "Height", Me.Height)
-            SaveSetting("Networkpluslabsim", "frmlabs", "Max", 0)
 
 
         ElseIf Me.WindowState = FormWindowState.Normal Then

@@ -195,6 +195,7 @@ Partial Public Class frmroutsim
                 nxthopdev = rstd1(1)
                 nxtnhopint = rstd1(2)
                 dbcmd = New OleDbCommand("insert into IPV_Info(int_name,next_hop_dev,next_hop_intname,ref) values('" & intname & "','" & nxthopdev & "','" & nxtnhopint & "'," & rout_num & ")", con)
+                dbcmd.ExecuteNonQuery()
             Loop
             rstd1.Close()
         Loop
@@ -211,6 +212,7 @@ Partial Public Class frmroutsim
                 nxthopdev = rstd1(1)
                 nxtnhopint = rstd1(2)
                 dbcmd = New OleDbCommand("insert into dhcp_info_tbl(int_name,next_hop_dev,next_hop_intname,ref) values('" & intname & "','" & nxthopdev & "','" & nxtnhopint & "'," & rout_num & ")", con)
+                dbcmd.ExecuteNonQuery()
             Loop
             rstd1.Close()
         Loop
@@ -315,8 +317,10 @@ Partial Public Class frmroutsim
         dbcmd.ExecuteNonQuery()
         'eigrp_ip_table
         dbcmd = New OleDbCommand("UPDATE " & eiiptbl & " SET nw_protocol = 'd',ip = 'UA',mask = 'UA',next_hopip = 'UA',next_hopmask = 'UA',nwnum = 'UA',metric = 0,int_status = false,in_acl_num=-1,out_acl_num=-1,nat_outside_int= false ", con)
-        dbcmd.ExecuteNonQuery() : dbcmd = New OleDbCommand("UPDATE " & eiiptbl & " SET int_status = true where ref = 4  ")
+        dbcmd.ExecuteNonQuery() : dbcmd = New OleDbCommand("UPDATE " & eiiptbl & " SET int_status = true where ref = 4  ", con)
+        dbcmd.ExecuteNonQuery()
         dbcmd = New OleDbCommand("DELETE * From " & eiiptbl & " where int_name like " & "'" & intnametoden & "' ", con)
+        dbcmd.ExecuteNonQuery()
         dbcmd = New OleDbCommand("update " & bgpiptbl & " set nw_protocol = 'd',ip_add = 'UA',mask_add = 'UA',next_hopip = 'UA',next_hopmask = 'UA',as_number=0,metric=0,int_status =false,local_pref=100", con)
         dbcmd.ExecuteNonQuery()
         dbcmd = New OleDbCommand("UPDATE " & bgpiptbl & " SET int_status = true where ref = 4  ", con)
@@ -447,14 +451,11 @@ Partial Public Class frmroutsim
     ''' </summary>
     Private Sub saveform_settingstoregistry()
         If Me.WindowState = FormWindowState.Maximized Then
-            ' The 2 is written under the frmnetsimmain section. In both branches the frmroutsim
-            ' Max value is 0, and that is the one read back on restore.
-            SaveSetting("Networkpluslabsim", "frmnetsimmain", "Max", 2)
+            SaveSetting("Networkpluslabsim", "frmroutsim", "Max", 2)
             SaveSetting("Networkpluslabsim", "frmroutsim", "Left", Me.Left)
             SaveSetting("Networkpluslabsim", "frmroutsim", "Top", Me.Top)
             SaveSetting("Networkpluslabsim", "frmroutsim", "Width", Me.Width)
             SaveSetting("Networkpluslabsim", "frmroutsim", "Height", Me.Height)
-            SaveSetting("Networkpluslabsim", "frmroutsim", "Max", 0)
         ElseIf Me.WindowState = FormWindowState.Normal Then
             SaveSetting("Networkpluslabsim", "frmroutsim", "Left", Me.Left)
             SaveSetting("Networkpluslabsim", "frmroutsim", "Top", Me.Top)
