@@ -425,6 +425,7 @@ Partial Public Class frmroutsim
             prompt = "#"
         Else
             MsgBox("File already exists give a diffrent name")
+            Exit Sub
         End If
         Dim str1 As FileStream
         Dim reader As StreamReader

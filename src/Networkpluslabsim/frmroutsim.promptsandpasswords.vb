@@ -90,6 +90,7 @@ Partial Public Class frmroutsim
             prompt = "#"
         Else
             MsgBox("File already exists give a diffrent name")
+            Exit Sub
         End If
         ' The backup file is overwritten, not appended, and only when it already exists. This
         ' method never creates it.
