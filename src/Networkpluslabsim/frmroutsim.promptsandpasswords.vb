@@ -352,6 +352,7 @@ Partial Public Class frmroutsim
 
         setpassrouter = New OleDbDataAdapter("select * from " & rvblestble & " where Config_Variable = 'secret_password'",
                       con)
+        setpassrouter.Fill(databl)
 
         For Each Rowz In databl.Rows
             For Each columz In databl.Columns
