@@ -3,6 +3,7 @@ Imports System.IO
 Imports Microsoft.VisualBasic.PowerPacks
 Partial Public Class frmroutsim
     Inherits System.Windows.Forms.Form
+    Private handcursor As System.Windows.Forms.Cursor
 
     Private Sub procfor_keyascii63()
         Dim str1 As String = ""
@@ -336,8 +337,8 @@ Partial Public Class frmroutsim
                 Dim ctlheight As Single = CType(dr("CtlHeight"), Single)
                 Dim ctlwidth As Single = CType(dr("CtlWidth"), Single)
                 If clickx >= ctlleft And clickx <= ctlleft + ctlwidth And clicky >= ctltop And clicky <= ctltop + ctlheight Then
-                    Dim cpicture As New System.IO.MemoryStream(My.Resources.Hand)
-                    NetworkDiagramPicture.Cursor = New System.Windows.Forms.Cursor(cpicture)
+                    If handcursor Is Nothing Then handcursor = New System.Windows.Forms.Cursor(New System.IO.MemoryStream(My.Resources.Hand))
+                    NetworkDiagramPicture.Cursor = handcursor
                     Exit Do
                 End If
                 NetworkDiagramPicture.Cursor = System.Windows.Forms.Cursors.Default
@@ -394,8 +395,8 @@ Partial Public Class frmroutsim
             Dim xpos As Single = CType(dr(2), Single)
             Dim ypos As Single = CType(dr(3), Single)
             If clickx >= xpos And clickx <= xpos + 50 And clicky >= ypos And clicky <= ypos + 50 Then
-                Dim cpicture As New System.IO.MemoryStream(My.Resources.Hand)
-                NetworkDiagramPicture.Cursor = New System.Windows.Forms.Cursor(cpicture)
+                If handcursor Is Nothing Then handcursor = New System.Windows.Forms.Cursor(New System.IO.MemoryStream(My.Resources.Hand))
+                NetworkDiagramPicture.Cursor = handcursor
                 Exit Do
             End If
             NetworkDiagramPicture.Cursor = System.Windows.Forms.Cursors.Default
