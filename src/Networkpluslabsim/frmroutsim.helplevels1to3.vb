@@ -116,7 +116,7 @@ Partial Public Class frmroutsim
                     ' For ip, dial and dialer the prefix search returns several rows, so the exact
                     ' match is read instead. Any other first word that matches several rows gets
                     ' no deeper help.
-                    Dim cmd As New OleDbCommand("SELECT * From tblsublabcmds WHERE command = ? and commandprompt = '" & prompt & "' and ref = " & dev_used_ind & " order by command ", con)
+                    Dim cmd As New OleDbCommand("SELECT * From tblsublabcmds WHERE command = ? and commandprompt = '" & IIf((strdocmdtyped = "do") And prompt <> "#" And prompt <> ">", docmdprompt, prompt) & "' and ref = " & dev_used_ind & " order by command ", con)
                     cmd.Parameters.AddWithValue("@command", cmds(0))
                     dr = cmd.ExecuteReader
                     dr.Read()
@@ -128,6 +128,7 @@ Partial Public Class frmroutsim
                     ' deeper query filters its ref by the indexes of the levels above it.
                     tblind(0) = dr(0)
                     scmds(0) = dr(3)
+                    dr.Close()
                     If cmdlevel > 0 Then
                         checkthe_helpcommandin_seclevel1()
                     Else
@@ -158,6 +159,7 @@ Partial Public Class frmroutsim
                     checkthe_helpcommandin_seclevel()
                 ElseIf dr(13) = False And cmdlevel > 0 Then
                 End If
+                dr.Close()
             End If
         End If
     End Sub
@@ -181,6 +183,7 @@ Partial Public Class frmroutsim
         Do While dr1.Read()
             num_cmds_fnd = num_cmds_fnd + 1
         Loop
+        dr1.Close()
 
         ' No keyword matches the typed word, so it is tried as a value against placeholder entries
         ' that begin with "<".
@@ -288,10 +291,12 @@ Partial Public Class frmroutsim
 
                         End If
                     Loop
+                    dr2.Close()
                 End If
                 Exit Do
             End If
         Loop
+        dr1.Close()
 
     End Sub
 
@@ -402,10 +407,12 @@ Partial Public Class frmroutsim
 
                         End If
                     Loop
+                    dr1.Close()
                 End If
                 Exit Do
             End If
         Loop
+        dr.Close()
     End Sub
 
 End Class
