@@ -7,8 +7,9 @@ Public Class frmselectprofiles
         Dim reason As System.Windows.Forms.CloseReason = e.CloseReason
         Dim Cancel As Boolean = e.Cancel
 
-        ' Whenever the user closes the dialog, the current combo text is stored as the profile.
-        If reason = CloseReason.UserClosing Then
+        ' When the dialog is closed through Load Profile, the current combo text is stored as the
+        ' profile.
+        If reason = CloseReason.UserClosing AndAlso IsProfileLoading Then
             gstrlabprofile = cboprofile.Text
             e.Cancel = Cancel
         End If

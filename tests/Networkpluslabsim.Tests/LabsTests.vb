@@ -155,11 +155,19 @@ Public Class LabsTests
     End Sub
 
     ' A lab completed under the Student profile is completed there only: the default profile's
-    ' status stays apart, and labs the profile does not enable are greyed.
+    ' status stays apart, and labs the profile does not enable are greyed. Cancel keeps the
+    ' profile in use.
     <Fact>
     Public Sub AProfileKeepsItsOwnLabStatus()
         Dim labs = OpenLabManual()
         Dim tv = Tree(labs)
+        Using OnDialog("frmselectprofiles", Sub(d)
+                                                 CType(d, frmselectprofiles).cboprofile.SelectedItem = "Student"
+                                                 CType(d, frmselectprofiles).butcancel.PerformClick()
+                                             End Sub)
+            labs.mnuselprofiles.PerformClick()
+        End Using
+        Assert.Equal("", Modsaveconf.gstrlabprofile)
         Using OnDialog("frmselectprofiles", Sub(d)
                                                  CType(d, frmselectprofiles).cboprofile.SelectedItem = "Student"
                                                  CType(d, frmselectprofiles).butloadprof.PerformClick()
