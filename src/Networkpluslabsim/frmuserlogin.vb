@@ -52,6 +52,7 @@ Public Class frmuserlogin
                     svr1 = ProcessLine1(svr1)
                 End If
             Loop
+            sr.Close()
 
 
             ' With no Name line the box stays empty and Enter will refuse it.
