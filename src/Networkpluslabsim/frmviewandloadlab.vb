@@ -193,7 +193,7 @@ Public Class frmviewandloadlab
     ''' </summary>
     Private Sub procto_closeopenedforms()
         Try
-            For Each frm As Object In Application.OpenForms
+            For Each frm As Object In New System.Collections.ArrayList(Application.OpenForms)
                 If frm.name = "frmipv4properties" Then
                     blnisfrunning = False
                     frm.close()
@@ -707,16 +707,16 @@ Public Class frmviewandloadlab
                             Dim cmd3 As New OleDbCommand("insert into " & bgpiptbl & "(" & intfnameopt & ") values(" & tmpstrinput & ")", con)
                             cmd3.ExecuteNonQuery()
                             rcnt = 0
-                            ' Mid(rg, 2, 1) takes exactly one character, so "<3>" gives "3" and
-                            ' "<12>" gives "1".
-                            devnamenum = Mid(rg, 2, 1) & ","
+                            ' The text between "<" and ">" is taken, so "<3>" gives "3" and
+                            ' "<12>" gives "12".
+                            devnamenum = Split(Mid(rg, 2), ">")(0) & ","
                             strdevno = devnamenum
 
 
                             strdevno = Strings.Left(strdevno, Len(strdevno) - 1)
                             tmpstrinput = ""
                         Else
-                            devnamenum = Mid(rg, 2, 1) & ","
+                            devnamenum = Split(Mid(rg, 2), ">")(0) & ","
                             strdevno = devnamenum
 
 
