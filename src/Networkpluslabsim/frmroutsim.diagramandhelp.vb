@@ -186,7 +186,7 @@ Partial Public Class frmroutsim
                 cboDevicelist.Items.Add(dr(j))
             Next j
         Else
-            For j = 2 To i Step 2
+            For j = 2 To i - 1 Step 2
                 cboDevicelist.Items.Add(dr(j))
             Next j
         End If
@@ -297,7 +297,7 @@ Partial Public Class frmroutsim
                 End If
             Next x
         Else
-            For x = 2 To columncount Step 2
+            For x = 2 To columncount - 1 Step 2
                 If dr(x) = device Then
                     deviceused = dr.GetName(x)
                     Exit For

@@ -384,7 +384,7 @@ Partial Public Class frmroutsim
                 ct = ct + 1
             Next
         Else
-            For cnt3 = 2 To fldcnt Step 2
+            For cnt3 = 2 To fldcnt - 1 Step 2
                 cmd = New OleDbCommand("select * from " & rvblestble & "", con)
                 dr = cmd.ExecuteReader
                 dr.Read()
