@@ -155,8 +155,6 @@ Public Class frmexnetsim
 
             FS = New System.IO.FileStream(newFile, FileMode.OpenOrCreate, FileAccess.Write)
             FS.Write(newbyte, 0, position)
-            stream.Close()
-            FS.Close()
             Return True
 
         Catch ex As Exception

@@ -827,10 +827,6 @@ Partial Public Class frmnetsimmain
 
             sw.Write(temp, 0, offset)
 
-            str.Close()
-
-            sw.Close()
-
             Return True
 
         Catch ex As Exception
