@@ -31,6 +31,16 @@ Public Class LabsTests
         Return OpenFromMenu(Of frmlabs)("mnulabex")
     End Function
 
+    ' Lab Profiles > Select Profiles: picks the profile and presses the given button of the dialog.
+    Private Shared Sub SelectProfile(ByVal labs As frmlabs, ByVal strprofile As String, ByVal button As Func(Of frmselectprofiles, Button))
+        Using OnDialog("frmselectprofiles", Sub(d)
+                                                 CType(d, frmselectprofiles).cboprofile.SelectedItem = strprofile
+                                                 button(CType(d, frmselectprofiles)).PerformClick()
+                                             End Sub)
+            labs.mnuselprofiles.PerformClick()
+        End Using
+    End Sub
+
     ' Left-clicks a lab in the manual's tree and presses Load Lab in its dialog; returns the messages.
     Private Shared Function LoadLab(ByVal labs As frmlabs, ByVal node As TreeNode) As List(Of String)
         Using OnDialog("frmviewandloadlab", Sub(d) CType(d, frmviewandloadlab).butloadlab.PerformClick())
@@ -161,19 +171,9 @@ Public Class LabsTests
     Public Sub AProfileKeepsItsOwnLabStatus()
         Dim labs = OpenLabManual()
         Dim tv = Tree(labs)
-        Using OnDialog("frmselectprofiles", Sub(d)
-                                                 CType(d, frmselectprofiles).cboprofile.SelectedItem = "Student"
-                                                 CType(d, frmselectprofiles).butcancel.PerformClick()
-                                             End Sub)
-            labs.mnuselprofiles.PerformClick()
-        End Using
+        SelectProfile(labs, "Student", Function(d) d.butcancel)
         Assert.Equal("", Modsaveconf.gstrlabprofile)
-        Using OnDialog("frmselectprofiles", Sub(d)
-                                                 CType(d, frmselectprofiles).cboprofile.SelectedItem = "Student"
-                                                 CType(d, frmselectprofiles).butloadprof.PerformClick()
-                                             End Sub)
-            labs.mnuselprofiles.PerformClick()
-        End Using
+        SelectProfile(labs, "Student", Function(d) d.butloadprof)
         Assert.Equal("Student", Modsaveconf.gstrlabprofile)
         Assert.Equal(Drawing.Color.DarkGray, tv.Nodes(1).Nodes(0).ForeColor)
         ' Lab 1 done under Student: all its answers right, then the progress is saved (with the
