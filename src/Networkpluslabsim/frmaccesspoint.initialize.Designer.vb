@@ -815,7 +815,7 @@ Partial Class frmaccesspoint
         '
         Me.cmbwirelesschannel.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbwirelesschannel.FormattingEnabled = True
-        Me.cmbwirelesschannel.Items.AddRange(New Object() {"1- 2.437GHz", "2- 2.417GHz", "3- 2.422GHz", "4- 2.427GHz", "5- 2.432GHz", "6- 2.437GHz", "7- 2.442GHz", "8- 2.447GHz", "9- 2.452GHz", "10- 2.457GHz", "11- 2.462GHz"})
+        Me.cmbwirelesschannel.Items.AddRange(New Object() {"1- 2.412GHz", "2- 2.417GHz", "3- 2.422GHz", "4- 2.427GHz", "5- 2.432GHz", "6- 2.437GHz", "7- 2.442GHz", "8- 2.447GHz", "9- 2.452GHz", "10- 2.457GHz", "11- 2.462GHz"})
         Me.cmbwirelesschannel.Location = New System.Drawing.Point(171, 92)
         Me.cmbwirelesschannel.Name = "cmbwirelesschannel"
         Me.cmbwirelesschannel.Size = New System.Drawing.Size(151, 21)

@@ -84,6 +84,8 @@ Public Class DevicesTests
         Assert.True(frm.wirelesstablepanellayout.Visible And Not frm.basicsetuptablepanellayout.Visible)
         frm.rdowiremanual.Checked = True
         frm.txtssidname.Text = "labnet"
+        frm.cmbwirelesschannel.SelectedIndex = 0
+        Assert.Equal("1- 2.412GHz", frm.cmbwirelesschannel.Text)
         frm.cmbwirelesschannel.SelectedIndex = 5
         frm.rdossidenable.Checked = True
         frm.WirelessStepTwoButton.PerformClick()
