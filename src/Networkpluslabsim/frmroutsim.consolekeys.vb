@@ -60,6 +60,7 @@ Partial Public Class frmroutsim
                     coordfields = coordfields & myreader.GetName(ifield) & ","
                     typeArr(ifield) = myreader.GetFieldType(ifield).ToString
                 Next ifield
+                myreader.Close()
                 ' Trims the trailing comma. For example, "id,x,y," becomes "id,x,y".
                 coordfields = Microsoft.VisualBasic.Left(coordfields, Len(coordfields) - 1)
                 upperval = 0
